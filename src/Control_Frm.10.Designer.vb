@@ -1,0 +1,56 @@
+Partial Class Control_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Restore_Btm As System.Windows.Forms.Button
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Backup_Btm As System.Windows.Forms.Button
+    Friend WithEvents BrowseRestore_Btm As System.Windows.Forms.Button
+    Friend WithEvents RestoreFile_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents BrowseBackup_Btm As System.Windows.Forms.Button
+    Friend WithEvents BackupFolder_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents SOBrowse_Btm As System.Windows.Forms.Button
+    Friend WithEvents SOFolder_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents AutoOrderNo_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents AutoInvoiceNo_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents ShowInfo_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents SOFormat_Btm As System.Windows.Forms.Button
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents SOSaveFolder_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents SISaveFolder_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents SIBrowse_Btm As System.Windows.Forms.Button
+    Friend WithEvents SIFolder_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents SIFormat_Btm As System.Windows.Forms.Button
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents AutoRefresh_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents ExcludeZeros_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents ShowAsCur_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents ExpandLevel_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Decimals_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Statusbar_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Enable3D_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Toolbar_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents ChartType_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Profile_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Profile_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents DBNetwork_Rbt As System.Windows.Forms.RadioButton
+    Friend WithEvents DBLocal_Rbt As System.Windows.Forms.RadioButton
+    Friend WithEvents DBBrowse_Btm As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,49 @@
+Partial Class Control_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CustImportBrowse_Btm As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents UploadAcc_Btm As System.Windows.Forms.Button
+    Friend WithEvents Show_CustImportID_Cbx As System.Windows.Forms.CheckBox
+    Friend WithEvents ImportCust_TV As System.Windows.Forms.TreeView
+    Friend WithEvents COA_Btm As System.Windows.Forms.Button
+    Friend WithEvents StatType_Lbl As System.Windows.Forms.Label
+    Friend WithEvents AccID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Category_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents ExportToExcel_Btm As System.Windows.Forms.Button
+    Friend WithEvents CustCategory_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustAccID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CustAccount_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CustType_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustParent_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustParent_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents CustAccount_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustType_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents CustAccDesc_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustAccDesc_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCompanyName_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCompanyName_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCountry_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCountry_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustAddress_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustZipCode_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustZipCode_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCity_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCity_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustStreet_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustStreet_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustomerID_Lbl As System.Windows.Forms.Label
+    Friend WithEvents AccCustExportToExcel_Btm As System.Windows.Forms.Button
+    Friend WithEvents ShowCustID_Cbx As System.Windows.Forms.CheckBox
+    Friend WithEvents CustPlusMinus_Btm As System.Windows.Forms.Button
+    Friend WithEvents CustUp_Btm As System.Windows.Forms.Button
+    Friend WithEvents CustDown_Btm As System.Windows.Forms.Button
+    Friend WithEvents CustDelete_Btm As System.Windows.Forms.Button
+    Friend WithEvents Cust_TV As System.Windows.Forms.TreeView
+    Friend WithEvents CompanyCity_Txt As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,50 @@
+Partial Class Control_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CompanyFaxNo_Mkt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CompanyFaxNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyWebsite_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CompanyWebsite_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyEmail_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CompanyEmail_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanySave_Btm As System.Windows.Forms.Button
+    Friend WithEvents CustFaxNo_Mdt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CustFaxNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustPhoneNo_Mdt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CustPhoneNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents FiscalYear_Btm As System.Windows.Forms.Button
+    Friend WithEvents FYActivation_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents FYActivation_Btm As System.Windows.Forms.Button
+    Friend WithEvents OptionsReports_Btm As System.Windows.Forms.Button
+    Friend WithEvents OptionsOther_Btm As System.Windows.Forms.Button
+    Friend WithEvents OptionsEntries_Btm As System.Windows.Forms.Button
+    Friend WithEvents Cancel_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Save_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents New_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Edit_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Delete_Btm2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustCancel_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustSave_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustNew_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustEdit_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CustDelete_Btm2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FYClosing_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents FYClose_Btm As System.Windows.Forms.Button
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents MonthIndex As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Month As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents H1H2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Quarter As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OB_CF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents OB_Refresh As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Status As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Lock As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+End Class

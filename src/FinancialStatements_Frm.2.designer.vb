@@ -1,0 +1,49 @@
+Partial Class FinancialStatements_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Main_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Control_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Print_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents ShowMonths_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents ExcludeZeros_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents ShowAsCurr_Btm As System.Windows.Forms.Button
+    Friend WithEvents AlignRight_Btm As System.Windows.Forms.Button
+    Friend WithEvents AlignCenter_Btm As System.Windows.Forms.Button
+    Friend WithEvents AlignLeft_Btm As System.Windows.Forms.Button
+    Friend WithEvents DecreaseDec_Btm As System.Windows.Forms.Button
+    Friend WithEvents IncreaseDec_Btm As System.Windows.Forms.Button
+    Friend WithEvents Month_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents FiscalYear_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents PredefinedDate_Rbt As System.Windows.Forms.RadioButton
+    Friend WithEvents Month_Rbt As System.Windows.Forms.RadioButton
+    Friend WithEvents Predefined_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents YTD_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents DG_Report As System.Windows.Forms.DataGridView
+    Friend WithEvents DG_Details As System.Windows.Forms.DataGridView
+    Friend WithEvents Filter_Tsp As System.Windows.Forms.ToolStrip
+    Friend WithEvents FilterAccounts_Btm As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents KeepOnlySelectedItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HideSelectedItemsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AdvanceFilterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClearFilterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Stat_Type_Lst As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintForm1 As Microsoft.VisualBasic.PowerPacks.Printing.PrintForm
+    Friend WithEvents ColorDialog1 As System.Windows.Forms.ColorDialog
+    Friend WithEvents LevelSelection_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents LevelColor_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CellColor_Lbl As System.Windows.Forms.LinkLabel
+    Friend WithEvents FontColor_Lbl As System.Windows.Forms.LinkLabel
+    Friend WithEvents FormatReset_Lbl As System.Windows.Forms.LinkLabel
+    Friend WithEvents FormatSaveDefault_Lbl As System.Windows.Forms.LinkLabel
+    Friend WithEvents ShowAccountID_Chx As System.Windows.Forms.CheckBox
+    Friend WithEvents DG_Filter As System.Windows.Forms.DataGridView
+    Friend WithEvents ExpandLevel_Btm As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ExpandLevel1_Btm As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class MainC_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Main_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Sales_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents SalesOrder_Btm As System.Windows.Forms.Button
+    Friend WithEvents Receipt_Btm As System.Windows.Forms.Button
+    Friend WithEvents SalesInvoice_Btm As System.Windows.Forms.Button
+    Friend WithEvents Control_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Sales_Btm As System.Windows.Forms.Button
+    Friend WithEvents Entries_Btm As System.Windows.Forms.Button
+    Friend WithEvents Control_Btm As System.Windows.Forms.Button
+    Friend WithEvents Reports_Btm As System.Windows.Forms.Button
+    Friend WithEvents Help_Btm As System.Windows.Forms.Button
+    Friend WithEvents HorSelection_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Entries_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents JE_Btm As System.Windows.Forms.Button
+    Friend WithEvents Reports_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents InvoicingCollection_Btm As System.Windows.Forms.Button
+    Friend WithEvents AccStatement_Btm As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents CustStatement_Btm As System.Windows.Forms.Button
+    Friend WithEvents Analysis_Btm As System.Windows.Forms.Button
+    Friend WithEvents FinancialStatements_Btm As System.Windows.Forms.Button
+    Friend WithEvents GE_Btm As System.Windows.Forms.Button
+    Friend WithEvents SalesAnalysis_Btm As System.Windows.Forms.Button
+    Friend WithEvents Analysis_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents SalesAnalysis_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents ProfitAndLoss_Btm As System.Windows.Forms.Button
+    Friend WithEvents SalesOrder_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents Receipt_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents SalesInvoice_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents InvoicingCollection_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents CustStatement_Btm2 As System.Windows.Forms.Button
+    Friend WithEvents Lists_Btm As System.Windows.Forms.Button
+    Friend WithEvents Lists_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Transactions_Btm As System.Windows.Forms.Button
+    Friend WithEvents SalesInvoiceList_Btm As System.Windows.Forms.Button
+    Friend WithEvents SalesOrderList_Btm As System.Windows.Forms.Button
+    Friend WithEvents Customers_Btm As System.Windows.Forms.Button
+    Friend WithEvents Accounts_Btm As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents ToDo_Btm As System.Windows.Forms.Button
+    Friend WithEvents View_Btm As System.Windows.Forms.Button
+    Friend WithEvents CreateNew_Btm As System.Windows.Forms.Button
+    Friend WithEvents CreateNew_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents NewSO_Btm As System.Windows.Forms.Button
+    Friend WithEvents NewRC_Btm As System.Windows.Forms.Button
+    Friend WithEvents NewSI_Btm As System.Windows.Forms.Button
+    Friend WithEvents NewGE_Btm As System.Windows.Forms.Button
+    Friend WithEvents NewJE_Btm As System.Windows.Forms.Button
+    Friend WithEvents ToDo_Pnl As System.Windows.Forms.Panel
+End Class

@@ -1,0 +1,55 @@
+Partial Class Main_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents HelpIndex_Tsm As ToolStripMenuItem
+    Friend WithEvents HelpMenu As ToolStripMenuItem
+    Friend WithEvents Support_Tsm As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ArrangeIconsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CloseAllToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NewWindowToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents WindowsMenu As ToolStripMenuItem
+    Friend WithEvents CascadeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TileVerticalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TileHorizontalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OptionsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolTip As ToolTip
+    Friend WithEvents ToolStripStatusLabel As ToolStripStatusLabel
+    Friend WithEvents StatusStrip As StatusStrip
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ExitEntry_Tsm As ToolStripMenuItem
+    Friend WithEvents Entry_Mnu As ToolStripMenuItem
+    Friend WithEvents Save_Tsm As ToolStripMenuItem
+    Friend WithEvents MenuStrip As MenuStrip
+    Friend WithEvents ViewMenu As ToolStripMenuItem
+    Friend WithEvents ToolBarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents StatusBarToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolsMenu As ToolStripMenuItem
+    Friend WithEvents ToolStripStatusSave As ToolStripStatusLabel
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents PrintDocument1 As Printing.PrintDocument
+    Friend WithEvents PrintPreviewDialog1 As PrintPreviewDialog
+    Friend WithEvents PrintForm1 As PowerPacks.Printing.PrintForm
+    Friend WithEvents InitialSetup_Smn As ToolStripMenuItem
+    Friend WithEvents Tools_Smn As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents Delete_Tsm As ToolStripMenuItem
+    Friend WithEvents Copy_Tsm As ToolStripMenuItem
+    Friend WithEvents Edit_tsm As ToolStripMenuItem
+    Friend WithEvents ExportSeprator As ToolStripSeparator
+    Friend WithEvents Timer2 As Timer
+    Friend WithEvents CheckVersion_Tsm As ToolStripMenuItem
+    Friend WithEvents InfoTimer As Timer
+    Friend WithEvents Navigation_Tsp As ToolStrip
+    Friend WithEvents FormTxt As ToolStripLabel
+    Friend WithEvents Back_Btm As ToolStripButton
+    Friend WithEvents Home_Btm As ToolStripButton
+    Friend WithEvents Close_Btm As ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents Snapshot_Btm As ToolStripButton
+    Friend WithEvents Main_Tsp As ToolStrip
+    Friend WithEvents Control_Btm As ToolStripButton
+    Friend WithEvents Sales_Btm As ToolStripDropDownButton
+    Friend WithEvents SO_Btm As ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class NewAccount_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents COAEntry_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Category_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents AccID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents StatType_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Category_Lbl1 As System.Windows.Forms.Label
+    Friend WithEvents Account_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Stat_Type_Lst As System.Windows.Forms.ListBox
+    Friend WithEvents AccID_Lbl As System.Windows.Forms.Label
+    Friend WithEvents LineType_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Parent_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Parent_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents Account_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Type_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents AccDesc_Lbl As System.Windows.Forms.Label
+    Friend WithEvents AccDesc_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Control_Tsp As System.Windows.Forms.ToolStrip
+    Friend WithEvents CustomerEntry_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents CustFaxNo_Mdt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CustFaxNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustPhoneNo_Mdt As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents CustPhoneNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCountry_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCountry_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustAddress_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustZipCode_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustZipCode_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCity_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCity_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustStreet_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustStreet_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustomerID_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCompanyName_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustCompanyName_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustCategory_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustAccID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CustAccount_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CustType_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustParent_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustParent_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents CustAccount_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustType_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents CustAccDesc_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustAccDesc_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Cancel_btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Save_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents New_Btm As System.Windows.Forms.ToolStripButton
+    Private WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
+    Private WithEvents LightIndicator_Osp As Microsoft.VisualBasic.PowerPacks.OvalShape
+End Class

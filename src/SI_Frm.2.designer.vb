@@ -1,0 +1,52 @@
+Partial Class SI_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Control_Stp As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents New_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Edit_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Delete_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Validate_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Save_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Cancel_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExportToExcel_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExportToPdf_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Info_Btm As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Main_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Entry_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Control_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Trans_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents FindTrans_Btm As System.Windows.Forms.Button
+    Friend WithEvents FindAccount_Btm As System.Windows.Forms.Button
+    Friend WithEvents FindCustomer_Btm As System.Windows.Forms.Button
+    Friend WithEvents Transaction_ID As System.Windows.Forms.Label
+    Friend WithEvents FiscalYear_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents FiscalYear_Lbl As System.Windows.Forms.Label
+    Friend WithEvents TransNavigation_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents TransNext_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransLast_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransFirst_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransPrevious_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransNo_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents TransDesc_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents TransDesc_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Customer_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents TransNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Customer_Lbl As System.Windows.Forms.Label
+    Friend WithEvents SalesAcc_Lbl As System.Windows.Forms.Label
+    Friend WithEvents SalesAcc_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents TransDate_Lbl As System.Windows.Forms.Label
+    Friend WithEvents TransDate_Dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Info_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents LastUpdated_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents CreatedBy_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DateCreated_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Status_Lbl As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class SO_Frm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Main_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Order_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents CustomerPhoneNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyPhoneNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents DueDate_Dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DueDate_Lbl As System.Windows.Forms.Label
+    Friend WithEvents PaymentTerms_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents PaymentTerms_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Salesperson_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Salesperson_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Job_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Job_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerZipCode_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyZipCode_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerCity_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerStreetNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CustomerName_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyCity_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents CompanyStreet_Lbl As System.Windows.Forms.Label
+    Friend WithEvents CompanyName_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Total_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents Total_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Tax_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents Subtotal_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Subtotal As System.Windows.Forms.Label
+    Friend WithEvents CustomerID_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents CustomerID_Lbl As System.Windows.Forms.Label
+    Friend WithEvents OrderDate_Dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents OrderDate_Lbl As System.Windows.Forms.Label
+    Friend WithEvents OrderNo_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents OrderNo_Lbl As System.Windows.Forms.Label
+    Friend WithEvents Seperator_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents txtEdit As System.Windows.Forms.TextBox
+    Friend WithEvents DG_Entry As System.Windows.Forms.DataGridView
+    Friend WithEvents Trans_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents TransID_Txt As System.Windows.Forms.Label
+    Friend WithEvents Transaction_ID As System.Windows.Forms.Label
+    Friend WithEvents FiscalYear_Cbx As System.Windows.Forms.ComboBox
+    Friend WithEvents FiscalYear_Lbl As System.Windows.Forms.Label
+    Friend WithEvents TransNavigation_Pnl As System.Windows.Forms.Panel
+    Friend WithEvents TransNext_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransLast_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransFirst_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransPrevious_Btm As System.Windows.Forms.Button
+    Friend WithEvents TransNo_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents TransDesc_Txt As System.Windows.Forms.TextBox
+    Friend WithEvents TransDesc_Lbl As System.Windows.Forms.Label
+End Class
