@@ -115,8 +115,8 @@ Partial Public Class Control_Frm
         ' Qualified with Settings because this form has its own ExpandLevel field.
         ExpandLevel_Cbx.Text = CStr(Settings.ExpandLevel)
         Decimals_Cbx.Text = CStr(Decimals)
-        Statusbar_Chx.Checked = Statusbar
-        Toolbar_Chx.Checked = Toolbar
+        Statusbar_Chx.Checked = Settings.Statusbar
+        Toolbar_Chx.Checked = Settings.Toolbar
         Enable3D_Chx.Checked = Enable3D
         ChartType_Cbx.Text = ChartType
         VersionUpdate_Chx.Checked = VersionUpdate

@@ -372,6 +372,7 @@ DBNetwork_Rbt_CheckedChanged_Error:
             If My.Computer.FileSystem.FileExists(FolderPath + DBFileName) = False Then
                 My.Computer.FileSystem.CopyFile(PFFolderPath + DBFileName, FolderPath + DBFileName)
             End If
+            If My.Computer.FileSystem.FileExists(FolderPath + "\SCS_Main.mdb") = False Then My.Computer.FileSystem.CopyFile(PFFolderPath + "\SCS_Main.mdb", FolderPath + "\SCS_Main.mdb")
 
         Else
             If TempFolderPath <> FolderPath Then
@@ -538,7 +539,7 @@ DBNetwork_Rbt_CheckedChanged_Error:
             ElseIf e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then
                 e.Handled = False
             Else
-                If e.KeyChar = ControlChars.Esc Then
+                If e.KeyChar = ChrW(27) Then
                     e.Handled = False
                 Else
                     e.Handled = True

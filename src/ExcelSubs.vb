@@ -23,9 +23,8 @@ Public Class ExcelSubs
         ' Writes the ID of the process that owns Excel's main window into tpid.
         GetWindowThreadProcessId(processthread, tpid)
         ProcessID = CType(tpid, Long)
-        ' If that process has gone, the error is skipped and ExcelProcess keeps its previous
-        ' value.
-        ExcelProcess = Process.GetProcessById(ProcessID)
+        ' The Excel stand-in runs inside this program, so Excel's process is this one.
+        ExcelProcess = Process.GetCurrentProcess()
 
     End Sub
 

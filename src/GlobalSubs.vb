@@ -336,4 +336,10 @@ Public Class GlobalSubs
         End If
         BusRuleConn.Close()
     End Function
+    ''' <summary>
+    ''' Shows an error that a data routine met, naming the module and routine where it happened.
+    ''' </summary>
+    Public Shared Sub CReportError(ByVal ErrObj As ErrObject, ByVal ModuleName As String, ByVal ProcName As String)
+        MsgBox(ErrObj.Description, MsgBoxStyle.Critical, ModuleName & " - " & ProcName)
+    End Sub
 End Class

@@ -2,48 +2,6 @@ Option Strict Off
 Partial Public Class InvoicingCollection_Frm
     Inherits System.Windows.Forms.Form
 
-    Public OrderDate As DataGridViewTextBoxColumn
-    Public SO_ID As DataGridViewTextBoxColumn
-    Public So_No As DataGridViewTextBoxColumn
-    Public InvoiceDate As DataGridViewTextBoxColumn
-    Public SI_ID As DataGridViewTextBoxColumn
-    Public SI_No As DataGridViewTextBoxColumn
-    Public Customer As DataGridViewTextBoxColumn
-    Public StatusCol As DataGridViewTextBoxColumn
-    Public Total As DataGridViewTextBoxColumn
-
-    Public TransDateSI As DataGridViewTextBoxColumn
-    Public Invoice_IDSI As DataGridViewTextBoxColumn
-    Public InvoiceDateSI As DataGridViewTextBoxColumn
-    Public Invoice_NoSI As DataGridViewTextBoxColumn
-    Public CustomerSI As DataGridViewTextBoxColumn
-    Public StatusColSI As DataGridViewTextBoxColumn
-    Public ReceiptID As DataGridViewTextBoxColumn
-    Public DueDate As DataGridViewTextBoxColumn
-
-    Public TotalSI As DataGridViewTextBoxColumn
-    Public Receipt As DataGridViewTextBoxColumn
-    Public BalanceCol As DataGridViewTextBoxColumn
-
-    Public Receipt_ID As DataGridViewTextBoxColumn
-    Public ReceiptNo As DataGridViewTextBoxColumn
-    Public ReceiptDate As DataGridViewTextBoxColumn
-
-    Public ReceiptIDRC As DataGridViewTextBoxColumn
-    Public ReceiptDateRC As DataGridViewTextBoxColumn
-    Public CustomerRC As DataGridViewTextBoxColumn
-    Public ReceiptType As DataGridViewTextBoxColumn
-    Public StatusColRC As DataGridViewTextBoxColumn
-    Public Invoice_IDRC As DataGridViewTextBoxColumn
-    Public InvoiceDateRC As DataGridViewTextBoxColumn
-    Public Invoice_NoRC As DataGridViewTextBoxColumn
-    Public Received As DataGridViewTextBoxColumn
-    Public Applied As DataGridViewTextBoxColumn
-    Public Unapplied As DataGridViewTextBoxColumn
-
-    Public AutoRefresh As Boolean
-
-    Public FormLoaded As Boolean
 
     ''' <summary>
     ''' Load sizes the layout, applies the saved auto-refresh state, sets the start date, fills the

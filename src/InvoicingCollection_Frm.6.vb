@@ -5,7 +5,6 @@ Imports Microsoft.Office.Interop.Excel
 Partial Public Class InvoicingCollection_Frm
     Inherits System.Windows.Forms.Form
 
-    Public NewInfo As String
 
 #Region " RESET "
 

@@ -183,7 +183,7 @@ Partial Public Class Main_Frm
         ' If loading fails, Statusbar and Toolbar keep their previous values and are applied as
         ' they are.
         Settings.GetSettings()
-        If Statusbar = True Then
+        If Settings.Statusbar = True Then
             StatusStrip.Visible = True
             ' StatusBarToolStripMenuItem reacts to Click, not CheckedChanged, so visibility has to
             ' be set here as well.
@@ -194,7 +194,7 @@ Partial Public Class Main_Frm
         End If
 
 
-        If Toolbar = True Then
+        If Settings.Toolbar = True Then
             Main_Tsp.Visible = True
             ' Changing Checked here raises ToolBarToolStripMenuItem_CheckedChanged, which creates
             ' and resizes the statement and report forms.

@@ -188,7 +188,7 @@ Partial Public Class Main_Frm
                         ' ID is then filled in and CheckAccount runs last, once the form exists.
                         AccStatement_Frm.MdiParent = Me
                         AccStatement_Frm.Show()
-                        AccStatement_Frm.AccID_Txt.Text = rs!Acc_ID
+                        AccStatement_Frm.AccID_Txt.Text = rs.Fields("Acc_ID").Value
                         AccStatement_Frm.AccCheckType = "ID"
                         AccStatement_Frm.CheckAccount()
                     Else
@@ -214,7 +214,7 @@ Partial Public Class Main_Frm
                         CustStatement_Frm.MdiParent = Me
                         CustStatement_Frm.Show()
                         CustStatement_Frm.Focus()
-                        CustStatement_Frm.AccID_Txt.Text = rs!Acc_ID
+                        CustStatement_Frm.AccID_Txt.Text = rs.Fields("Acc_ID").Value
                         CustStatement_Frm.AccCheckType = "ID"
                         CustStatement_Frm.CheckAccount()
                     Else
@@ -299,7 +299,7 @@ Partial Public Class Main_Frm
                     ' form, and a Type other than JE, GE, SI, SO or RC opens nothing.
                     If rs.RecordCount > 0 Then
                         rs.MoveFirst()
-                        If rs!Type = "JE" Then
+                        If rs.Fields("Type").Value = "JE" Then
                             JE_Frm.MdiParent = Me
                             JE_Frm.Show()
                             JE_Frm.Focus()
@@ -307,7 +307,7 @@ Partial Public Class Main_Frm
                             JE_Frm.TransNo = rs.Fields("Trans_No").Value
                             JE_Frm.FiscalYear_Cbx.Text = rs.Fields("Fiscal_Year").Value
                             JE_Frm.FindEntry()
-                        ElseIf rs!Type = "GE" Then
+                        ElseIf rs.Fields("Type").Value = "GE" Then
                             GE_Frm.MdiParent = Me
                             GE_Frm.Show()
                             GE_Frm.Focus()
@@ -315,7 +315,7 @@ Partial Public Class Main_Frm
                             GE_Frm.TransNo = rs.Fields("Trans_No").Value
                             GE_Frm.FiscalYear_Cbx.Text = rs.Fields("Fiscal_Year").Value
                             GE_Frm.FindEntry()
-                        ElseIf rs!Type = "SI" Then
+                        ElseIf rs.Fields("Type").Value = "SI" Then
                             SI_Frm.MdiParent = Me
                             SI_Frm.Show()
                             SI_Frm.Focus()
@@ -323,7 +323,7 @@ Partial Public Class Main_Frm
                             SI_Frm.TransNo = rs.Fields("Trans_No").Value
                             SI_Frm.FiscalYear_Cbx.Text = rs.Fields("Fiscal_Year").Value
                             SI_Frm.FindEntry()
-                        ElseIf rs!Type = "SO" Then
+                        ElseIf rs.Fields("Type").Value = "SO" Then
                             SO_Frm.MdiParent = Me
                             SO_Frm.Show()
                             SO_Frm.Focus()
@@ -331,7 +331,7 @@ Partial Public Class Main_Frm
                             SO_Frm.TransNo = rs.Fields("Trans_No").Value
                             SO_Frm.FiscalYear_Cbx.Text = rs.Fields("Fiscal_Year").Value
                             SO_Frm.FindEntry()
-                        ElseIf rs!Type = "RC" Then
+                        ElseIf rs.Fields("Type").Value = "RC" Then
                             RC_Frm.MdiParent = Me
                             RC_Frm.Show()
                             RC_Frm.Focus()

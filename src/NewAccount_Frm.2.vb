@@ -12,7 +12,6 @@ Partial Public Class NewAccount_Frm
     Private WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Private WithEvents LightIndicator_Osp2 As Microsoft.VisualBasic.PowerPacks.OvalShape
 
-    Public NewInfo As String
     Private Sub Control_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
 

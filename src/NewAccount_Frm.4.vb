@@ -1,11 +1,6 @@
 Partial Public Class NewAccount_Frm
     Inherits System.Windows.Forms.Form
 
-    Public Name As String
-    ''' <summary>
-    ''' Step counter for the light blink in the Timer1 handler. It advances by 100 per tick.
-    ''' </summary>
-    Public IntervalCount As Integer
 
     ''' <summary>
     ''' After a customer save, this locks every customer field and greys it, turns New on and Save

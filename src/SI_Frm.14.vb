@@ -18,7 +18,7 @@ Partial Public Class SI_Frm
         Dim templateName As String
         Dim pdfName As String
 
-        templateName = FolderPath & "\Sales Invoice Template.xls"
+        templateName = LocalFolderPath & "\Sales Invoice Template.xls"
         pdfName = Settings.SIFolder & "\Invoice - " & TransID_Txt.Text & ".pdf"
 
         Dim Export2PdfFile As String = pdfName

@@ -8,7 +8,7 @@ Partial Public Class SI_Frm
         On Error GoTo Err_Handler
         Dim index As Integer
         Dim TodaysDate As Date = Date.Now
-        Dim Template As String = GlobalSubs.FolderPath & "\Sales Invoice Template.xls"
+        Dim Template As String = GlobalSubs.LocalFolderPath & "\Sales Invoice Template.xls"
         Dim WriteTo As String = Settings.SIFolder & "\" & "Invoice - " & TransID_Txt.Text & ".xls"
         ' If the template is missing, the method does nothing and shows no message.
         If My.Computer.FileSystem.FileExists(Template) Then

@@ -11,7 +11,7 @@ Partial Public Class SO_Frm
         On Error GoTo Finish
         Dim i, RowNo As Integer
         Dim StartTime As DateTime = DateTime.Now
-        Dim TemplateFullName As String = FolderPath & "\Sales Order Template.xls"
+        Dim TemplateFullName As String = LocalFolderPath & "\Sales Order Template.xls"
         Dim SOSavePath As String = Settings.SOFolder & "\Order - " & TransID_Txt.Text & ".xls"
         ' If the template file is missing, the button does nothing and shows no message.
         If My.Computer.FileSystem.FileExists(TemplateFullName) Then

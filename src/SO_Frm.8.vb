@@ -361,13 +361,6 @@ INV_SaveChanges:
         End If
     End Sub
 
-    Private Sub AddTextParam(ByVal Command As ADODB.Command, ByVal Value As String)
-        If Value Is Nothing Then Value = ""
-        ' The size is at least 1 so that an empty string still gets a valid length for a
-        ' variable-length parameter; Nothing is sent as an empty string.
-        Command.Parameters.Append(Command.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Value.Length), Value))
-    End Sub
-
     Private Sub AddNumberParam(ByVal Command As ADODB.Command, ByVal Value As Decimal)
         ' Currency is a fixed-size type, so no length is given.
         Command.Parameters.Append(Command.CreateParameter("", ADODB.DataTypeEnum.adCurrency, ADODB.ParameterDirectionEnum.adParamInput, 0, Value))
