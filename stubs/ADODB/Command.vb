@@ -2,8 +2,7 @@
 Namespace ADODB
 
     Public Class Parameter
-        Public Property Name As String
-        Public Property Type As DataTypeEnum
+        Friend Type As DataTypeEnum
         Public Property Value As Object
     End Class
 
@@ -54,7 +53,7 @@ Namespace ADODB
         Public ReadOnly Property Parameters As New Parameters
 
         Public Function CreateParameter(Optional Name As String = "", Optional Type As DataTypeEnum = DataTypeEnum.adEmpty, Optional Direction As ParameterDirectionEnum = ParameterDirectionEnum.adParamInput, Optional Size As Integer = 0, Optional Value As Object = Nothing) As Parameter
-            Return New Parameter With {.Name = Name, .Type = Type, .Value = Value}
+            Return New Parameter With {.Type = Type, .Value = Value}
         End Function
 
         ' Runs an INSERT, UPDATE or DELETE.

@@ -132,10 +132,10 @@ Namespace ADODB
                     End If
                     e += 1
                 End While
-                Dim lit = sqlText.Substring(q + 1, Math.Max(0, Math.Min(e, sqlText.Length) - q - 1))
+                Dim lit = sqlText.Substring(q + 1, Math.Min(e, sqlText.Length) - q - 1)
                 Dim d As Date
                 If LooksLikeDate(lit, d) Then lit = DateText(d)
-                sb.Append("'").Append(lit).Append("'")
+                sb.Append("'").Append(lit).Append(If(e < sqlText.Length, "'", ""))
                 i = e + 1
             End While
             Return sb.ToString()

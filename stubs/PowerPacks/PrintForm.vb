@@ -73,21 +73,41 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
             Snapshot = Nothing
         End Sub
 
-        ' The form as it is on screen: its visible client area, or the whole window for the FullWindow
-        ' options. (Mono's DrawToBitmap paints a form without its child controls, so the screen is copied.)
+        ' The form's client area as it is drawn, even where it lies off the screen. Mono's DrawToBitmap
+        ' paints a control without its children, so each child is drawn in turn.
         Private Function TakeSnapshot(ByVal f As Form, ByVal opt As PrintOption) As Bitmap
-            Application.DoEvents()
-            f.Refresh()
-            Dim r As Rectangle = f.RectangleToScreen(f.ClientRectangle)
-            If opt = PrintOption.FullWindow OrElse opt = PrintOption.CompatibleModeFullWindow Then
-                r = If(f.Parent Is Nothing, f.Bounds, f.Parent.RectangleToScreen(f.Bounds))
-            End If
-            Dim bmp As New Bitmap(Math.Max(1, r.Width), Math.Max(1, r.Height))
+            Dim bmp As New Bitmap(Math.Max(1, f.ClientSize.Width), Math.Max(1, f.ClientSize.Height))
             Using g As Graphics = Graphics.FromImage(bmp)
-                g.CopyFromScreen(r.Location, Point.Empty, r.Size)
+                g.Clear(f.BackColor)
+                DrawChildren(g, f, Point.Empty, New Rectangle(Point.Empty, f.ClientSize))
             End Using
             Return bmp
         End Function
+
+        ' Draws parent's visible children back to front at origin (parent's client area in the picture), clipped to clip.
+        Private Sub DrawChildren(ByVal g As Graphics, ByVal parent As Control, ByVal origin As Point, ByVal clip As Rectangle)
+            For i As Integer = parent.Controls.Count - 1 To 0 Step -1
+                Dim c As Control = parent.Controls(i)
+                If Not c.Visible OrElse c.Width <= 0 OrElse c.Height <= 0 Then Continue For
+                Dim r As New Rectangle(origin.X + c.Left, origin.Y + c.Top, c.Width, c.Height)
+                Dim vis As Rectangle = Rectangle.Intersect(r, clip)
+                If vis.IsEmpty Then Continue For
+                Using b As New Bitmap(c.Width, c.Height)
+                    c.DrawToBitmap(b, New Rectangle(0, 0, c.Width, c.Height))
+                    g.SetClip(vis)
+                    g.DrawImage(b, r)
+                End Using
+                ' Mono keeps a combo box's text in a hidden inner text box.
+                If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList Then
+                    TextRenderer.DrawText(g, c.Text, c.Font, New Rectangle(r.X + 3, r.Y + 3, r.Width - 20, r.Height - 6), c.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
+                End If
+                Dim inner As Point = c.PointToScreen(Point.Empty)
+                Dim outer As Point = parent.PointToScreen(c.Location)
+                Dim co As New Point(r.X + inner.X - outer.X, r.Y + inner.Y - outer.Y)
+                DrawChildren(g, c, co, Rectangle.Intersect(vis, New Rectangle(co, c.ClientSize)))
+            Next
+            g.ResetClip()
+        End Sub
 
         ' One page: the snapshot at the top left of the margins, shrunk to fit when it is larger.
         Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
