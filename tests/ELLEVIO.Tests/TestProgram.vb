@@ -56,4 +56,19 @@ Public Module TestProgram
         cnn.Close()
         Return values
     End Function
+
+    ''' <summary>Runs an INSERT, UPDATE or DELETE on the test's database, with ? parameters.</summary>
+    Public Sub Execute(ByVal sql As String, ByVal ParamArray values() As Object)
+        Dim cnn As New ADODB.Connection
+        Dim cmd As New ADODB.Command
+        cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName
+        cnn.Open()
+        cmd.ActiveConnection = cnn
+        cmd.CommandText = sql
+        For Each v In values
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, v))
+        Next
+        cmd.Execute()
+        cnn.Close()
+    End Sub
 End Module
