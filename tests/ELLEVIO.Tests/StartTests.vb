@@ -14,6 +14,7 @@ Public Class StartTests
                    UI.Pump()
                    Assert.True(main.Visible)
                    Assert.Contains(main.MdiChildren, Function(f) TypeOf f Is MainC_Frm)
+                   Assert.False(Forms.MainC_Frm.ClientSize.IsEmpty)
                    Assert.Contains(UI.Messages, Function(m) m.StartsWith("Welcome!"))
                    Assert.True(Forms.Control_Frm.Visible)
                    Assert.True(Forms.Control_Frm.DBConfig_Pnl.Visible)
