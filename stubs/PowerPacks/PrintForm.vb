@@ -19,6 +19,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
 
         Private _PrinterSettings As New PrinterSettings
         Private Snapshot As Bitmap
+        Private Shared ReadOnly OnMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
 
         Public Property Form As Form
         Public Property DocumentName As String = "document"
@@ -48,9 +49,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         End Sub
 
         Public Sub Print(ByVal printForm As Form, ByVal printFormOption As PrintOption)
-            Snapshot = TakeSnapshot(printForm, printFormOption)
+            ' Every option prints the client area.
+            Snapshot = TakeSnapshot(printForm)
             Using doc As New PrintDocument
                 doc.DocumentName = DocumentName
+                _PrinterSettings.PrintToFile = (PrintAction = PrintAction.PrintToFile)
+                If _PrinterSettings.PrintToFile Then _PrinterSettings.PrintFileName = PrintFileName
                 doc.PrinterSettings = _PrinterSettings
                 doc.DefaultPageSettings = _PrinterSettings.DefaultPageSettings
                 AddHandler doc.PrintPage, AddressOf PrintPage
@@ -58,13 +62,10 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                     Case PrintAction.PrintToPreview
                         Using dlg As New PrintPreviewDialog
                             dlg.Document = doc
-                            dlg.WindowState = FormWindowState.Maximized
+                            dlg.StartPosition = FormStartPosition.Manual
+                            dlg.Bounds = Screen.FromControl(printForm).WorkingArea
                             dlg.ShowDialog()
                         End Using
-                    Case PrintAction.PrintToFile
-                        _PrinterSettings.PrintToFile = True
-                        _PrinterSettings.PrintFileName = PrintFileName
-                        doc.Print()
                     Case Else
                         doc.Print()
                 End Select
@@ -75,7 +76,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
 
         ' The form's client area as it is drawn, even where it lies off the screen. Mono's DrawToBitmap
         ' paints a control without its children, so each child is drawn in turn.
-        Private Function TakeSnapshot(ByVal f As Form, ByVal opt As PrintOption) As Bitmap
+        Private Function TakeSnapshot(ByVal f As Form) As Bitmap
             Dim bmp As New Bitmap(Math.Max(1, f.ClientSize.Width), Math.Max(1, f.ClientSize.Height))
             Using g As Graphics = Graphics.FromImage(bmp)
                 g.Clear(f.BackColor)
@@ -98,7 +99,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                     g.DrawImage(b, r)
                 End Using
                 ' Mono keeps a combo box's text in a hidden inner text box.
-                If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList Then
+                If OnMono AndAlso TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList Then
                     TextRenderer.DrawText(g, c.Text, c.Font, New Rectangle(r.X + 3, r.Y + 3, r.Width - 20, r.Height - 6), c.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
                 End If
                 Dim inner As Point = c.PointToScreen(Point.Empty)
@@ -112,6 +113,9 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
         ' One page: the snapshot at the top left of the margins, shrunk to fit when it is larger.
         Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
             Dim area As Rectangle = e.MarginBounds
+            ' Mono's preview page stays upright when Landscape is set: keep the picture on the page drawn.
+            Dim page As RectangleF = e.Graphics.VisibleClipBounds
+            If page.Width > 0 Then area.Intersect(New Rectangle(area.X, area.Y, CInt(page.Width) - area.X - e.PageSettings.Margins.Right, CInt(page.Height) - area.Y - e.PageSettings.Margins.Bottom))
             Dim scale As Double = Math.Min(1.0, Math.Min(area.Width / Snapshot.Width, area.Height / Snapshot.Height))
             e.Graphics.DrawImage(Snapshot, area.Left, area.Top, CInt(Snapshot.Width * scale), CInt(Snapshot.Height * scale))
             e.HasMorePages = False
