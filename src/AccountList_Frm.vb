@@ -25,7 +25,7 @@ Public Class AccountList_Frm
         DG_Report.Rows.Clear()
         ' Callers other than the two named here get only rows of Type 'Account'. An empty FromForm
         ' or either named caller also gets the group rows.
-        If FromForm <> "" And FromForm <> "AccStatment_Frm" And FromForm <> "SalesAnalysis_Frm" Then
+        If FromForm <> "" And FromForm <> "AccStatement_Frm" And FromForm <> "SalesAnalysis_Frm" Then
             Condition = " Where COA.Type='Account'"
             If GroupFilter_Cbx.Text <> "" And Search_Txt.Text <> "" Then
                 ' instr(...)=1 is a prefix match. A group whose Acc_ID is "12" matches a Parent of

@@ -51,7 +51,7 @@ Partial Public Class Control_Frm
             CNRst.Open(SQL, CN, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             ' A name is refused only when the existing row also has the chosen Type, so a Group
             ' and an Account may share a name. Only the first matching row's Type is compared.
-            If CNRst.RecordCount > 0 And CNRst.Fields("Type").Value = CustType_Cbx.Text Then
+            If CNRst.RecordCount > 0 AndAlso CNRst.Fields("Type").Value = CustType_Cbx.Text Then
                 If CNRst.Fields("Type").Value = "Account" Then
                     MsgBox("An Account with the same name already exists. Please choose another name!")
                 Else

@@ -146,7 +146,7 @@ exit_:
         conn.BeginTrans()
         rs.Open(Sql, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         If rs.RecordCount > 0 Then
-            Sql1 = "select * from COA where COA.Account ='" & GlobalSubs.ReplaceApost(CustAccount_Txt.Text) & "' and COA.Type='" & Replace(Type_Cbx.Text, "'", "''") & "' and COA.Acc_ID <>'" & Replace(CustAccID_Txt.Text, "'", "''") & "'"
+            Sql1 = "select * from COA where COA.Account ='" & GlobalSubs.ReplaceApost(CustAccount_Txt.Text) & "' and COA.Type='" & Replace(CustType_Cbx.Text, "'", "''") & "' and COA.Acc_ID <>'" & Replace(CustAccID_Txt.Text, "'", "''") & "'"
             conn1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             conn1.Open()
             rs1.Open(Sql1, conn1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)

@@ -156,8 +156,8 @@ Partial Public Class Control_Frm
             Cn4.BeginTrans()
             'Deleting customer default account
             AddCustAccount.ActiveConnection = Cn4
-            ' Customer default rows are matched by prefix on CustAccID_Txt, not AccID_Txt.
-            AddCustAccount.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(CustAccID_Txt.Text, "'", "''") & "')=1"
+            ' Customer default rows are matched by prefix on the deleted ID, so a group takes its customers' rows with it.
+            AddCustAccount.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "')=1"
             AddCustAccount.Execute()
             'End of deleting customer default account
             If Not Acc_TV.SelectedNode.NextNode Is Nothing Then

@@ -210,14 +210,15 @@ Handler:
 
     Private Sub GoTo_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GoTo_Btm.Click
 
-        If TV_H.Nodes.Count > 0 And TV_H.SelectedNode.Text <> "" Then
+        If TV_H.SelectedNode IsNot Nothing AndAlso TV_H.SelectedNode.Text <> "" Then
             Dim sql As String
             Dim objConn As New ADODB.Connection
             Dim objRS As New ADODB.Recordset
 
-            ' A root node is looked up by Category and a child node by Subcategory, and only the
-            ' first matching row's URL is used.
-            If TV_H.SelectedNode.Parent Is Nothing Then
+            ' A category (a root node with its topics under it) is looked up by Category, and a topic
+            ' (a child node, or a search result, which the search lists at the root) by Subcategory;
+            ' only the first matching row's URL is used.
+            If TV_H.SelectedNode.Parent Is Nothing And TV_H.SelectedNode.Nodes.Count > 0 Then
                 sql = "select * from Help_Index where Category ='" & Replace(TV_H.SelectedNode.Text, "'", "''") & "'"
             Else
                 sql = "select * from Help_Index where Subcategory ='" & Replace(TV_H.SelectedNode.Text, "'", "''") & "'"
@@ -234,7 +235,7 @@ Handler:
                 ' A Null or empty URL opens nothing and shows no message.
                 If Not IsDBNull(objRS.Fields("URL").Value) Then
                     If objRS.Fields("URL").Value <> "" Then
-                        System.Diagnostics.Process.Start(URL & objRS.Fields("URL").Value)
+                        System.Diagnostics.Process.Start("xdg-open", URL & objRS.Fields("URL").Value)
 
                     End If
                 End If

@@ -114,8 +114,6 @@ Partial Public Class GE_Frm
     ''' </summary>
     Public EditMode As Boolean
 
-    'path
-    Public FolderPath As String = "C:\Solmedex\Software\ELLEVIO\ELLEVIO"
     'Dictionary
     Public LineDrAmount As New Dictionary(Of Integer, Decimal)
     ''' <summary>

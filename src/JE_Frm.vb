@@ -69,7 +69,6 @@ Partial Public Class JE_Frm
     ''' </summary>
     Public FirstTrans, LastTrans, NextTrans, PreviousTrans, CurrTrans As Integer
     Public EditMode As Boolean
-    Public FolderPath As String = "C:\Northwind\Software\ELLEVIO\ELLEVIO"
 
 
     ''' <summary>

@@ -196,7 +196,7 @@ Partial Public Class MainC_Frm
 
         ' Opens the documentation address with the system's default handler. If that fails,
         ' nothing is shown to the user.
-        System.Diagnostics.Process.Start(URL + "/documentation")
+        System.Diagnostics.Process.Start("xdg-open", URL + "/documentation")
 
     End Sub
 

@@ -103,6 +103,7 @@ Partial Public Class Main_Frm
                 Dim response As HttpWebResponse = request.GetResponse()
                 Dim sr As StreamReader = New StreamReader(response.GetResponseStream)
                 Dim newestversion As String = sr.ReadToEnd()
+                response.Close()
                 Dim currentversion As String = Application.ProductVersion
 
                 ' Contains lets the remote file list several accepted versions; any network

@@ -291,7 +291,7 @@ Partial Public Class Main_Frm
 
     Private Sub ContactUsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Support_Tsm.Click
         On Error Resume Next
-        Process.Start(URL + "/support")
+        Process.Start("xdg-open", URL + "/support")
     End Sub
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick
@@ -423,7 +423,7 @@ Partial Public Class Main_Frm
             PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Top = 25
             PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 25
             PrintForm1.Form.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
-            ' Unlike the other preview handlers, this one leaves AutoSize off, so the captured
+            ' Like File > Print and Print Preview, this one leaves AutoSize off, so the captured
             ' form keeps the size set on the next line.
             PrintForm1.Form.AutoSize = False
             PrintForm1.Form.Size = Me.Size

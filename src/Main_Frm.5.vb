@@ -125,7 +125,7 @@ Partial Public Class Main_Frm
 
     On Error Resume Next
 
-    MainC_Frm.Focus()
+    MainC_Frm.Activate()
     FormTxt.Text = ""
 
     ' A count above 1 means some child besides MainC_Frm is open.
@@ -286,7 +286,7 @@ Partial Public Class Main_Frm
       PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Top = 25
       PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 25
       PrintForm1.Form.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
-      PrintForm1.Form.AutoSize = True
+      PrintForm1.Form.AutoSize = False
       PrintForm1.Form.Size = Me.Size
       ' With no active child this line throws; the Catch shows the message and nothing is printed.
       PrintForm1.DocumentName = Me.ActiveMdiChild.Text
@@ -314,7 +314,7 @@ Partial Public Class Main_Frm
       PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Top = 25
       PrintForm1.PrinterSettings.DefaultPageSettings.Margins.Bottom = 25
       PrintForm1.Form.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
-      PrintForm1.Form.AutoSize = True
+      PrintForm1.Form.AutoSize = False
       PrintForm1.Form.Size = Me.Size
       PrintForm1.DocumentName = Me.ActiveMdiChild.Text
       PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = True

@@ -134,7 +134,7 @@ Partial Public Class Main_Frm
         Handles Documentation_Tsm.Click
         On Error Resume Next
         ' If the browser launch fails, the error is ignored.
-        Process.Start(URL & "/documentation.html")
+        Process.Start("xdg-open", URL & "/documentation.html")
 
     End Sub
     Private Sub Help_Btm_Click(sender As Object, e As System.EventArgs) _
@@ -169,7 +169,7 @@ Partial Public Class Main_Frm
         Dim f As Object
         For Each f In My.Application.OpenForms
             If CType(sender, ToolStripMenuItem).Name = f.Name Then
-                f.Focus()
+                f.Activate()
                 Exit For
             End If
         Next

@@ -101,7 +101,7 @@ Partial Public Class NewAccount_Frm
 
         ' A match counts as a duplicate only when the Type also matches the selected type; the
         ' same name under another Type is allowed.
-        If RecordCust.RecordCount > 0 And RecordCust.Fields("Type").Value = CustType_Cbx.Text Then
+        If RecordCust.RecordCount > 0 AndAlso RecordCust.Fields("Type").Value = CustType_Cbx.Text Then
 
             If RecordCust.Fields("Type").Value = "Account" Then
 

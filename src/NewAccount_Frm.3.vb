@@ -32,7 +32,7 @@ Partial Public Class NewAccount_Frm
 
         ' A row with the same name but a different Type passes this check, so one name can exist
         ' once as an Account and once as a Group.
-        If MyRS.RecordCount > 0 And MyRS.Fields("Type").Value = Type_Cbx.Text Then
+        If MyRS.RecordCount > 0 AndAlso MyRS.Fields("Type").Value = Type_Cbx.Text Then
             If MyRS.Fields("Type").Value = "Account" Then
                 MsgBox("An Account with the same name already exists. Please choose another name!")
             Else

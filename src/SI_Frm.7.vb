@@ -54,8 +54,8 @@ Reset:
             Customer_Cbx.Text = GetAccount(SOCommand.Fields("CustomerAcc_ID").Value)
             SalesAcc_Cbx.Text = GetAccount(SOCommand.Fields("SalesAcc_ID").Value)
             CustomerID_Txt.Text = SOCommand.Fields("Customer_ID").Value
-            Job_Txt.Text = SOCommand.Fields("Salesperson").Value
-            Salesperson_Txt.Text = SOCommand.Fields("Job").Value
+            Job_Txt.Text = SOCommand.Fields("Job").Value
+            Salesperson_Txt.Text = SOCommand.Fields("Salesperson").Value
             PaymentTerms_Txt.Text = SOCommand.Fields("Payment_Terms").Value
             DueDate_Dtp.Value = SOCommand.Fields("Due_Date").Value
             InvTax = SOCommand.Fields("Tax").Value

@@ -9,6 +9,8 @@ Public Class VersionUpdate_Frm
         Dim response As System.Net.HttpWebResponse = req.GetResponse()
         Dim sr As System.IO.StreamReader = New System.IO.StreamReader(response.GetResponseStream())
         Dim newestversion As String = sr.ReadToEnd()
+        ' An open response keeps its connection, and with two kept the next check waits out its timeout.
+        response.Close()
         Dim AppVersion As String = Application.ProductVersion
 
         If newestversion.Contains(AppVersion) Then
@@ -23,7 +25,7 @@ Public Class VersionUpdate_Frm
 
 ErrHand:
         Status_Lbl.Text = "ELLEVIO was unable to check for version update! Please check ELLEVIO website for the newest version available for download."
-        System.Diagnostics.Process.Start(URL & "/downloads")
+        System.Diagnostics.Process.Start("xdg-open", URL & "/downloads")
     End Sub
 
     Private Sub CancelOk_Btm_Click(sender As Object, e As EventArgs) Handles CancelOk_Btm.Click
@@ -34,7 +36,7 @@ ErrHand:
         On Error GoTo ErrHand
         Dim LoginResult = MsgBox("ELLEVIO will need to exit in order to install the updates. Please make sure all in progress entries are saved first." + vbNewLine + vbNewLine + "Would you like to proceed?", MsgBoxStyle.YesNoCancel, "Version Update")
         If LoginResult = MsgBoxResult.Yes Then
-            System.Diagnostics.Process.Start(URL & "/uploads/9/1/8/6/91865302/ellevio_setup.exe")
+            System.Diagnostics.Process.Start("xdg-open", URL & "/uploads/9/1/8/6/91865302/ellevio_setup.exe")
             CloseForVerUpdate = True
             Me.Close()
             Main_Frm.Close()

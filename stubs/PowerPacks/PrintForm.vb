@@ -64,6 +64,15 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
                             dlg.Document = doc
                             dlg.StartPosition = FormStartPosition.Manual
                             dlg.Bounds = Screen.FromControl(printForm).WorkingArea
+                            ' Mono's preview leaves its Print button (the toolbar's first) doing nothing, and the
+                            ' document's controller still on the preview: print the page on the printer.
+                            For Each bar As ToolBar In dlg.Controls.OfType(Of ToolBar)()
+                                AddHandler bar.ButtonClick, Sub(s, e)
+                                                                If e.Button IsNot bar.Buttons(0) Then Return
+                                                                doc.PrintController = New StandardPrintController
+                                                                doc.Print()
+                                                            End Sub
+                            Next
                             dlg.ShowDialog()
                         End Using
                     Case Else

@@ -184,6 +184,24 @@ Namespace Microsoft.VisualBasic.PowerPacks
             End Get
         End Property
 
+        ' When the form's auto-scaling moves and sizes the controls, the shapes keep their places among them.
+        Protected Overrides Sub ScaleControl(ByVal factor As SizeF, ByVal specified As BoundsSpecified)
+            MyBase.ScaleControl(factor, specified)
+            For Each s As Shape In _Shapes
+                If TypeOf s Is SimpleShape Then
+                    Dim ss As SimpleShape = CType(s, SimpleShape)
+                    ss.Location = New Point(CInt(ss.Location.X * factor.Width), CInt(ss.Location.Y * factor.Height))
+                    ss.Size = New Size(CInt(ss.Size.Width * factor.Width), CInt(ss.Size.Height * factor.Height))
+                Else
+                    Dim ls As LineShape = CType(s, LineShape)
+                    ls.X1 = CInt(ls.X1 * factor.Width)
+                    ls.X2 = CInt(ls.X2 * factor.Width)
+                    ls.Y1 = CInt(ls.Y1 * factor.Height)
+                    ls.Y2 = CInt(ls.Y2 * factor.Height)
+                End If
+            Next
+        End Sub
+
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             e.Graphics.SmoothingMode = SmoothingMode.AntiAlias

@@ -26,7 +26,7 @@ Public Class StartTests
         UI.Run(Sub()
                    TestProgram.StartWithDatabase()
                    Assert.True(GlobalSubs.DBConnected)
-                   Assert.Equal(TestProgram.Query("select count(*) from Settings where UserName='Default'")(0), TestProgram.Query("select count(*) from Settings where UserName=''")(0))
+                   Assert.Equal(TestProgram.Query("select count(*) from Settings where UserName='Default'")(0), TestProgram.Query("select count(*) from Settings where UserName='" & GlobalSubs.Username & "'")(0))
                    TestProgram.CloseAll()
                    Forms.Main_Frm.Show()
                    Assert.Equal("Right", Settings.ReportNumAlignment)

@@ -21,8 +21,15 @@ Public Module TestProgram
                 f.Dispose()
             End If
         Next
+        ' Windows shown as dialogs are only hidden when closed: dispose every default instance, so
+        ' that none is left for the finalizers at the end of the run.
+        For Each field In Forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public)
+            Dim f = TryCast(field.GetValue(Forms), Form)
+            If f IsNot Nothing Then f.Dispose()
+        Next
         GlobalSubs.CloseForVerUpdate = False
         UI.Pump()
+        UI.Messages.Clear()
     End Sub
 
     ''' <summary>Starts on a fresh database and returns its folder (FolderPath).</summary>

@@ -17,6 +17,8 @@ Public Module UI
                 t.IsBackground = True
                 t.Start()
                 Ready.WaitOne()
+                ' The run ends with the program's windows closed, as the program's exit leaves them.
+                AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Run(AddressOf TestProgram.CloseAll)
             End If
         End SyncLock
         Dim err As Exception = Nothing

@@ -1,0 +1,228 @@
+Imports Xunit
+Imports ELLEVIO
+
+Public Class ExcelTests
+    ''' <summary>The next file or folder dialog is closed with OK, keeping the path it was given.</summary>
+    Private Shared Sub AnswerNextDialog()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" Then
+                                       t.Stop()
+                                       f.AcceptButton.PerformClick()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    Private Shared Function Cell(ByVal r As Integer, ByVal c As Integer) As Object
+        Return ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(r, c).Value
+    End Function
+
+    Private Shared Sub OpenImports()
+        Forms.Main_Frm.Control_Btm.PerformClick()
+        Forms.Control_Frm.InitialSetup_Btm.PerformClick()
+        Forms.Control_Frm.Imports_Btm.PerformClick()
+        UI.Pump()
+    End Sub
+
+    <Fact>
+    Public Sub CustomerImportAddsAccountsUnderTheGroupAndRefusesAFileWithoutHeader()
+        UI.Run(Sub()
+                   Dim folder = TestProgram.StartWithDatabase()
+                   OpenImports()
+                   Dim c = Forms.Control_Frm
+                   ' Open Upload File shows the template; the user fills two customers and saves it under another name.
+                   c.UploadFile_Btm.PerformClick()
+                   Dim ws = ExcelSubs.ExcelWorkbook.Worksheets(1)
+                   Dim rows = {New Object() {"Alpha Store", "First customer", "C-1", "Alpha Ltd", "1 High St", "Springfield", "1000", "Land", "555-1", "555-2"},
+                               New Object() {"Beta Shop", "Second customer", "C-2", "Beta Ltd", "2 Low St", "Shelbyville", "2000", "Land", "555-3", ""}}
+                   For r = 0 To 1
+                       For k = 0 To 9
+                           ws.Cells(r + 2, k + 1).Value = rows(r)(k)
+                       Next
+                   Next
+                   Dim file = folder & "/customers.xls"
+                   ExcelSubs.ExcelWorkbook.SaveAs(file)
+                   c.OpenFileDialog1.FileName = file
+                   AnswerNextDialog()
+                   c.CustImportBrowse_Btm.PerformClick()
+                   Assert.Equal(file, c.CustUploadPath_Txt.Text)
+                   c.CustImportParent_Cbx.SelectedItem = "Customers"
+                   c.UploadAcc_Btm.PerformClick()
+                   Assert.Contains("2 Customers imposrted successfully!", UI.Messages)
+                   Assert.Equal({"10100000|Alpha Store|First customer|10100|Customer", "10100001|Beta Shop|Second customer|10100|Customer"},
+                                TestProgram.Query("select Acc_ID || '|' || Account || '|' || Acc_Desc || '|' || Parent || '|' || Tag from COA where Parent = '10100' order by Acc_ID").Select(Function(v) CStr(v)))
+                   Assert.Equal({"10100000|C-1|Alpha Ltd|Springfield|555-2", "10100001|C-2|Beta Ltd|Shelbyville|"},
+                                TestProgram.Query("select Acc_ID || '|' || Customer_ID || '|' || CustCompanyName || '|' || CustCity || '|' || ifnull(CustFaxNo, '') from Customers_Details order by Acc_ID").Select(Function(v) CStr(v)))
+
+                   ' A sheet whose first row is not the template's header is refused and nothing is added.
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 1).Value = "Name"
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 2).Value = "Text"
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(2, 1).Value = "Gamma"
+                   ExcelSubs.ExcelWorkbook.SaveAs(folder & "/other.xls")
+                   c.CustReset()
+                   c.CustUploadPath_Txt.Text = folder & "/other.xls"
+                   c.CustImportParent_Cbx.SelectedItem = "Customers"
+                   c.UploadAcc_Btm.PerformClick()
+                   Assert.Contains(UI.Messages, Function(m) m.StartsWith("Please use the correct customer Import Template"))
+                   Assert.Equal(2, TestProgram.Query("select count(*) from COA where Parent = '10100'")(0))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningBalancesFileIsFilledUploadedSavedAndExported()
+        UI.Run(Sub()
+                   Dim folder = TestProgram.StartWithDatabase()
+                   TestSetup.SetUpFiscalYear("January", Today.Year)
+                   OpenImports()
+                   Dim c = Forms.Control_Frm
+                   c.OB_Btm.PerformClick()
+                   UI.Pump()
+                   c.OBUploadFile_Btm.PerformClick()
+                   ' The file lists the accounts (not the current year's earnings); the user types the amounts in column E.
+                   Assert.Equal("Account ID", Cell(1, 1))
+                   Assert.Equal(1000000.0, Cell(2, 1))
+                   Assert.Equal({"Cash on Hand", "Cash and Banks", "Asset"}, {Cell(2, 2), Cell(2, 3), Cell(2, 4)})
+                   Dim ws = ExcelSubs.ExcelWorkbook.Worksheets(1)
+                   Dim n = 2
+                   Do Until ws.Cells(n, 1).Value Is Nothing
+                       If ws.Cells(n, 1).Value = 1000001 Or ws.Cells(n, 1).Value = 3000000 Then ws.Cells(n, 5).Value = 1500
+                       Assert.NotEqual(3010001.0, ws.Cells(n, 1).Value)
+                       n += 1
+                   Loop
+                   Dim file = folder & "/balances.xls"
+                   ExcelSubs.ExcelWorkbook.SaveAs(file)
+                   c.OpenFileDialog1.FileName = file
+                   AnswerNextDialog()
+                   c.OBBrowse_Btm.PerformClick()
+                   c.OBMth_Cbx.Text = "January"
+                   c.OBUpload_Btm.PerformClick()
+                   Assert.Equal("0.00", c.BSCheck_Lbl.Text)
+                   Assert.True(c.OBSave_Btm.Enabled)
+                   c.OBSave_Btm.PerformClick()
+                   Assert.StartsWith(vbNewLine & "Opening balances are saved successfully!", c.OBUploadInfo_Txt.Text)
+                   For Each table In {"Movements", "Balances"}
+                       Assert.Equal({"1000001 1500", "3000000 1500"}, TestProgram.Query("select Acc_ID || ' ' || OB from " & table & " where FiscalYear = '" & Today.Year & "' and OB <> 0 order by Acc_ID").Select(Function(v) CStr(v)))
+                   Next
+                   ' The saved balances export to a new workbook.
+                   c.OBExportToExcel_Btm.PerformClick()
+                   Assert.Equal({"Account ID", "Account Name", "Opening Balance"}, {Cell(1, 1), Cell(1, 2), Cell(1, 3)})
+                   Dim bank = Enumerable.Range(2, c.OB_Dgv.RowCount).First(Function(r) Cell(r, 1) & "" = "1000001")
+                   Assert.Equal({"Bank", "1,500.00"}, {Cell(bank, 2), Cell(bank, 3)})
+               End Sub)
+    End Sub
+
+    ''' <summary>A sheet cell of a saved workbook, read as Excel shows it.</summary>
+    Private Shared Function SavedCell(ByVal file As String, ByVal r As Integer, ByVal c As Integer) As Object
+        Return New Microsoft.Office.Interop.Excel.Application().Workbooks.Open(file).Worksheets(1).Cells(r, c).Value
+    End Function
+
+    <Fact>
+    Public Sub SalesOrderAndInvoiceGoToExcelAndPdfInTheOptionsFolders()
+        UI.Run(Sub()
+                   Dim folder = TestProgram.StartWithDatabase()
+                   TestSetup.SetUpFiscalYear("January", Today.Year)
+                   TestProgram.Execute("INSERT INTO COA (Acc_ID, Account, Acc_Desc, Type, Profile, Parent, ParentName, Level, Stat_Type, Cat, Status, Tag) VALUES (?, ?, ?, 'Account', 'User', '10100', 'Customers', 3, 'Balance Sheet', 'Asset', 'Open', 'Customer')", "10100000", "Acme", "Acme")
+                   TestProgram.Execute("INSERT INTO Customers_Details (Acc_ID, Customer_ID, CustCompanyName, CustStreet, CustCity, CustZipCode, CustCountry, CustPhoneNo, CustFaxNo) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?)", "10100000", "C-1", "Acme Ltd", "1 Main St", "Town", "1000", "Land", "555", "")
+                   ' Options: orders and invoices are saved in folders the user picks.
+                   Forms.Control_Frm.Close()
+                   Forms.Main_Frm.Control_Btm.PerformClick()
+                   Dim c = Forms.Control_Frm
+                   c.Options_Btm.PerformClick()
+                   For Each pick In {New Object() {"orders", c.SOBrowse_Btm, c.SOSaveFolder_Chx}, New Object() {"invoices", c.SIBrowse_Btm, c.SISaveFolder_Chx}}
+                       IO.Directory.CreateDirectory(folder & "/" & pick(0))
+                       c.FolderBrowserDialog1.SelectedPath = folder & "/" & pick(0)
+                       AnswerNextDialog()
+                       CType(pick(1), Button).PerformClick()
+                       CType(pick(2), CheckBox).Checked = True
+                   Next
+                   Assert.Equal(folder & "/orders", c.SOFolder_Txt.Text)
+                   Assert.Equal(folder & "/invoices", c.SIFolder_Txt.Text)
+
+                   Forms.Main_Frm.SO_Btm.PerformClick()
+                   Dim so = Forms.SO_Frm
+                   UI.Pump()
+                   so.New_Btm.PerformClick()
+                   so.Customer_Cbx.SelectedItem = "Acme"
+                   so.DG_Entry.Rows.Add(2, "Widget", 10D)
+                   so.DG_Entry.Rows.Add(3, "Gadget", 5D)
+                   so.Validate_Btm.PerformClick()
+                   so.Save_Btm.PerformClick()
+                   UI.Pump()
+                   so.ExportToExcel_Btm.PerformClick()
+                   so.ExportToPdf_Btm.PerformClick()
+                   Dim xls = folder & "/orders/Order - " & so.TransID_Txt.Text & ".xls"
+                   Assert.Equal({"SALES ORDER", "Acme Ltd", "Widget", "Gadget", so.Total_Lbl.Text}, {SavedCell(xls, 1, 1), SavedCell(xls, 9, 2), SavedCell(xls, 18, 2), SavedCell(xls, 19, 2), SavedCell(xls, 41, 6)})
+                   Assert.Equal(20.0, SavedCell(xls, 18, 6))
+                   Dim pdf = IO.File.ReadAllText(folder & "/orders/Order - " & so.TransID_Txt.Text & ".pdf")
+                   Assert.StartsWith("%PDF", pdf)
+                   Assert.Contains("(Gadget)", pdf)
+
+                   so.CreateInv_Btm.PerformClick()
+                   Dim si = Forms.SI_Frm
+                   si.InvoiceNo_Txt.Text = "5001"
+                   si.Validate_Btm.PerformClick()
+                   si.Save_Btm.PerformClick()
+                   si.ExportToExcel_Btm.PerformClick()
+                   si.ExportToPdf_Btm.PerformClick()
+                   xls = folder & "/invoices/Invoice - " & si.TransID_Txt.Text & ".xls"
+                   Assert.Equal({"INVOICE", "Acme Ltd", "5001", "Widget", si.Total_Lbl.Text}, {SavedCell(xls, 1, 1), SavedCell(xls, 9, 2), SavedCell(xls, 4, 6), SavedCell(xls, 18, 2), SavedCell(xls, 41, 6)})
+                   pdf = IO.File.ReadAllText(folder & "/invoices/Invoice - " & si.TransID_Txt.Text & ".pdf")
+                   Assert.Contains("(Gadget)", pdf)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ChartOfAccountsAndCustomerAccountsExportToExcel()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   TestProgram.Execute("INSERT INTO COA (Acc_ID, Account, Acc_Desc, Type, Profile, Parent, ParentName, Level, LevelA, Level0, Level1, Level2, Level3, Stat_Type, Cat, Status, Tag) VALUES (?, ?, ?, 'Account', 'User', '10100', 'Customers', 3, 0, 0, 1, 0, 0, 'Balance Sheet', 'Asset', 'Open', 'Customer')", "10100000", "Acme", "Acme")
+                   TestProgram.Execute("INSERT INTO Customers_Details (Acc_ID, Customer_ID, CustCompanyName, CustCity) VALUES (?, ?, ?, ?)", "10100000", "C-1", "Acme Ltd", "Town")
+                   Forms.Main_Frm.Control_Btm.PerformClick()
+                   Dim c = Forms.Control_Frm
+                   c.Tools_Btm.PerformClick()
+                   c.Accounts_Btm.PerformClick()
+                   c.COA_Btm.PerformClick()
+                   UI.Pump()
+                   c.ExportToExcel_Btm.PerformClick()
+                   Assert.Equal({"Level1", "ID", "Name", "Date Created"}, {Cell(1, 1), Cell(1, 5), Cell(1, 6), Cell(1, 13)})
+                   Assert.True(ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 13).Font.Bold)
+                   Assert.Equal({"1-Assets", "1", "Assets", "1"}, {Cell(2, 1), Cell(2, 5), Cell(2, 6), CStr(Cell(2, 11))})
+                   Assert.Equal({"100-Cash and Banks", "1000000-Cash on Hand"}, {Cell(3, 2), Cell(4, 3)})
+
+                   c.Customer_Btm.PerformClick()
+                   UI.Pump()
+                   c.AccCustExportToExcel_Btm.PerformClick()
+                   Assert.Equal({"Account ID", "Company Name"}, {Cell(1, 1), Cell(1, 7)})
+                   Assert.Equal({"10100000", "Acme", "Customers", "C-1", "Acme Ltd", "Town"}, {Cell(2, 1), Cell(2, 2), Cell(2, 4), Cell(2, 6), Cell(2, 7), Cell(2, 9)})
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReportGridExportsItsVisibleColumnsAndRows()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   TestSetup.SetUpFiscalYear("January", Today.Year)
+                   Forms.Main_Frm.ProfitAndLoss_Btm.PerformClick()
+                   Dim pl = Forms.ProfitAndLoss_Frm
+                   UI.Pump()
+                   pl.Run_Btm.PerformClick()
+                   UI.Pump()
+                   pl.ExportToExcel_Btm.PerformClick()
+                   ' Row 1 holds the headers of the grid's visible columns, in bold; grid row r is sheet row r + 2.
+                   Dim g = pl.DG_Report
+                   Dim shown = g.Columns.Cast(Of DataGridViewColumn).Where(Function(k) k.Visible).ToList()
+                   Assert.True(g.Rows.Count > 2)
+                   For i = 0 To shown.Count - 1
+                       Assert.Equal(shown(i).HeaderText, Cell(1, i + 1) & "")
+                       For r = 0 To g.Rows.Count - 1
+                           Assert.Equal(g(shown(i).Index, r).Value & "", Cell(r + 2, i + 1) & "")
+                       Next
+                   Next
+                   Assert.True(ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 2).Font.Bold)
+                   Assert.Equal("Sales", Cell(2, 1))
+               End Sub)
+    End Sub
+End Class
