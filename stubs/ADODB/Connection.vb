@@ -95,12 +95,36 @@ Namespace ADODB
         Shared Sub New()
             SqliteFunction.RegisterFunction(GetType(InstrFunction))
             SqliteFunction.RegisterFunction(GetType(MonthFunction))
+            SqliteFunction.RegisterFunction(GetType(JetTypeFunction))
         End Sub
 
         Private Sub New(path As String)
             Key = path
             Sqlite = New SqliteConnection("Data Source=" & path & ";FailIfMissing=True")
             Sqlite.Open()
+            ' Every row written to a table gets its typed columns converted by jettype, as Jet
+            ' converts what INSERT and UPDATE write; the triggers are temporary, so the file keeps none.
+            Dim tables As New List(Of String)
+            Using cmd = NewCommand("SELECT name FROM sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite%'", Nothing), r = cmd.ExecuteReader()
+                While r.Read()
+                    tables.Add(r.GetString(0))
+                End While
+            End Using
+            Dim triggers As New List(Of String)
+            For Each t In tables
+                Dim sets As New List(Of String)
+                Using cmd = NewCommand("PRAGMA table_info(""" & t & """)", Nothing), r = cmd.ExecuteReader()
+                    While r.Read()
+                        Dim k = Kind(Convert.ToString(r.GetValue(2)))
+                        If k <> "" AndAlso k <> "TEXT" Then sets.Add(String.Format("""{0}"" = jettype(""{0}"", '{1}')", r.GetString(1), k))
+                    End While
+                End Using
+                If sets.Count = 0 Then Continue For
+                For Each ev In {"INSERT", "UPDATE"}
+                    triggers.Add(String.Format("CREATE TEMP TRIGGER ""jet_{1}_{0}"" AFTER {1} ON ""{0}"" BEGIN UPDATE ""{0}"" SET {2} WHERE rowid = NEW.rowid; END", t, ev, String.Join(", ", sets)))
+                Next
+            Next
+            If triggers.Count > 0 Then Execute(String.Join("; ", triggers))
         End Sub
 
         ' Jet paths mix "\" and "/" ("/x/ETARDB\ELLEVIO.mdb"); Jet fails on a missing file.

@@ -52,6 +52,16 @@ Namespace ADODB
             Return k
         End Function
 
+        ' Jet reads a number written as text in the current culture, with or without its currency
+        ' sign ("¤300.00", "$1,250.50", "300"); anything else is left as it is.
+        Private Function ToNumber(v As Object) As Object
+            Dim n As Decimal
+            If Not TypeOf v Is String Then Return v
+            If Decimal.TryParse(v, NumberStyles.Any, CultureInfo.CurrentCulture, n) Then Return n
+            If Decimal.TryParse(Regex.Replace(v, "\p{Sc}", ""), NumberStyles.Any, CultureInfo.CurrentCulture, n) Then Return n
+            Return v
+        End Function
+
         Private Function Blank(v As Object) As Boolean
             Return TypeOf v Is String AndAlso CStr(v).Trim() = ""
         End Function
@@ -69,11 +79,11 @@ Namespace ADODB
                     Dim s = Convert.ToString(v, CultureInfo.CurrentCulture)
                     If LooksLikeDate(s, d) Then Return DateText(d)
                     Return s
-                Case "LONG", "SHORT" : Return CLng(v)
-                Case "CURRENCY" : Return CDbl(Math.Round(CDec(v), 4))
-                Case "DOUBLE" : Return CDbl(v)
+                Case "LONG", "SHORT" : Return CLng(ToNumber(v))
+                Case "CURRENCY" : Return CDbl(Math.Round(CDec(ToNumber(v)), 4))
+                Case "DOUBLE" : Return CDbl(ToNumber(v))
                 Case "DATETIME" : Return DateText(ToDate(v))
-                Case "YESNO" : Return If(CBool(v), 1L, 0L)
+                Case "YESNO" : Return If(CBool(ToNumber(v)), 1L, 0L)
             End Select
             If TypeOf v Is Date Then Return DateText(v)
             If TypeOf v Is Boolean Then Return If(v, 1L, 0L)
@@ -92,12 +102,12 @@ Namespace ADODB
                         If TypeOf v Is Date Then Return DateText(v)
                         If TypeOf v Is Double Then Return CDbl(v).ToString(CultureInfo.InvariantCulture)
                         Return v.ToString()
-                    Case "LONG" : Return Whole(CLng(v))
-                    Case "SHORT" : Return CShort(v)
-                    Case "CURRENCY" : Return CDec(v)
-                    Case "DOUBLE" : Return CDbl(v)
+                    Case "LONG" : Return Whole(CLng(ToNumber(v)))
+                    Case "SHORT" : Return CShort(ToNumber(v))
+                    Case "CURRENCY" : Return CDec(ToNumber(v))
+                    Case "DOUBLE" : Return CDbl(ToNumber(v))
                     Case "DATETIME" : Return ToDate(v)
-                    Case "YESNO" : Return CBool(v)
+                    Case "YESNO" : Return CBool(ToNumber(v))
                 End Select
             Catch ex As Exception
                 Return v
@@ -172,6 +182,22 @@ Namespace ADODB
             Dim s = Convert.ToString(args(0), CultureInfo.InvariantCulture)
             Dim t = Convert.ToString(args(1), CultureInfo.InvariantCulture)
             Return CLng(s.IndexOf(t, StringComparison.OrdinalIgnoreCase) + 1)
+        End Function
+    End Class
+
+    ' Jet stores a value written into a typed column as that type: jettype(value, kind), called by
+    ' the triggers Database adds, turns quoted numbers and dates of SQL text and text parameters
+    ' into their storage. A text that does not convert is kept.
+    <SqliteFunction(Name:="jettype", Arguments:=2, FuncType:=FunctionType.Scalar)>
+    Friend Class JetTypeFunction
+        Inherits SqliteFunction
+        Public Overrides Function Invoke(args() As Object) As Object
+            If Not TypeOf args(0) Is String Then Return args(0)
+            Try
+                Return ToStorage(args(0), CStr(args(1)))
+            Catch ex As Exception
+                Return args(0)
+            End Try
         End Function
     End Class
 

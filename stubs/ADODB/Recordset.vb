@@ -109,7 +109,7 @@ Namespace ADODB
                 While r.Read()
                     Dim row(n) As Object
                     For i = 0 To n - 1
-                        row(i) = FromStorage(Raw(r, i), Kinds(i))
+                        row(i) = FromStorage(Raw(r, i, Kinds(i)), Kinds(i))
                     Next
                     If Table IsNot Nothing Then row(n) = r.GetInt64(n)
                     list.Add(row)
@@ -122,12 +122,14 @@ Namespace ADODB
             Conn.Recordsets.Add(Me)
         End Sub
 
-        ' Mono's reader converts by the declared type and fails on a DATETIME it cannot parse;
+        ' Mono's reader converts by the declared type: it fails on a DATETIME it cannot parse, and
+        ' reads a text in a numeric column as the number it starts with (GetDouble fails on a text);
         ' such a text is then read as it is (and anything else unreadable as Null).
-        Private Shared Function Raw(r As Mono.Data.Sqlite.SqliteDataReader, i As Integer) As Object
+        Private Shared Function Raw(r As Mono.Data.Sqlite.SqliteDataReader, i As Integer, k As String) As Object
             Try
+                If k <> "" AndAlso k <> "TEXT" AndAlso k <> "DATETIME" AndAlso Not r.IsDBNull(i) Then r.GetDouble(i)
                 Return r.GetValue(i)
-            Catch ex As FormatException
+            Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException
                 Try
                     Dim buf(255) As Char
                     Return New String(buf, 0, CInt(r.GetChars(i, 0, buf, 0, buf.Length)))
