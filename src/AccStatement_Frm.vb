@@ -345,7 +345,7 @@ Public Class AccStatement_Frm
 
             Else
 
-                OBPeriodNo = CInt(FYMthsNo(Month(FromDate_Dtp.Value)).ToString - 1)
+                OBPeriodNo = CInt(FYMthsNoToIndex(Month(FromDate_Dtp.Value)).ToString - 1)
 
                 If FromDate_Dtp.Value.Month < FYMthsNo(1) Then
                     FY = FiscalYear + 1

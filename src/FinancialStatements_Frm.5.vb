@@ -27,6 +27,7 @@ Partial Public Class FinancialStatements_Frm
                 ElseIf Rs1.Fields("Name").Value = "ShowAsCurr" Then
                     Rs1.Fields("TBoolean").Value = ShowAsCurr
                 ElseIf Rs1.Fields("Name").Value = "Decimals" Then
+                    Rs1.Fields("TInteger").Value = Decimals
                 ElseIf Rs1.Fields("Name").Value = "ReportNumAlignment" Then
                     Rs1.Fields("TString").Value = ReportNumAlignment
                 ElseIf Rs1.Fields("Name").Value = "Level1Color" Then

@@ -137,6 +137,9 @@ Public Class SO_SI_List_Frm
         If TransType = "SO" Or TransType = "SI_SO" Then
             Status_Cbx.Items.Add("Open")
             Status_Cbx.Items.Add("Invoiced")
+            ' Find SO on the invoice locks the list to open orders; the "Open" it sets before
+            ' the items exist is lost on this drop-down list, so it is chosen here.
+            If TransType = "SI_SO" Then Status_Cbx.SelectedItem = "Open"
         Else
             Status_Cbx.Items.Add("Outstanding")
             Status_Cbx.Items.Add("Partially Paid")

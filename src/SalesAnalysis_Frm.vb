@@ -1047,6 +1047,8 @@ MyError:
                 Call Run()
                 If Chart_Pnl.Visible Then Call RunChart()
             End If
+        Else
+            TopCount = ShowTop_Txt.Text
         End If
 
     End Sub

@@ -50,7 +50,7 @@ Public Class AccountsTests
     ''' Runs action on the program's modal dialog of type T once it is shown (the code that shows it
     ''' waits in ShowDialog meanwhile); a failure closes the dialog and is rethrown by Rethrow.
     ''' </summary>
-    Private Shared Sub OnDialog(Of T As Form)(ByVal action As Action(Of T))
+    Friend Shared Sub OnDialog(Of T As Form)(ByVal action As Action(Of T))
         Dim ticker As New Timer With {.Interval = 50}
         AddHandler ticker.Tick, Sub()
                                     Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible AndAlso x.Modal)
@@ -66,7 +66,7 @@ Public Class AccountsTests
         ticker.Start()
     End Sub
 
-    Private Shared Sub Rethrow()
+    Friend Shared Sub Rethrow()
         Dim ex = DialogError
         DialogError = Nothing
         If ex IsNot Nothing Then Throw New Exception(ex.ToString(), ex)

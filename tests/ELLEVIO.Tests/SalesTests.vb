@@ -3,7 +3,7 @@ Imports ELLEVIO
 
 Public Class SalesTests
     ''' <summary>A fresh database with this year open, a 10% sales tax and the customer Acme.</summary>
-    Private Shared Sub Start()
+    Friend Shared Sub Start()
         TestProgram.StartWithDatabase()
         TestSetup.SetUpFiscalYear("Jan", Today.Year)
         TestProgram.Execute("UPDATE InitialSettings SET TaxRate = ?", "10")
@@ -18,7 +18,7 @@ Public Class SalesTests
     End Function
 
     ''' <summary>New, customer, lines typed into the grid's new row, Validate and Save.</summary>
-    Private Shared Function NewOrder(ByVal orderNo As String, ByVal ParamArray lines() As Object) As SO_Frm
+    Friend Shared Function NewOrder(ByVal orderNo As String, ByVal ParamArray lines() As Object) As SO_Frm
         Dim so = OpenSO()
         so.New_Btm.PerformClick()
         If orderNo IsNot Nothing Then so.OrderNo_Txt.Text = orderNo
