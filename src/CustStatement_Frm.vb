@@ -416,9 +416,9 @@ Public Class CustStatement_Frm
                 OBPeriodDate = FromDate_Dtp.Value.AddDays(-1)
                 FromPeriod = FromDate_Dtp.Value
                 ToPeriod = ToDate_Dtp.Value
-                ' In date mode the balance column index comes from the calendar month of the From
-                ' date, passed through FYMthsNo, less one.
-                OBPeriodNo = FYMthsNo(Month(FromDate_Dtp.Value)).ToString - 1
+                ' In date mode the balance column index is the fiscal month of the From date's
+                ' calendar month, less one.
+                OBPeriodNo = FYMthsNoToIndex(Month(FromDate_Dtp.Value)).ToString - 1
             End If
 
             ' Find the type of account (Asset, Liability...).

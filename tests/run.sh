@@ -5,4 +5,6 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 dotnet build ELLEVIO.sln -v q -nologo
 cd tests/ELLEVIO.Tests/bin/Debug/net48
+# No test run hands a page to a real browser.
+export BROWSER=true
 MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe ELLEVIO.Tests.dll -noappdomain -parallel none "$@"
