@@ -74,7 +74,7 @@ Partial Public Class GE_Frm
         Me.Dr_Entry.ClearSelection()
         ' This runs before the cell loop, so the blank new-row placeholder is gone and RowCount
         ' counts only real entry rows. With zero rows or columns the loop does nothing.
-        Me.Dr_Entry.AllowUserToAddRows = False
+        NoNewRow(Me.Dr_Entry)
         Me.Dr_Entry.BackgroundColor = Color.WhiteSmoke
         Me.Dr_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.WhiteSmoke
         Me.Dr_Entry.DefaultCellStyle.BackColor = Color.WhiteSmoke
@@ -95,7 +95,7 @@ Partial Public Class GE_Frm
 
         Me.Cr_Entry.ReadOnly = True
         Me.Cr_Entry.ClearSelection()
-        Me.Cr_Entry.AllowUserToAddRows = False
+        NoNewRow(Me.Cr_Entry)
         Me.Cr_Entry.BackgroundColor = Color.WhiteSmoke
         Me.Cr_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.WhiteSmoke
         Me.Cr_Entry.DefaultCellStyle.BackColor = Color.WhiteSmoke

@@ -231,7 +231,7 @@ Partial Public Class GE_Frm
         Next
 
         'Cr Entry
-        Cr_Entry.AllowUserToAddRows = False
+        NoNewRow(Cr_Entry)
         Cr_Entry.CancelEdit()
 
         Dim iCol As Integer, iRow As Integer

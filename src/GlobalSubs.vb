@@ -342,4 +342,16 @@ Public Class GlobalSubs
     Public Shared Sub CReportError(ByVal ErrObj As ErrObject, ByVal ModuleName As String, ByVal ProcName As String)
         MsgBox(ErrObj.Description, MsgBoxStyle.Critical, ModuleName & " - " & ProcName)
     End Sub
+    ''' <summary>
+    ''' Ends the entry in a grid and turns off its new row. Under Mono the edit is cancelled first,
+    ''' while the new row is still there: a current cell on the new row counts as an entry begun
+    ''' there, which AllowUserToAddRows = False would leave open (the grid then never shows a new
+    ''' row again); and a cell left in edit mode whose text does not convert back to its value
+    ''' (currency text, or the empty text of a row added by code) keeps the grid from moving its
+    ''' current cell, so a later Rows.Clear leaves it on a removed row and the next one fails.
+    ''' </summary>
+    Public Shared Sub NoNewRow(ByVal Grid As DataGridView)
+        Grid.CancelEdit()
+        Grid.AllowUserToAddRows = False
+    End Sub
 End Class

@@ -19,7 +19,7 @@ Partial Public Class JE_Frm
 
         TransNo_Txt.Enabled = True
         TransDesc_Txt.Enabled = True
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         TransNavigation_Pnl.Enabled = True
         FindTrans_Btm.Enabled = True
         TransDate_Dtp.Enabled = False

@@ -144,7 +144,7 @@ Partial Public Class JE_Frm
         Dim Font As New Font("Level0f", 8.25, FontStyle.Regular)
         Dim Column As DataGridViewColumn
 
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.CancelEdit()
         DG_Entry.ClearSelection()
         DG_Entry.Rows.Clear()

@@ -175,9 +175,11 @@ Partial Public Class RC_Frm
             Save_Btm.Enabled = False
             Reset_Btm.Enabled = True
             ' Clears the current cell so no row stays highlighted by the selection moves made in
-            ' the loop.
+            ' the loop. The edit begun on entering the cell is cancelled first: Mono cannot turn
+            ' the unchanged currency text back into a value, and the cell would stay current.
             If DG_Entry.CurrentCell IsNot Nothing Then
                 DG_Entry.CurrentCell.Selected = False
+                DG_Entry.CancelEdit()
                 DG_Entry.CurrentCell = Nothing
             End If
         End If

@@ -42,7 +42,7 @@ Partial Public Class SI_Frm
         TransDesc_Lbl.BackColor = Color.Transparent
         ' New-row entry is switched off first, so the cell loop below does not include a
         ' placeholder row.
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.BackgroundColor = Color.WhiteSmoke
         DG_Entry.RowsDefaultCellStyle.BackColor = Color.WhiteSmoke
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.WhiteSmoke
@@ -318,7 +318,7 @@ Partial Public Class SI_Frm
         Dim DGFont As New Font("Level0f", 8.25, FontStyle.Regular)
         ' New-row entry is switched off and the pending edit discarded before the rows are
         ' cleared.
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.CancelEdit()
         DG_Entry.ClearSelection()
         DG_Entry.Rows.Clear()

@@ -50,7 +50,7 @@ Partial Public Class SO_Frm
         Tax_Txt.BackColor = Color.WhiteSmoke
         TransDesc_Lbl.BackColor = Color.Transparent
 
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.BackgroundColor = Color.WhiteSmoke
         DG_Entry.RowsDefaultCellStyle.BackColor = Color.WhiteSmoke
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.WhiteSmoke
@@ -246,7 +246,7 @@ Partial Public Class SO_Frm
 
         ' Turn off the new-row entry before Rows.Clear so the grid ends with no rows at all.
         ' CancelEdit discards a pending cell edit instead of committing it.
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.CancelEdit()
         DG_Entry.ClearSelection()
         DG_Entry.Rows.Clear()
@@ -386,7 +386,7 @@ Partial Public Class SO_Frm
 
         ' Turn off the new-row entry before Rows.Clear so the grid ends with no rows at all.
         ' CancelEdit discards a pending cell edit instead of committing it.
-        DG_Entry.AllowUserToAddRows = False
+        NoNewRow(DG_Entry)
         DG_Entry.CancelEdit()
         DG_Entry.ClearSelection()
         DG_Entry.Rows.Clear()

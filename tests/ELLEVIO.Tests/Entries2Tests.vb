@@ -111,10 +111,6 @@ Public Class Entries2Tests
                        Dim r = NewReceipt(amount)
                        r.AutoApply_Btm.PerformClick()
                        ValidateAndSave(r.Validate_Btm, r.Save_Btm)
-                       ' Under Mono a grid cleared twice with a current cell left on a cleared
-                       ' row throws (DataGridViewRowCollection.Clear), so the form is closed
-                       ' before the next receipt.
-                       r.Close()
                    Next
                    Forms.Main_Frm.Receipt_Btm.PerformClick()
                    Dim rc = Forms.RC_Frm

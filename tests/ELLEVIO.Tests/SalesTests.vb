@@ -127,7 +127,6 @@ Public Class SalesTests
                    Start()
                    NewOrder("1001", 1, "One", 10D, 1, "One b", 1D)
                    ' Automatic numbering proposes the highest order number plus one.
-                   Forms.SO_Frm.Close()
                    Dim so = OpenSO()
                    so.New_Btm.PerformClick()
                    Assert.Equal("1002", so.OrderNo_Txt.Text)
@@ -138,7 +137,6 @@ Public Class SalesTests
                    so.Save_Btm.PerformClick()
                    Dim fy = CStr(Today.Year)
                    Assert.Equal("1 1001,2 1002", Rows("select Trans_No || ' ' || SO_No from SO order by Trans_No"))
-                   Forms.SO_Frm.Close()
 
                    so = OpenSO()
                    so.TransFirst_Btm.PerformClick()
