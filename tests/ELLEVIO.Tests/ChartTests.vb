@@ -64,28 +64,11 @@ Public Class ChartTests
     Private Sub StartWithInvoices()
         TestProgram.StartWithDatabase()
         TestSetup.SetUpFiscalYear("Jan", Today.Year)
-        NewCustomer("Acme", "C-1")
-        NewCustomer("Globex", "C-2")
+        ReportsTests.AddCustomer("Acme", "Acme Ltd", "Town")
+        ReportsTests.AddCustomer("Globex", "Globex Ltd", "City")
         Invoice("Acme", New Date(Today.Year, 1, 15), 100D)
         Invoice("Globex", New Date(Today.Year, 2, 15), 250D)
         Invoice("Acme", New Date(Today.Year, 2, 20), 50D)
-    End Sub
-
-    ''' <summary>Control ▸ Tools ▸ Accounts ▸ Customers ▸ New, filled and saved.</summary>
-    Private Sub NewCustomer(ByVal name As String, ByVal customerId As String)
-        Forms.Main_Frm.Tools_Smn.PerformClick()
-        Dim c = Forms.Control_Frm
-        c.Accounts_Btm.PerformClick()
-        c.Customer_Btm.PerformClick()
-        c.CustNew_Btm.PerformClick()
-        c.CustAccount_Txt.Text = name
-        c.CustAccDesc_Txt.Text = name
-        c.CustType_Cbx.Text = "Account"
-        c.CustParent_Cbx.Text = "Customers"
-        c.CustomerID_Txt.Text = customerId
-        c.CustCompanyName_Txt.Text = name & " Ltd"
-        c.CustSave_Btm.PerformClick()
-        UI.Pump()
     End Sub
 
     ''' <summary>Sales ▸ Sales Invoice ▸ New: one line of one item at the price, validated, saved, and the window closed.</summary>
