@@ -54,6 +54,8 @@ Public Class AccStatement_Frm
         On Error Resume Next
 
         Me.Dock = DockStyle.Fill
+        ' Sizing the box again fits it back in its place (Mono's font scaling widens it over the Find button).
+        Account_Txt.Size = Account_Txt.Size
 
         Main_Frm.FormTxt.Text = Me.Text
         Main_Frm.CloseAllToolStripMenuItem.Enabled = True

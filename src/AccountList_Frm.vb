@@ -296,6 +296,7 @@ Err_:
     ''' </summary>
     Private Sub AccountList_Frm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        Search_Txt.TextBox.MinimumSize = Search_Txt.Size
 
         Search_Txt.Focus()
 

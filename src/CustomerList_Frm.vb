@@ -117,6 +117,7 @@ Line1:
 
     Private Sub CustomerList_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        Search_Txt.TextBox.MinimumSize = Search_Txt.Size
         Search_Txt.Focus()
 
         ' Setting the text raises TextChanged, which also loads the list.

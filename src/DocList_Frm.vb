@@ -82,6 +82,7 @@ Public Class DocList_Frm
     Private Sub DocList_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error Resume Next
+        Search_Txt.TextBox.MinimumSize = Search_Txt.Size
 
 
         ' Setting this index already raises SelectedIndexChanged and runs PopulateDocList before

@@ -81,6 +81,7 @@ Partial Class DocumentationIndex_Frm
         '
         'Search_Txt
         '
+        Me.Search_Txt.AutoSize = False
         Me.Search_Txt.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.Search_Txt.Margin = New System.Windows.Forms.Padding(10, 10, 1, 0)
         Me.Search_Txt.MaxLength = 75

@@ -74,6 +74,8 @@ Public Class DocumentationIndex_Frm
     Private Sub HelpIndex_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 
+        ' Sizing the box again fits it back in its place (Mono's font scaling widens it over the search button).
+        Search_Txt.Size = Search_Txt.Size
         Call PopulateTitles()
 
     End Sub

@@ -39,6 +39,7 @@ Partial Public Class Main_Frm
 
     Private Sub Main_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
+            Search_Txt.TextBox.MinimumSize = Search_Txt.Size
             BackGround()
             Navigation_Tsp.Width = Me.Width
 

@@ -10,6 +10,7 @@ Public Class SO_SI_List_Frm
 
     Private Sub SO_SI_List_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
+        Search_Txt.TextBox.MinimumSize = Search_Txt.Size
 
         'Populate Fiscal Year
         PopulateFiscalYear()

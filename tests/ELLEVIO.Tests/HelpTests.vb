@@ -105,6 +105,8 @@ Public Class HelpTests
                    tree.SelectedNode = tree.Nodes(3)
                    help.GoTo_Btm.PerformClick()
                    Assert.Equal(2, Pages(opened, 2).Length)
+                   ' The search box takes its place on the strip, with the search button clear beside it.
+                   Assert.True(help.Search_Txt.Width > 0 AndAlso help.Search_Txt.Control.Right <= help.Search_Btm.Bounds.Left)
                    help.Search_Txt.Text = "invoice"
                    help.Search_Btm.PerformClick()
                    Assert.Equal({"Sales Orders and Invoices"}, tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
