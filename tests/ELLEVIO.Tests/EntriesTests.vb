@@ -7,27 +7,15 @@ Public Class EntriesTests
         TestSetup.SetUpFiscalYear("Jan", Today.Year)
     End Sub
 
-    ''' <summary>Runs SQL on the test's database (set-up rows as the program writes them).</summary>
-    Friend Shared Sub Exec(ByVal sql As String)
-        Dim cnn As New ADODB.Connection
-        Dim cmd As New ADODB.Command
-        cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName
-        cnn.Open()
-        cmd.ActiveConnection = cnn
-        cmd.CommandText = sql
-        cmd.Execute()
-        cnn.Close()
-    End Sub
-
     ''' <summary>A customer "Acme" (10100000) with two open invoices of 300 and 200, as the customer page and SI_Frm save them.</summary>
     Friend Shared Sub CustomerWithInvoices()
         Dim d = Format(Today, "yyyy-MM-dd")
-        Exec("insert into COA (Acc_ID, Account, Acc_Desc, Type, Profile, Parent, ParentName, Level, LevelA, Level0, Level1, Level2, Level3, ""Index"", Stat_Type, Cat, Status, Date_Opened, Tag) values ('10100000', 'Acme', 'Customer', 'Account', 'User', '10100', 'Customers', 3, 0, 0, 1, 0, 0, 0, 'Balance Sheet', 'Asset', 'Open', '" & d & "', 'Customer')")
-        Exec("insert into Customers_Details (Acc_ID, Customer_ID, CustCompanyName) values ('10100000', 'C1', 'Acme Ltd')")
+        TestProgram.Execute("insert into COA (Acc_ID, Account, Acc_Desc, Type, Profile, Parent, ParentName, Level, LevelA, Level0, Level1, Level2, Level3, ""Index"", Stat_Type, Cat, Status, Date_Opened, Tag) values ('10100000', 'Acme', 'Customer', 'Account', 'User', '10100', 'Customers', 3, 0, 0, 1, 0, 0, 0, 'Balance Sheet', 'Asset', 'Open', '" & d & "', 'Customer')")
+        TestProgram.Execute("insert into Customers_Details (Acc_ID, Customer_ID, CustCompanyName) values ('10100000', 'C1', 'Acme Ltd')")
         For i = 1 To 2
             Dim total = If(i = 1, 300, 200)
-            Exec("insert into Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Date_Created, Trans_Date, Amount, Trans_Desc) values ('" & Today.Year & "-SI-" & i & "', " & i & ", '" & Today.Year & "', 'SI', '" & d & "', '" & d & "', " & total & ", 'Invoice " & i & "')")
-            Exec("insert into SI (Trans_ID, Trans_No, Trans_Date, Fiscal_Year, Trans_Desc, SI_No, SI_Date, CustomerAcc, CustomerAcc_ID, SalesAcc, SalesAcc_ID, Due_Date, Subtotal, Tax, Total, Status, AmtPaid) values ('" & Today.Year & "-SI-" & i & "', " & i & ", '" & d & "', '" & Today.Year & "', 'Invoice " & i & "', 'INV-" & i & "', '" & d & "', 'Acme', '10100000', 'Sales of Goods', '5000000', '" & d & "', " & total & ", 0, " & total & ", 'Open', 0)")
+            TestProgram.Execute("insert into Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Date_Created, Trans_Date, Amount, Trans_Desc) values ('" & Today.Year & "-SI-" & i & "', " & i & ", '" & Today.Year & "', 'SI', '" & d & "', '" & d & "', " & total & ", 'Invoice " & i & "')")
+            TestProgram.Execute("insert into SI (Trans_ID, Trans_No, Trans_Date, Fiscal_Year, Trans_Desc, SI_No, SI_Date, CustomerAcc, CustomerAcc_ID, SalesAcc, SalesAcc_ID, Due_Date, Subtotal, Tax, Total, Status, AmtPaid) values ('" & Today.Year & "-SI-" & i & "', " & i & ", '" & d & "', '" & Today.Year & "', 'Invoice " & i & "', 'INV-" & i & "', '" & d & "', 'Acme', '10100000', 'Sales of Goods', '5000000', '" & d & "', " & total & ", 0, " & total & ", 'Open', 0)")
         Next
     End Sub
 
@@ -146,7 +134,7 @@ Public Class EntriesTests
                    je.Validate_Btm.PerformClick()
                    Assert.StartsWith("Total Debit amounts has to be equal total credit amounts", UI.Messages.Last())
                    Assert.False(je.Save_Btm.Enabled)
-                   Exec("update FiscalYears set Status='Locked'")
+                   TestProgram.Execute("update FiscalYears set Status='Locked'")
                    TypeCell(je.DG_Entry, 3, 1, "100")
                    je.Validate_Btm.PerformClick()
                    Assert.StartsWith("No Transactions can be made to a locked Fiscal Year!", UI.Messages.Last())

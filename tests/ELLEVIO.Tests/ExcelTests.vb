@@ -2,20 +2,6 @@ Imports Xunit
 Imports ELLEVIO
 
 Public Class ExcelTests
-    ''' <summary>The next file or folder dialog is closed with OK, keeping the path it was given.</summary>
-    Private Shared Sub AnswerNextDialog()
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f.Modal AndAlso f.Visible AndAlso f.GetType().Name <> "MessageBoxForm" Then
-                                       t.Stop()
-                                       f.AcceptButton.PerformClick()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
     Private Shared Function Cell(ByVal r As Integer, ByVal c As Integer) As Object
         Return ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(r, c).Value
     End Function
@@ -46,7 +32,7 @@ Public Class ExcelTests
                    Dim file = folder & "/customers.xls"
                    ExcelSubs.ExcelWorkbook.SaveAs(file)
                    c.OpenFileDialog1.FileName = file
-                   AnswerNextDialog()
+                   SetupTests.AnswerNextDialog()
                    c.CustImportBrowse_Btm.PerformClick()
                    Assert.Equal(file, c.CustUploadPath_Txt.Text)
                    c.CustImportParent_Cbx.SelectedItem = "Customers"
@@ -95,7 +81,7 @@ Public Class ExcelTests
                    Dim file = folder & "/balances.xls"
                    ExcelSubs.ExcelWorkbook.SaveAs(file)
                    c.OpenFileDialog1.FileName = file
-                   AnswerNextDialog()
+                   SetupTests.AnswerNextDialog()
                    c.OBBrowse_Btm.PerformClick()
                    c.OBMth_Cbx.Text = "January"
                    c.OBUpload_Btm.PerformClick()
@@ -134,7 +120,7 @@ Public Class ExcelTests
                    For Each pick In {New Object() {"orders", c.SOBrowse_Btm, c.SOSaveFolder_Chx}, New Object() {"invoices", c.SIBrowse_Btm, c.SISaveFolder_Chx}}
                        IO.Directory.CreateDirectory(folder & "/" & pick(0))
                        c.FolderBrowserDialog1.SelectedPath = folder & "/" & pick(0)
-                       AnswerNextDialog()
+                       SetupTests.AnswerNextDialog()
                        CType(pick(1), Button).PerformClick()
                        CType(pick(2), CheckBox).Checked = True
                    Next

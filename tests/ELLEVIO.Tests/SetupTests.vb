@@ -3,7 +3,7 @@ Imports ELLEVIO
 
 Public Class SetupTests
     ''' <summary>Answers the next folder or file dialog with OK, as a user who picks the preset path.</summary>
-    Private Shared Sub AnswerNextDialog()
+    Friend Shared Sub AnswerNextDialog()
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -24,17 +24,7 @@ Public Class SetupTests
 
     ''' <summary>Writes movements of one account as the postings would, then its balances.</summary>
     Private Shared Sub Post(ByVal year As Integer, ByVal accId As String, ByVal period3 As Decimal)
-        Dim cnn As New ADODB.Connection
-        Dim cmd As New ADODB.Command
-        cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName
-        cnn.Open()
-        cmd.ActiveConnection = cnn
-        cmd.CommandText = "insert into Movements (Acc_ID, FiscalYear, OB, Period3) values (?, ?, 0, ?)"
-        cmd.Parameters.Append(cmd.CreateParameter("A", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, accId))
-        cmd.Parameters.Append(cmd.CreateParameter("Y", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CStr(year)))
-        cmd.Parameters.Append(cmd.CreateParameter("P", ADODB.DataTypeEnum.adCurrency, ADODB.ParameterDirectionEnum.adParamInput, 8, period3))
-        cmd.Execute()
-        cnn.Close()
+        TestProgram.Execute("insert into Movements (Acc_ID, FiscalYear, OB, Period3) values (?, ?, 0, ?)", accId, CStr(year), CStr(period3))
         GlobalSubs.CalculateBalance(CStr(year), accId)
     End Sub
 
