@@ -428,11 +428,11 @@ Public Class AccStatement_Frm
             'get opening balance
             'if fiscal period is the first period, then get opening balance from OB field
             If OBPeriodNo = 0 Then
-                sql = "select Balances.OB from Balances where instr(balances.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "') =1 " & _
+                sql = "select sum(Balances.OB) from Balances where instr(balances.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "') =1 " & _
                       " and Balances.FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' "
 
             Else '...else, get it from the previous month
-                sql = "select Balances." & AccPer & " from Balances where instr(balances.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "') =1 " & _
+                sql = "select sum(Balances." & AccPer & ") from Balances where instr(balances.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "') =1 " & _
                       " and Balances.FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' "
 
             End If
@@ -455,7 +455,7 @@ Public Class AccStatement_Frm
                 DG_Report.Item(2, 0).Style.Font = Font
 
                 'Get theRunning balance
-                DG_Report.Item(5, 0).Value = AccSet(0).Value + TransactionBalance
+                DG_Report.Item(5, 0).Value = If(IsDBNull(AccSet(0).Value), 0, AccSet(0).Value) + TransactionBalance
                 DG_Report.Item(5, 0).Style.Font = Font
                 DG_Report.Item(5, 0).Style.BackColor = Color.Yellow
 

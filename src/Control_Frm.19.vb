@@ -203,14 +203,17 @@ Partial Public Class Control_Frm
         Balance_con.BeginTrans()
 
         Balance_Rs.Open(SQL, Balance_con, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
-        ' The row is added only when missing, so saving again for the same year does not duplicate
-        ' it.
+        ' The 3010001 and 3010000 rows are added only when 3010001 is missing, so saving again for
+        ' the same year does not duplicate them.
         If Balance_Rs.RecordCount > 0 Then
             'If OBYear does exit in Balance sheet will do nothing
         Else
             Balance_Rs.AddNew()
             Balance_Rs.Fields("FiscalYear").Value = FirstYear_Cbx.Text
             Balance_Rs.Fields("Acc_ID").Value = "3010001"
+            Balance_Rs.AddNew()
+            Balance_Rs.Fields("FiscalYear").Value = FirstYear_Cbx.Text
+            Balance_Rs.Fields("Acc_ID").Value = "3010000"
             Balance_Rs.Update()
         End If
 
@@ -476,7 +479,7 @@ err_handler:
                 ' an OB of 620. Account 3010001 restarts at 0. Other accounts carry Period12 when
                 ' their first digit is below 4 and restart at 0 otherwise.
                 If OB_Rs.Fields("Acc_ID").Value = "3010000" Then
-                    OB = OB_Rs.Fields("Period12").Value + SCF
+                    OB = If(IsDBNull(OB_Rs.Fields("Period12").Value), 0, OB_Rs.Fields("Period12").Value) + SCF
                 ElseIf OB_Rs.Fields("Acc_ID").Value = "3010001" Then
                     OB = 0
                 Else

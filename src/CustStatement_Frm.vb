@@ -488,10 +488,10 @@ Public Class CustStatement_Frm
             'if the FromPeriod_Cbx.SelectedIndex = 0 then we don't need any calculations by adding fx balances
             If OBPeriodNo = 0 Then
                 'The fx balance field is labeled OB
-                SQL = "select Balances.OB" & " from Balances where instr(balances.Acc_ID, ?) =1  and Balances.FiscalYear = ? "
+                SQL = "select sum(Balances.OB)" & " from Balances where instr(balances.Acc_ID, ?) =1  and Balances.FiscalYear = ? "
             Else
                 'The fx balance field is labeled for all other cases
-                SQL = "select Balances." & PeriodCol & " from Balances where instr(balances.Acc_ID, ?) =1  and Balances.FiscalYear = ? "
+                SQL = "select sum(Balances." & PeriodCol & ") from Balances where instr(balances.Acc_ID, ?) =1  and Balances.FiscalYear = ? "
             End If
 
             Cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
@@ -510,7 +510,7 @@ Public Class CustStatement_Frm
                 DG_Report(2, 0).Style.BackColor = Color.Yellow
 
                 'Display Accumulative balance
-                DG_Report(7, 0).Value = Rs(0).Value + OBBalance
+                DG_Report(7, 0).Value = If(IsDBNull(Rs(0).Value), 0, Rs(0).Value) + OBBalance
                 DG_Report(7, 0).Style.BackColor = Color.Yellow
             Else 'If no balance found then there is no transactions for this account and we can just exit from the sub
                 Console.Beep()

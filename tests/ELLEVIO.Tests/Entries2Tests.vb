@@ -98,7 +98,7 @@ Public Class Entries2Tests
                    Assert.Equal("0 Open,0 Open", Invoices())
                    Assert.Equal("2", EntriesTests.Rows("select count(*) from Transactions"))
                    Assert.Empty(TestProgram.Query("select Trans_ID from RC union select Trans_ID from RC_Details union select Trans_ID from GL"))
-                   Assert.Equal("1000000 0,10100000 0", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010001' order by Acc_ID"))
+                   Assert.Equal("1000000 0,10100000 0", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('3010000', '3010001') order by Acc_ID"))
                End Sub)
     End Sub
 
@@ -281,7 +281,7 @@ Public Class Entries2Tests
                    Assert.Equal("6000001 100 0,2030003 10 0,6000002 50 0,2030003 5 0,2000000 0 165", EntriesTests.Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL order by rowid"))
                    Dim p = "Period" & Today.Month
                    Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || " & p & " from Movements order by Acc_ID"))
-                   Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances order by Acc_ID"))
+                   Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010000' order by Acc_ID"))
                End Sub)
     End Sub
 
@@ -296,7 +296,7 @@ Public Class Entries2Tests
                    ge.Save_Btm.PerformClick()
                    Assert.Contains("Transaction updated successfully!", UI.Messages)
                    Assert.Equal("6000001 200 0,2030003 10 0,6000002 50 0,2030003 5 0,2000000 0 265", EntriesTests.Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL order by Credit, Line_Position, Tax_Position"))
-                   Assert.Equal("2000000 265,3010001 -250,6000001 200,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '2030003' order by Acc_ID"))
+                   Assert.Equal("2000000 265,3010001 -250,6000001 200,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('2030003', '3010000') order by Acc_ID"))
                    ge.Copy_Btm.PerformClick()
                    ge.Validate_Btm.PerformClick()
                    ge.Save_Btm.PerformClick()

@@ -93,7 +93,7 @@ Public Class EntriesTests
                    Assert.Equal(y & "-RC-1 400 Applied 1000000 10100000", Rows("select Trans_ID || ' ' || Amount || ' ' || Status || ' ' || CashAcc_ID || ' ' || CustomerAcc_ID from RC"))
                    Assert.Equal(y & "-SI-1 300 Paid," & y & "-SI-2 100 Partially Paid", Rows("select Trans_ID || ' ' || AmtPaid || ' ' || Status from SI order by Trans_ID"))
                    Assert.Equal("1000000 400 0,10100000 0 400", Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL where Trans_ID='" & y & "-RC-1' order by Debit desc"))
-                   Assert.Equal("1000000 400,10100000 -400", Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010001' order by Acc_ID"))
+                   Assert.Equal("1000000 400,10100000 -400", Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('3010000', '3010001') order by Acc_ID"))
                End Sub)
     End Sub
 
@@ -118,7 +118,7 @@ Public Class EntriesTests
                    ' An expense lowers the year's result (3010001); the bank is an asset.
                    Dim p = "Period" & Today.Month
                    Assert.Equal("1000001 -100,3010001 -100,6000001 100", Rows("select Acc_ID || ' ' || " & p & " from Movements order by Acc_ID"))
-                   Assert.Equal("1000001 -100,3010001 -100,6000001 100", Rows("select Acc_ID || ' ' || Period12 from Balances order by Acc_ID"))
+                   Assert.Equal("1000001 -100,3010001 -100,6000001 100", Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010000' order by Acc_ID"))
                End Sub)
     End Sub
 

@@ -155,7 +155,7 @@ Public Class SetupTests
                    Assert.Equal(Of Object)({"Unlocked"}, TestProgram.Query("select Status from FiscalYears where FY='" & y & "'").ToArray())
                    Assert.Equal(New Date(y, 4, 1), CDate(TestProgram.Query("select FirstDayinFY from FiscalYears")(0)))
                    Assert.Equal(New Date(y + 1, 3, 31), CDate(TestProgram.Query("select LastDayinFY from FiscalYears")(0)))
-                   Assert.Equal(Of Object)({"3010001"}, TestProgram.Query("select Acc_ID from Balances where FiscalYear='" & y & "'").ToArray())
+                   Assert.Equal(Of Object)({"3010000", "3010001"}, TestProgram.Query("select Acc_ID from Balances where FiscalYear='" & y & "' order by Acc_ID").ToArray())
                    Assert.False(Forms.Control_Frm.SaveFY_Btm.Enabled)
                    Assert.Contains(CObj(CStr(y)), Forms.FinancialStatements_Frm.FiscalYear_Cbx.Items.Cast(Of Object).Select(Function(v) CObj(CStr(v))))
                End Sub)
@@ -211,6 +211,26 @@ Public Class SetupTests
                    Assert.Equal(0D, ob("3010001"))
                    Assert.Equal(-100D, ob("3010000"))
                    Assert.Equal(Of Object)({"Y"}, TestProgram.Query("select OB_CF from FiscalYears where FY='" & (y + 1) & "'").ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub YearEndCloseOfTheFirstYearCarriesItsResultToRetainedEarnings()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   Dim y = Date.Today.Year - 1
+                   TestSetup.SetUpFiscalYear("Jan", y)
+                   ' A loss of 300 in the first year, then the next year activated and closed into.
+                   Post(y, "3010001", -300D)
+                   Forms.Control_Frm.Close()
+                   Forms.Main_Frm.Tools_Smn.PerformClick()
+                   Dim c = Forms.Control_Frm
+                   c.FYActivation_Cbx.Text = CStr(y + 1)
+                   c.FYActivation_Btm.PerformClick()
+                   c.FYClosing_Cbx.Text = CStr(y + 1)
+                   UI.Answer(DialogResult.Yes)
+                   c.FYClose_Btm.PerformClick()
+                   Assert.Equal(-300D, CDec(TestProgram.Query("select OB from Movements where FiscalYear='" & (y + 1) & "' and Acc_ID='3010000'")(0)))
                End Sub)
     End Sub
 
