@@ -167,7 +167,8 @@ Partial Public Class Control_Frm
                 Acc_TV.SelectedNode = Acc_TV.SelectedNode.PrevNode
                 Acc_TV.SelectedNode.NextNode.Remove()
             Else
-                Acc_TV.SelectedNode.Remove()
+                Acc_TV.SelectedNode = Acc_TV.SelectedNode.Parent
+                Acc_TV.SelectedNode.FirstNode.Remove()
             End If
             Acc_TV.SelectedNode.EnsureVisible()
             Acc_TV.Select()

@@ -183,6 +183,7 @@ Partial Public Class Main_Frm
     Try
       ' Control_Btm is clicked before the Control_Frm button. Unlike the On Error handlers, errors
       ' here are shown in a message box.
+      If Not Control_Frm.EditMode And Not Control_Frm.CreateMode Then Control_Frm.Close()
       Control_Btm.PerformClick()
       Control_Frm.InitialSetup_Btm.PerformClick()
     Catch ex As Exception
@@ -196,6 +197,7 @@ Partial Public Class Main_Frm
 
 
     Try
+      If Not Control_Frm.EditMode And Not Control_Frm.CreateMode Then Control_Frm.Close()
       Control_Btm.PerformClick()
       Control_Frm.Tools_Btm.PerformClick()
     Catch ex As Exception
@@ -209,6 +211,7 @@ Partial Public Class Main_Frm
 
 
     Try
+      If Not Control_Frm.EditMode And Not Control_Frm.CreateMode Then Control_Frm.Close()
       Control_Btm.PerformClick()
       Control_Frm.Options_Btm.PerformClick()
     Catch ex As Exception
@@ -602,6 +605,7 @@ Partial Public Class Main_Frm
     DBCheckCommunicated()
     If DBConnected = False Then Exit Sub
 
+    If Control_Frm.EditMode = False And Control_Frm.CreateMode = False Then Control_Frm.Close()
     Control_Frm.MdiParent = Me
     Control_Frm.Show()
     Control_Frm.Focus()
@@ -628,6 +632,7 @@ Partial Public Class Main_Frm
     DBCheckCommunicated()
     If DBConnected = False Then Exit Sub
 
+    If Control_Frm.EditMode = False And Control_Frm.CreateMode = False Then Control_Frm.Close()
     Control_Frm.MdiParent = Me
     Control_Frm.Show()
     Control_Frm.Focus()

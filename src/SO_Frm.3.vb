@@ -59,7 +59,7 @@ Partial Public Class SO_Frm
             GetInitialSettings()
         End If
 
-        CompanyName_Lbl.Text = CompanyName
+        CompanyName_Lbl.Text = InitialSettings.CompanyName
         CompanyStreet_Lbl.Text = CompanyStreet
         CompanyCity_Lbl.Text = CompanyCity
         CompanyZipCode_Lbl.Text = CompanyZipCode

@@ -142,7 +142,7 @@ Public Class SO_SI_List_Frm
             ' the items exist is lost on this drop-down list, so it is chosen here.
             If TransType = "SI_SO" Then Status_Cbx.SelectedItem = "Open"
         Else
-            Status_Cbx.Items.Add("Outstanding")
+            Status_Cbx.Items.Add("Open")
             Status_Cbx.Items.Add("Partially Paid")
             Status_Cbx.Items.Add("Paid")
         End If

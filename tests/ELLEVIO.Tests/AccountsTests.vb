@@ -401,4 +401,19 @@ Public Class AccountsTests
                    Assert.Equal(New Object() {"C-1"}, TestProgram.Query("select Customer_ID from Customers_Details").ToArray())
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub DeletingTheOnlyAccountOfAGroupSelectsTheGroup()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   Dim c = OpenChart()
+                   c.Acc_TV.SelectedNode = NodeOf(c.Acc_TV.Nodes, "1020000")
+                   UI.Answer(DialogResult.Yes)
+                   c.Delete_Btm.PerformClick()
+                   UI.Pump()
+                   Assert.Empty(TestProgram.Query("select Acc_ID from COA where Acc_ID='1020000'"))
+                   Assert.Equal("102", c.Acc_TV.SelectedNode.Name)
+                   Assert.Equal("102", c.AccID_Txt.Text)
+               End Sub)
+    End Sub
 End Class

@@ -166,4 +166,22 @@ Public Class ListsTests
                    Assert.Equal("2", EntriesTests.Rows("select count(*) from SI"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub InvoiceListStatusFindsTheOpenUnpaidInvoices()
+        UI.Run(Sub()
+                   EntriesTests.SetUpFY()
+                   EntriesTests.CustomerWithInvoices()
+                   TestProgram.Execute("UPDATE SI SET Status = ?, AmtPaid = Total WHERE Trans_No = 1", "Paid")
+                   Dim open = ""
+                   AccountsTests.OnDialog(Of SO_SI_List_Frm)(Sub(l)
+                                                                 l.Status_Cbx.SelectedItem = "Open"
+                                                                 open = Listed(l)
+                                                                 l.Cancel_Btm.PerformClick()
+                                                             End Sub)
+                   Forms.Main_Frm.SalesInvoiceList_Btm.PerformClick()
+                   AccountsTests.Rethrow()
+                   Assert.Equal("INV-2", open)
+               End Sub)
+    End Sub
 End Class

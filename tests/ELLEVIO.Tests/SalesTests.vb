@@ -177,4 +177,15 @@ Public Class SalesTests
                    Assert.Equal("0", Rows("select count(*) from SO"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub OrderShowsTheCompanyInformationName()
+        UI.Run(Sub()
+                   Start()
+                   Forms.Main_Frm.CompanyInfo_Tsm.PerformClick()
+                   Forms.Control_Frm.CompanyName_Txt.Text = "Nine Docs Ltd"
+                   Forms.Control_Frm.CompanySave_Btm.PerformClick()
+                   Assert.Equal("Nine Docs Ltd", OpenSO().CompanyName_Lbl.Text)
+               End Sub)
+    End Sub
 End Class

@@ -337,4 +337,27 @@ Public Class SetupTests
                    Assert.Equal(main.StatusBarToolStripMenuItem.Checked, main.StatusStrip.Visible)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub ControlMenuItemsOpenTheirSectionFromAnotherSection()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   Dim main = Forms.Main_Frm
+                   main.InitialSetup_Smn.PerformClick()
+                   main.Tools_Smn.PerformClick()
+                   Assert.True(Forms.Control_Frm.Tools_Pnl.Visible)
+                   main.OptionsToolStripMenuItem.PerformClick()
+                   Assert.True(Forms.Control_Frm.OptionsEntries_Pnl.Visible)
+                   Forms.MainC_Frm.Activate()
+                   UI.Pump()
+                   main.InitialSetup_Smn.PerformClick()
+                   Assert.True(Forms.Control_Frm.DBConfig_Pnl.Visible)
+                   main.NewAccount_Tsm.PerformClick()
+                   Forms.Control_Frm.Account_Txt.Text = "Van"
+                   ' The account being entered is kept.
+                   main.NewCustomer_Tsm.PerformClick()
+                   Assert.True(Forms.Control_Frm.COA_Pnl.Visible)
+                   Assert.Equal("Van", Forms.Control_Frm.Account_Txt.Text)
+               End Sub)
+    End Sub
 End Class
