@@ -95,19 +95,19 @@ Public Class AccountsTests
                    NewAccount(c, "Bonds", "Account", "Investments")
                    NewAccount(c, "Shares", "Account", "Investments")
                    NewAccount(c, "Listed", "Group", "Investments")
-                   NewAccount(c, "Petty Cash 2", "Account", "Cash and Banks")
-                   Assert.Equal("103", IdOf("Investments"))
-                   Assert.Equal("1030000", IdOf("Bonds"))
-                   Assert.Equal("1030001", IdOf("Shares"))
-                   Assert.Equal("10302", IdOf("Listed"))
+                   NewAccount(c, "Petty Cash 2", "Account", "Cash and Cash Equivalents")
+                   Assert.Equal("104", IdOf("Investments"))
+                   Assert.Equal("1040000", IdOf("Bonds"))
+                   Assert.Equal("1040001", IdOf("Shares"))
+                   Assert.Equal("10402", IdOf("Listed"))
                    Assert.Equal("1000002", IdOf("Petty Cash 2"))
                    Assert.Equal("1000002", c.AccID_Txt.Text)
                    Assert.Equal("1000002", c.Acc_TV.SelectedNode.Name)
-                   Assert.Equal(New String() {"Bonds", "Shares", "Listed"}, NodeOf(c.Acc_TV.Nodes, "103").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+                   Assert.Equal(New String() {"Bonds", "Shares", "Listed"}, NodeOf(c.Acc_TV.Nodes, "104").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
                    ' The tree built afresh shows the same.
                    c.Stat_Type_Lst.Text = "Profit & Loss"
                    c.Stat_Type_Lst.Text = "Balance Sheet"
-                   Assert.Equal(New String() {"Bonds", "Shares", "Listed"}, NodeOf(c.Acc_TV.Nodes, "103").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+                   Assert.Equal(New String() {"Bonds", "Shares", "Listed"}, NodeOf(c.Acc_TV.Nodes, "104").Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
                End Sub)
     End Sub
 
@@ -116,7 +116,7 @@ Public Class AccountsTests
         UI.Run(Sub()
                    TestProgram.StartWithDatabase()
                    Dim c = OpenChart()
-                   NewAccount(c, "Savings", "Account", "Cash and Banks")
+                   NewAccount(c, "Savings", "Account", "Cash and Cash Equivalents")
                    ' Edit the name.
                    c.Acc_TV.SelectedNode = NodeOf(c.Acc_TV.Nodes, "1000002")
                    c.Edit_Btm.PerformClick()
@@ -156,9 +156,9 @@ Public Class AccountsTests
                    Dim c = OpenChart()
                    Dim before = TestProgram.Query("select count(*) from COA")(0)
                    UI.Messages.Clear()
-                   NewAccount(c, "", "Account", "Cash and Banks")
+                   NewAccount(c, "", "Account", "Cash and Cash Equivalents")
                    c.Cancel_Btm.PerformClick()
-                   NewAccount(c, "Bank", "Account", "Cash and Banks")
+                   NewAccount(c, "Bank", "Account", "Cash and Cash Equivalents")
                    c.Cancel_Btm.PerformClick()
                    NewAccount(c, "Top Account", "Account", "Assets")
                    c.Cancel_Btm.PerformClick()
@@ -241,7 +241,7 @@ Public Class AccountsTests
                    Dim c = OpenCustomers()
                    NewCustomer(c, "Acme", "C-1", "Customers")
                    c.COA_Btm.PerformClick()
-                   NewAccount(c, "Savings", "Account", "Cash and Banks")
+                   NewAccount(c, "Savings", "Account", "Cash and Cash Equivalents")
                    c.Acc_TV.SelectedNode = NodeOf(c.Acc_TV.Nodes, "1000002")
                    UI.Answer(DialogResult.Yes)
                    c.Delete_Btm.PerformClick()
@@ -260,7 +260,7 @@ Public Class AccountsTests
                    UI.Messages.Clear()
                    OnDialog(Of AccountList_Frm)(Sub(l)
                                                     groupRows = Column(l.DG_Report, 0)
-                                                    l.GroupFilter_Cbx.Text = "Cash and Banks"
+                                                    l.GroupFilter_Cbx.Text = "Cash and Cash Equivalents"
                                                     seen = Column(l.DG_Report, 0)
                                                     l.Search_Txt.Text = "Bank"
                                                     found = Column(l.DG_Report, 0)
@@ -293,7 +293,7 @@ Public Class AccountsTests
                                                                                     n.Account_Txt.Text = ""
                                                                                     n.AccDesc_Txt.Text = "Deposit account"
                                                                                     n.Type_Cbx.Text = "Account"
-                                                                                    n.Parent_Cbx.Text = "Cash and Banks"
+                                                                                    n.Parent_Cbx.Text = "Cash and Cash Equivalents"
                                                                                     n.Save_Btm.PerformClick()
                                                                                     n.Account_Txt.Text = "Bank"
                                                                                     n.Save_Btm.PerformClick()
@@ -303,7 +303,7 @@ Public Class AccountsTests
                                                                                     n.Stat_Type_Lst.Text = "Balance Sheet"
                                                                                     n.AccDesc_Txt.Text = "Deposit account"
                                                                                     n.Type_Cbx.Text = "Account"
-                                                                                    n.Parent_Cbx.Text = "Cash and Banks"
+                                                                                    n.Parent_Cbx.Text = "Cash and Cash Equivalents"
                                                                                     n.Account_Txt.Text = "Deposit 2"
                                                                                     n.Save_Btm.PerformClick()
                                                                                     UI.Answer(DialogResult.Yes)

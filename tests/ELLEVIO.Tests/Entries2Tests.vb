@@ -310,4 +310,68 @@ Public Class Entries2Tests
                    Assert.Equal("2000000 265,3010001 -250", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID in ('2000000', '3010001') order by Acc_ID"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub GuidedDepreciationPickedFromTheAccountListsIsSaved()
+        UI.Run(Sub()
+                   EntriesTests.SetUpFY()
+                   Forms.Main_Frm.GE_Btm.PerformClick()
+                   Dim ge = Forms.GE_Frm
+                   ge.New_Btm.PerformClick()
+                   ge.TransactionType_Cbx.SelectedItem = "Depreciation"
+                   ge.TransDesc_Txt.Text = "Depreciation"
+                   ' A line: its description, the account picked from the list that entering the empty name cell opens, the amount.
+                   Dim line = Sub(g As DataGridView, account As String)
+                                  EntriesTests.TypeCell(g, 4, 0, "Year")
+                                  AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                                 l.DG_Report.CurrentCell = l.DG_Report.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value = account).Cells(0)
+                                                                                 l.Ok_Btm.PerformClick()
+                                                                             End Sub)
+                                  g.CurrentCell = g(0, 0)
+                                  UI.Pump()
+                                  AccountsTests.Rethrow()
+                                  EntriesTests.TypeCell(g, 3, 0, "250")
+                              End Sub
+                   line(ge.Dr_Entry, "Depreciation")
+                   line(ge.Cr_Entry, "Accumulated Depreciation")
+                   ValidateAndSave(ge.Validate_Btm, ge.Save_Btm)
+                   Assert.Contains("Transaction saved successfully!", UI.Messages)
+                   Assert.Equal(Y & "-GE-1 Depreciation 250", EntriesTests.Rows("select GE.Trans_ID || ' ' || Trans_Type || ' ' || Amount from GE join Transactions using (Trans_ID)"))
+                   Assert.Equal("6000003 250 0,1020001 0 250", EntriesTests.Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL order by rowid"))
+                   Assert.Equal("1020001 -250,3010001 -250,6000003 250", EntriesTests.Rows("select Acc_ID || ' ' || Period" & Today.Month & " from Movements order by Acc_ID"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GuidedEntryAccountListsOfferTheAccountsOfEachTypesRoles()
+        UI.Run(Sub()
+                   EntriesTests.SetUpFY()
+                   Forms.Main_Frm.GE_Btm.PerformClick()
+                   Dim ge = Forms.GE_Frm
+                   ge.New_Btm.PerformClick()
+                   ' Entering the empty account name cell of a grid opens the account list of its side.
+                   Dim listed = Function(g As DataGridView) As String
+                                    Dim ids As String = Nothing
+                                    AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                                   ids = String.Join(" ", l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
+                                                                                   l.Cancel_Btm.PerformClick()
+                                                                               End Sub)
+                                    g.Focus()
+                                    g.CurrentCell = g(4, 0)
+                                    g.CurrentCell = g(0, 0)
+                                    UI.Pump()
+                                    AccountsTests.Rethrow()
+                                    Return ids
+                                End Function
+                   ' Debit list / credit list of each type; Vendor Invoice leaves its debit list unfiltered.
+                   Dim lists = {"Depreciation", "Wages Payable", "Income Tax", "Accruals/Payables", "Vendor Invoice", "Prepaid Expenses", "Expenses Paid by Shareholders", "Payment to Vendor"}.Select(
+                       Function(type)
+                           ge.TransactionType_Cbx.SelectedItem = type
+                           Return If(ge.DrAccount = "", "", listed(ge.Dr_Entry)) & " / " & listed(ge.Cr_Entry)
+                       End Function).ToArray()
+                   Dim expenses = "6000000 6000001 6000002 6000003"
+                   Assert.Equal({"6000003 / 1020000 1020001", "6000000 / 2010000", "7000000 / 2030000 2030001 2030002 2030003", expenses & " / 2010000",
+                                 " / 2000000", "1030000 / 1000000 1000001", expenses & " / 2040000", "2000000 / 1000000 1000001"}, lists)
+               End Sub)
+    End Sub
 End Class

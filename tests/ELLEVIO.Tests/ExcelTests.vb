@@ -70,7 +70,7 @@ Public Class ExcelTests
                    ' The file lists the accounts (not the current year's earnings); the user types the amounts in column E.
                    Assert.Equal("Account ID", Cell(1, 1))
                    Assert.Equal(1000000.0, Cell(2, 1))
-                   Assert.Equal({"Cash on Hand", "Cash and Banks", "Asset"}, {Cell(2, 2), Cell(2, 3), Cell(2, 4)})
+                   Assert.Equal({"Cash on Hand", "Cash and Cash Equivalents", "Asset"}, {Cell(2, 2), Cell(2, 3), Cell(2, 4)})
                    Dim ws = ExcelSubs.ExcelWorkbook.Worksheets(1)
                    Dim n = 2
                    Do Until ws.Cells(n, 1).Value Is Nothing
@@ -176,7 +176,7 @@ Public Class ExcelTests
                    Assert.Equal({"Level1", "ID", "Name", "Date Created"}, {Cell(1, 1), Cell(1, 5), Cell(1, 6), Cell(1, 13)})
                    Assert.True(ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 13).Font.Bold)
                    Assert.Equal({"1-Assets", "1", "Assets", "1"}, {Cell(2, 1), Cell(2, 5), Cell(2, 6), CStr(Cell(2, 11))})
-                   Assert.Equal({"100-Cash and Banks", "1000000-Cash on Hand"}, {Cell(3, 2), Cell(4, 3)})
+                   Assert.Equal({"100-Cash and Cash Equivalents", "1000000-Cash on Hand"}, {Cell(3, 2), Cell(4, 3)})
 
                    c.Customer_Btm.PerformClick()
                    UI.Pump()
@@ -208,7 +208,7 @@ Public Class ExcelTests
                        Next
                    Next
                    Assert.True(ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 2).Font.Bold)
-                   Assert.Equal("Sales", Cell(2, 1))
+                   Assert.Equal("Revenue", Cell(2, 1))
                End Sub)
     End Sub
 End Class

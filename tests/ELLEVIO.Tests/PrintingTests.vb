@@ -116,7 +116,7 @@ Public Class PrintingTests
                    c.Account_Txt.Text = "Petty Cash 2"
                    c.AccDesc_Txt.Text = "Petty Cash 2"
                    c.Type_Cbx.Text = "Account"
-                   c.Parent_Cbx.Text = "Cash and Banks"
+                   c.Parent_Cbx.Text = "Cash and Cash Equivalents"
                    Dim painted As Color
                    Assert.Equal(Color.Gold, Light(c.COAEntry_Pnl, painted).BackColor)
                    c.Save_Btm.PerformClick()

@@ -247,17 +247,17 @@ Public Class Reports2Tests
                                  Return ReportsTests.Row(f.DG_Report, 0) & "," & ReportsTests.Grid(f.DG_Report).Split(CChar(vbLf)).Last()
                              End Function
                    ' Sales (credit side) show as positive; rent lowers the result.
-                   Assert.Equal("Sales|340,Net Income After Tax|310", pnl("FY"))
-                   Assert.Equal("Sales|140,Net Income After Tax|110", pnl("Q1"))
+                   Assert.Equal("Revenue|340,Net Income After Tax|310", pnl("FY"))
+                   Assert.Equal("Revenue|140,Net Income After Tax|110", pnl("Q1"))
                    ' The last quarter and half run into the next calendar year.
-                   Assert.Equal("Sales|200,Net Income After Tax|200", pnl("Q4"))
-                   Assert.Equal("Sales|200,Net Income After Tax|200", pnl("H2"))
+                   Assert.Equal("Revenue|200,Net Income After Tax|200", pnl("Q4"))
+                   Assert.Equal("Revenue|200,Net Income After Tax|200", pnl("H2"))
                    ' January, the tenth month, alone and year to date.
                    f.Month_Rbt.Checked = True
                    f.Month_Cbx.Text = "Jan"
-                   Assert.Equal("Sales|200,Net Income After Tax|200", pnl(""))
+                   Assert.Equal("Revenue|200,Net Income After Tax|200", pnl(""))
                    f.YTD_Chx.Checked = True
-                   Assert.Equal("Sales|340,Net Income After Tax|310", pnl(""))
+                   Assert.Equal("Revenue|340,Net Income After Tax|310", pnl(""))
                    ' On the balance sheet the bank (debit side) and the year's earnings (credit side) are both positive.
                    Forms.Main_Frm.ViewBS_Tsm.PerformClick()
                    f.Run_Btm.PerformClick()

@@ -177,4 +177,21 @@ Public Class SalesTests
                    Assert.Equal("0", Rows("select count(*) from SO"))
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SalesAccountListOffersOnlyRevenueAccounts()
+        UI.Run(Sub()
+                   Start()
+                   Dim so = OpenSO()
+                   so.New_Btm.PerformClick()
+                   Dim listed As Object() = Nothing
+                   AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                  listed = l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray()
+                                                                  l.Cancel_Btm.PerformClick()
+                                                              End Sub)
+                   so.FindAccount_Btm.PerformClick()
+                   AccountsTests.Rethrow()
+                   Assert.Equal(New Object() {"5000000", "5000001"}, listed)
+               End Sub)
+    End Sub
 End Class
