@@ -188,4 +188,21 @@ Public Class SalesTests
                    Assert.Equal("Nine Docs Ltd", OpenSO().CompanyName_Lbl.Text)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SalesAccountListOffersOnlyRevenueAccounts()
+        UI.Run(Sub()
+                   Start()
+                   Dim so = OpenSO()
+                   so.New_Btm.PerformClick()
+                   Dim listed As Object() = Nothing
+                   AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                  listed = l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray()
+                                                                  l.Cancel_Btm.PerformClick()
+                                                              End Sub)
+                   so.FindAccount_Btm.PerformClick()
+                   AccountsTests.Rethrow()
+                   Assert.Equal(New Object() {"5000000", "5000001"}, listed)
+               End Sub)
+    End Sub
 End Class
