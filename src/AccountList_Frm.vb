@@ -305,6 +305,9 @@ Err_:
         If FromForm = "SO_Frm" Or FromForm = "SI_Frm" Or FromForm = "SalesByCust_Frm" Or FromForm = "SalesAnalysis_Frm" Then
             GroupFilter_Cbx.Text = "REVENUE"
             GroupFilter_Cbx.Enabled = False
+        ElseIf FromForm = "RC_Frm" Then
+            GroupFilter_Cbx.Text = "Cash and Cash Equivalents"
+            GroupFilter_Cbx.Enabled = False
         End If
 
         ' Prefilling the search text fires TextChanged, which already reloads the list once before

@@ -102,7 +102,7 @@ Partial Public Class GE_Frm
 
         ElseIf TransactionType_Cbx.Text = "Wages Payable" Then
             DrAccount = "Wages"
-            CrAccount = "Wages Payable"
+            CrAccount = "Payable"
 
             CheckNo_Txt.ReadOnly = True
             CheckNo_Txt.BackColor = Color.WhiteSmoke

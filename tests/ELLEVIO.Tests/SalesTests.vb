@@ -190,19 +190,26 @@ Public Class SalesTests
     End Sub
 
     <Fact>
-    Public Sub SalesAccountListOffersOnlyRevenueAccounts()
+    Public Sub AccountListsOfOrdersAndReceiptsOfferOnlyTheirGroup()
         UI.Run(Sub()
                    Start()
+                   Dim listed As Object() = Nothing
+                   Dim pick = Sub(find As Button)
+                                  AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                                 listed = l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray()
+                                                                                 l.Cancel_Btm.PerformClick()
+                                                                             End Sub)
+                                  find.PerformClick()
+                                  AccountsTests.Rethrow()
+                              End Sub
                    Dim so = OpenSO()
                    so.New_Btm.PerformClick()
-                   Dim listed As Object() = Nothing
-                   AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
-                                                                  listed = l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray()
-                                                                  l.Cancel_Btm.PerformClick()
-                                                              End Sub)
-                   so.FindAccount_Btm.PerformClick()
-                   AccountsTests.Rethrow()
+                   pick(so.FindAccount_Btm)
                    Assert.Equal(New Object() {"5000000", "5000001"}, listed)
+                   Forms.Main_Frm.Receipt_Btm.PerformClick()
+                   Forms.RC_Frm.New_Btm.PerformClick()
+                   pick(Forms.RC_Frm.FindAccount_Btm)
+                   Assert.Equal(New Object() {"1000000", "1000001"}, listed)
                End Sub)
     End Sub
 End Class
