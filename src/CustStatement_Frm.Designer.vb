@@ -394,6 +394,7 @@ Partial Class CustStatement_Frm
         '
         'Account_Txt
         '
+        Me.Account_Txt.AutoSize = False
         Me.Account_Txt.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.Account_Txt.Margin = New System.Windows.Forms.Padding(1, 10, 1, 0)
         Me.Account_Txt.MaxLength = 75
@@ -427,6 +428,7 @@ Partial Class CustStatement_Frm
         '
         'AccID_Txt
         '
+        Me.AccID_Txt.AutoSize = False
         Me.AccID_Txt.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.AccID_Txt.Margin = New System.Windows.Forms.Padding(1, 40, 5, 0)
         Me.AccID_Txt.MaxLength = 12

@@ -56,6 +56,8 @@ Public Class CustStatement_Frm
     Private Sub CustStatement_Frm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         On Error Resume Next
         Me.Dock = DockStyle.Fill
+        ' Sizing the box again fits it back in its place (Mono's font scaling widens it over the Find button).
+        Account_Txt.Size = Account_Txt.Size
         ' Enable the Close all menu item
         Main_Frm.FormTxt.Text = Me.Text
         Main_Frm.CloseAllToolStripMenuItem.Enabled = True
