@@ -93,6 +93,7 @@ Partial Public Class GE_Frm
 
     Private Sub Cr_Entry_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles Cr_Entry.CellBeginEdit
         On Error Resume Next
+        BeginNewRow(Cr_Entry)
 
         Dim Fontsize As New Font("Level0f", 8.25!, (FontStyle.Regular))
         Dim Fontsize2 As New Font("Level0f", 8.25!, (FontStyle.Bold))

@@ -214,6 +214,7 @@ Partial Public Class GE_Frm
 
     Private Sub Dr_Entry_CellBeginEdit1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles Dr_Entry.CellBeginEdit
         On Error Resume Next
+        BeginNewRow(Dr_Entry)
         Dim ColumnFont As New Font("Level0f", 8.25, FontStyle.Regular)
         Dim ActiveColumnFont As New Font("Level0f", 8.25, FontStyle.Bold)
         ' Saving is blocked while a cell is being edited.

@@ -354,4 +354,19 @@ Public Class GlobalSubs
         Grid.CancelEdit()
         Grid.AllowUserToAddRows = False
     End Sub
+    ''' <summary>
+    ''' Makes the line begun on the grid's new row a line of its own, with a new row under it, as
+    ''' .NET does once the user starts on it. Mono keeps it the new row until its edit has ended,
+    ''' after CellEndEdit, and reads every cell of the new row as Nothing until then, so an account
+    ''' picked or typed there was lost. The steps Mono's grid takes when that edit ends are taken
+    ''' here, through its own private members; .NET has no such members, and nothing is done.
+    ''' </summary>
+    Public Shared Sub BeginNewRow(ByVal Grid As DataGridView)
+        Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim EditingRow = GetType(DataGridView).GetField("editing_row", Flags)
+        If EditingRow Is Nothing OrElse Not Grid.CurrentRow.IsNewRow Then Exit Sub
+        EditingRow.SetValue(Grid, Nothing)
+        GetType(DataGridView).GetField("new_row_editing", Flags).SetValue(Grid, False)
+        GetType(DataGridView).GetMethod("PrepareEditingRow", Flags).Invoke(Grid, New Object() {True, False})
+    End Sub
 End Class

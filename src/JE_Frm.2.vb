@@ -267,6 +267,7 @@ Partial Public Class JE_Frm
 
     Private Sub DG_Entry_CellBeginEdit1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DG_Entry.CellBeginEdit
         On Error Resume Next
+        BeginNewRow(DG_Entry)
         Dim fn As New Font("Level0f", 8.25, FontStyle.Regular)
         Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
 

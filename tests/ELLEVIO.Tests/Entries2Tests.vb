@@ -4,10 +4,9 @@ Imports ELLEVIO
 Public Class Entries2Tests
     Private Shared ReadOnly Y As Integer = Today.Year
 
-    ''' <summary>Types a guided entry line: the account name (twice if the ID did not come), then amount and tax.</summary>
+    ''' <summary>Types a guided entry line: the account name, then amount and tax.</summary>
     Private Shared Sub GELine(ByVal g As DataGridView, ByVal row As Integer, ByVal account As String, ByVal amount As String, Optional ByVal tax As String = Nothing)
         EntriesTests.TypeCell(g, 0, row, account)
-        If g(1, row).Value Is Nothing Then EntriesTests.TypeCell(g, 0, row, account)
         EntriesTests.TypeCell(g, 3, row, amount)
         If tax IsNot Nothing Then EntriesTests.TypeCell(g, 5, row, tax)
     End Sub

@@ -14,10 +14,9 @@ Public Class GridTests
         g.CurrentCell = g(3, g.NewRowIndex)
     End Sub
 
-    ''' <summary>Types an account name on the first line of a guided entry grid (twice if the ID did not come, see EntriesTests.Line), then the amount.</summary>
+    ''' <summary>Types an account name on the first line of a guided entry grid, then the amount.</summary>
     Private Shared Sub GELine(ByVal g As DataGridView, ByVal account As String, ByVal amount As String)
         Type(g, 0, 0, account)
-        If g(1, 0).Value Is Nothing Then Type(g, 0, 0, account)
         Type(g, 0, 3, amount)
     End Sub
 
