@@ -319,20 +319,10 @@ Public Class Entries2Tests
                    ge.New_Btm.PerformClick()
                    ge.TransactionType_Cbx.SelectedItem = "Depreciation"
                    ge.TransDesc_Txt.Text = "Depreciation"
-                   ' A line: its description, the account picked from the list that entering the empty name cell opens, the amount.
-                   Dim line = Sub(g As DataGridView, account As String)
-                                  EntriesTests.TypeCell(g, 4, 0, "Year")
-                                  AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
-                                                                                 l.DG_Report.CurrentCell = l.DG_Report.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value = account).Cells(0)
-                                                                                 l.Ok_Btm.PerformClick()
-                                                                             End Sub)
-                                  g.CurrentCell = g(0, 0)
-                                  UI.Pump()
-                                  AccountsTests.Rethrow()
-                                  EntriesTests.TypeCell(g, 3, 0, "250")
-                              End Sub
-                   line(ge.Dr_Entry, "Depreciation")
-                   line(ge.Cr_Entry, "Accumulated Depreciation")
+                   EntriesTests.PickAccount(ge.Dr_Entry, 0, "Depreciation")
+                   EntriesTests.TypeCell(ge.Dr_Entry, 3, 0, "250")
+                   EntriesTests.PickAccount(ge.Cr_Entry, 0, "Accumulated Depreciation")
+                   EntriesTests.TypeCell(ge.Cr_Entry, 3, 0, "250")
                    ValidateAndSave(ge.Validate_Btm, ge.Save_Btm)
                    Assert.Contains("Transaction saved successfully!", UI.Messages)
                    Assert.Equal(Y & "-GE-1 Depreciation 250", EntriesTests.Rows("select GE.Trans_ID || ' ' || Trans_Type || ' ' || Amount from GE join Transactions using (Trans_ID)"))

@@ -60,6 +60,18 @@ Public Class EntriesTests
         Closer.Stop()
     End Sub
 
+    ''' <summary>Enters the empty name cell of a line, which opens the account list, and picks the account there.</summary>
+    Friend Shared Sub PickAccount(ByVal g As DataGridView, ByVal row As Integer, ByVal account As String)
+        AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                       l.DG_Report.CurrentCell = l.DG_Report.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value = account).Cells(0)
+                                                       l.Ok_Btm.PerformClick()
+                                                   End Sub)
+        g.Focus()
+        g.CurrentCell = g(0, row)
+        UI.Pump()
+        AccountsTests.Rethrow()
+    End Sub
+
     Friend Shared Function Rows(ByVal sql As String) As String
         Return String.Join(",", TestProgram.Query(sql))
     End Function
@@ -68,30 +80,19 @@ Public Class EntriesTests
     Public Sub EntryGridLineOnTheNewRowFillsFromTheListOrFromTheNameTypedOnce()
         UI.Run(Sub()
                    SetUpFY()
-                   ' Entering the empty name cell on the grid's new row opens the account list; the account is picked there.
-                   Dim pick = Sub(g As DataGridView, row As Integer, account As String)
-                                  AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
-                                                                                 l.DG_Report.CurrentCell = l.DG_Report.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(1).Value = account).Cells(0)
-                                                                                 l.Ok_Btm.PerformClick()
-                                                                             End Sub)
-                                  g.Focus()
-                                  g.CurrentCell = g(0, row)
-                                  UI.Pump()
-                                  AccountsTests.Rethrow()
-                              End Sub
                    Dim line = Function(g As DataGridView, row As Integer) g(0, row).Value & " " & g(1, row).Value
                    Forms.Main_Frm.JE_Btm.PerformClick()
                    Dim je = Forms.JE_Frm
                    je.New_Btm.PerformClick()
                    TypeCell(je.DG_Entry, 0, 0, "Bank")
                    Assert.Equal("Bank 1000001", line(je.DG_Entry, 0))
-                   pick(je.DG_Entry, 1, "Rent")
+                   PickAccount(je.DG_Entry, 1, "Rent")
                    Assert.Equal("Rent 6000001", line(je.DG_Entry, 1))
                    Forms.Main_Frm.GE_Btm.PerformClick()
                    Dim ge = Forms.GE_Frm
                    ge.New_Btm.PerformClick()
                    ge.TransactionType_Cbx.SelectedItem = "Vendor Invoice"
-                   pick(ge.Dr_Entry, 0, "Rent")
+                   PickAccount(ge.Dr_Entry, 0, "Rent")
                    TypeCell(ge.Cr_Entry, 0, 0, "Suppliers")
                    Assert.Equal("Rent 6000001,Suppliers 2000000", line(ge.Dr_Entry, 0) & "," & line(ge.Cr_Entry, 0))
                End Sub)
