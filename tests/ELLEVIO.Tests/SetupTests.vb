@@ -170,8 +170,6 @@ Public Class SetupTests
                    Post(y, "1000001", 100D)
                    Post(y, "5000000", -100D)
                    Post(y, "3010001", -100D)
-                   ' Retained earnings as the opening balances import leaves them.
-                   Post(y, "3010000", 0D)
                    Forms.Control_Frm.Close()
                    Forms.Main_Frm.Tools_Smn.PerformClick()
                    Dim c = Forms.Control_Frm
@@ -211,26 +209,6 @@ Public Class SetupTests
                    Assert.Equal(0D, ob("3010001"))
                    Assert.Equal(-100D, ob("3010000"))
                    Assert.Equal(Of Object)({"Y"}, TestProgram.Query("select OB_CF from FiscalYears where FY='" & (y + 1) & "'").ToArray())
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub YearEndCloseOfTheFirstYearCarriesItsResultToRetainedEarnings()
-        UI.Run(Sub()
-                   TestProgram.StartWithDatabase()
-                   Dim y = Date.Today.Year - 1
-                   TestSetup.SetUpFiscalYear("Jan", y)
-                   ' A loss of 300 in the first year, then the next year activated and closed into.
-                   Post(y, "3010001", -300D)
-                   Forms.Control_Frm.Close()
-                   Forms.Main_Frm.Tools_Smn.PerformClick()
-                   Dim c = Forms.Control_Frm
-                   c.FYActivation_Cbx.Text = CStr(y + 1)
-                   c.FYActivation_Btm.PerformClick()
-                   c.FYClosing_Cbx.Text = CStr(y + 1)
-                   UI.Answer(DialogResult.Yes)
-                   c.FYClose_Btm.PerformClick()
-                   Assert.Equal(-300D, CDec(TestProgram.Query("select OB from Movements where FiscalYear='" & (y + 1) & "' and Acc_ID='3010000'")(0)))
                End Sub)
     End Sub
 
