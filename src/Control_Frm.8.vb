@@ -204,8 +204,8 @@ Partial Public Class Control_Frm
         cmd4.Execute()
 
         ' Selection moves to the next sibling first, otherwise to the previous one, before the
-        ' node is removed, so a nearby node stays selected. A node with no siblings is simply
-        ' removed.
+        ' node is removed, so a nearby node stays selected. For a node with no siblings the
+        ' parent is selected first.
         If Cust_TV.SelectedNode.NextNode IsNot Nothing Then
             Cust_TV.SelectedNode = Cust_TV.SelectedNode.NextNode
             Cust_TV.SelectedNode.PrevNode.Remove()
@@ -216,7 +216,8 @@ Partial Public Class Control_Frm
                 Cust_TV.SelectedNode.NextNode.Remove()
                 Cust_TV.SelectedNode.EnsureVisible()
             Else
-                Cust_TV.SelectedNode.Remove()
+                Cust_TV.SelectedNode = Cust_TV.SelectedNode.Parent
+                Cust_TV.SelectedNode.FirstNode.Remove()
             End If
         End If
         Cust_TV.Select()

@@ -266,6 +266,16 @@ Partial Public Class GE_Frm
         End If
     End Sub
 
+    ' Making a grid read-only (Save, Cancel) clears the ReadOnly that Edit sets on its columns, as
+    ' .NET does itself; Mono keeps it, so New and Copy would get read-only account columns.
+    Private Sub Entry_ReadOnlyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Dr_Entry.ReadOnlyChanged, Cr_Entry.ReadOnlyChanged
+        If sender.ReadOnly Then
+            For Each TheColumn As DataGridViewColumn In sender.Columns
+                TheColumn.ReadOnly = False
+            Next
+        End If
+    End Sub
+
     Private Sub Dr_Entry_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Dr_Entry.CellClick
         On Error Resume Next
 

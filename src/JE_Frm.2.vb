@@ -265,6 +265,16 @@ Partial Public Class JE_Frm
     End Sub
 
 
+    ' Making the grid read-only (Save, Cancel) clears the ReadOnly that Edit sets on its columns, as
+    ' .NET does itself; Mono keeps it, so New and Copy would get read-only account columns.
+    Private Sub DG_Entry_ReadOnlyChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DG_Entry.ReadOnlyChanged
+        If DG_Entry.ReadOnly Then
+            For Each TheColumn As DataGridViewColumn In DG_Entry.Columns
+                TheColumn.ReadOnly = False
+            Next
+        End If
+    End Sub
+
     Private Sub DG_Entry_CellBeginEdit1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DG_Entry.CellBeginEdit
         On Error Resume Next
         BeginNewRow(DG_Entry)

@@ -211,6 +211,23 @@ Public Class AccountsTests
     End Sub
 
     <Fact>
+    Public Sub DeletingTheOnlyCustomerSelectsTheCustomersGroup()
+        UI.Run(Sub()
+                   TestProgram.StartWithDatabase()
+                   Dim c = OpenCustomers()
+                   NewCustomer(c, "Solo Traders", "S-001", "Customers")
+                   c.Cust_TV.SelectedNode = NodeOf(c.Cust_TV.Nodes, "10100000")
+                   UI.Answer(DialogResult.Yes)
+                   c.CustDelete_Btm2.PerformClick()
+                   UI.Pump()
+                   Assert.Empty(TestProgram.Query("select Acc_ID from COA where Acc_ID='10100000' union select Acc_ID from Customers_Details"))
+                   Assert.Equal("10100", c.Cust_TV.SelectedNode.Name)
+                   Assert.Equal(0, c.Cust_TV.Nodes(0).Nodes.Count)
+                   Assert.False(c.CustDelete_Btm.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomersRefuseMissingNamesAndDuplicates()
         UI.Run(Sub()
                    TestProgram.StartWithDatabase()

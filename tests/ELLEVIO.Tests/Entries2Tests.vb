@@ -311,6 +311,35 @@ Public Class Entries2Tests
     End Sub
 
     <Fact>
+    Public Sub AfterAnEditNewAndCopyTakeAccountsOnTheEntryGrids()
+        UI.Run(Sub()
+                   Dim je = RentEntry()
+                   je.Edit_Btm.PerformClick()
+                   ValidateAndSave(je.Validate_Btm, je.Save_Btm)
+                   je.Copy_Btm.PerformClick()
+                   EntriesTests.TypeCell(je.DG_Entry, 0, 0, "Utilities")
+                   ValidateAndSave(je.Validate_Btm, je.Save_Btm)
+                   Assert.Equal("6000002 100", EntriesTests.Rows("select Acc_ID || ' ' || Debit from GL where Trans_ID='" & Y & "-JE-2' and Debit > 0"))
+                   Forms.Main_Frm.GE_Btm.PerformClick()
+                   Dim ge = Forms.GE_Frm
+                   Dim depreciation = Sub(amount As String)
+                                          ge.New_Btm.PerformClick()
+                                          ge.TransactionType_Cbx.SelectedItem = "Depreciation"
+                                          ge.TransDesc_Txt.Text = "Depreciation"
+                                          GELine(ge.Dr_Entry, 0, "Depreciation", amount)
+                                          GELine(ge.Cr_Entry, 0, "Accumulated Depreciation", amount)
+                                          ValidateAndSave(ge.Validate_Btm, ge.Save_Btm)
+                                      End Sub
+                   depreciation("250")
+                   ge.Edit_Btm.PerformClick()
+                   UI.Answer(DialogResult.Yes)
+                   ge.Cancel_Btm.PerformClick()
+                   depreciation("100")
+                   Assert.Equal(Y & "-GE-1 250," & Y & "-GE-2 100", EntriesTests.Rows("select GE.Trans_ID || ' ' || Amount from GE join Transactions using (Trans_ID) order by Trans_ID"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GuidedDepreciationPickedFromTheAccountListsIsSaved()
         UI.Run(Sub()
                    EntriesTests.SetUpFY()
