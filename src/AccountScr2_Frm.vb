@@ -121,12 +121,12 @@ Public Class AccountScr2_Frm
         Dim SearchedList As TreeNode()
         Dim ParentImageIndex As Integer
         Dim CHeight, TVHeight, ptsize As Integer
+        Dim ConE As New ADODB.Connection            ' For Statement type
+        Dim RstExpStr As New ADODB.Recordset     ' For all statement type
         Try
             TV_M.Nodes.Clear()
             DG_Details.Rows.Clear()
-            Dim ConE As New ADODB.Connection            ' For Statement type
             Dim ConO As New ADODB.Connection            ' For Statement type
-            Dim RstExpStr As New ADODB.Recordset     ' For all statement type
             Dim RstOpExp As New ADODB.Recordset
             '************************************
             TV_M.Nodes.Add("Balance Sheet", "Balance Sheet", 6, 6)
@@ -173,7 +173,7 @@ Public Class AccountScr2_Frm
             TV_M.ExpandAll()
             '-------------------------------------------
             If NewfromAccSelect <> "" Then
-                SearchedList = TV_M.Nodes(0).Nodes.Find(NewfromAccSelect, True)
+                SearchedList = TV_M.Nodes.Find(NewfromAccSelect, True)
                 searchIndex = 0
                 For I = 0 To SearchedList.Length - 1
                     TV_M.SelectedNode = SearchedList(I)
@@ -187,6 +187,8 @@ Public Class AccountScr2_Frm
         Catch ex As Exception
             ' If the database cannot be reached the form disposes itself. Any other error shows a
             ' message and leaves a partial tree.
+            If RstExpStr.State <> ADODB.ObjectStateEnum.adStateClosed Then RstExpStr.Close()
+            If ConE.State <> ADODB.ObjectStateEnum.adStateClosed Then ConE.Close()
             DBCheckCommunicated()
             If DBConnected = False Then
                 Dispose()
@@ -238,7 +240,10 @@ Public Class AccountScr2_Frm
                 CoanRst.Close()
             Next I
             CoanCon.Close()
+            NewCon.Close()
         Catch ex As Exception
+            If CoanCon IsNot Nothing AndAlso CoanCon.State <> ADODB.ObjectStateEnum.adStateClosed Then CoanCon.Close()
+            If NewCon IsNot Nothing AndAlso NewCon.State <> ADODB.ObjectStateEnum.adStateClosed Then NewCon.Close()
         End Try
     End Sub
     ''' <summary>
@@ -332,6 +337,9 @@ Public Class AccountScr2_Frm
                         TV_S.Nodes(TV_S.SelectedNode.Index).Text = PText
                         TV_S.Nodes(TV_S.SelectedNode.Index).ImageIndex = PImage
                         TV_S.Nodes(TV_S.SelectedNode.Index).SelectedImageIndex = PSelImage
+                        Dim PName As String = TV_S.Nodes(TV_S.SelectedNode.Index - 1).Name
+                        TV_S.Nodes(TV_S.SelectedNode.Index - 1).Name = TV_S.Nodes(TV_S.SelectedNode.Index).Name
+                        TV_S.Nodes(TV_S.SelectedNode.Index).Name = PName
                         ' AfterSelect then sets CTVSNodeIndex to the new position, so repeated
                         ' clicks keep moving the same item.
                         TV_S.SelectedNode = TV_S.Nodes(CTVSNodeIndex - 1)
@@ -374,6 +382,9 @@ Public Class AccountScr2_Frm
                         TV_S.Nodes(TV_S.SelectedNode.Index + 1).Text = PText
                         TV_S.Nodes(TV_S.SelectedNode.Index + 1).ImageIndex = PImage
                         TV_S.Nodes(TV_S.SelectedNode.Index + 1).SelectedImageIndex = PSelImage
+                        Dim PName As String = TV_S.Nodes(TV_S.SelectedNode.Index).Name
+                        TV_S.Nodes(TV_S.SelectedNode.Index).Name = TV_S.Nodes(TV_S.SelectedNode.Index + 1).Name
+                        TV_S.Nodes(TV_S.SelectedNode.Index + 1).Name = PName
                         TV_S.SelectedNode = TV_S.Nodes(CTVSNodeIndex + 1)
                         TV_S.Select()
                     Else
@@ -406,12 +417,14 @@ Public Class AccountScr2_Frm
                     CText = TV_S.Nodes(TV_S.SelectedNode.Index).Text
                     CImage = TV_S.Nodes(TV_S.SelectedNode.Index).ImageIndex
                     CSelImage = TV_S.Nodes(TV_S.SelectedNode.Index).SelectedImageIndex
+                    Dim CName As String = TV_S.Nodes(TV_S.SelectedNode.Index).Name
                     If CTVSNodeIndex > 0 Then
                         For I As Integer = CTVSNodeIndex To 0 Step -1
                             If I = 0 Then
                                 TV_S.Nodes(I).Text = CText
                                 TV_S.Nodes(I).ImageIndex = CImage
                                 TV_S.Nodes(I).SelectedImageIndex = CSelImage
+                                TV_S.Nodes(I).Name = CName
                             Else
                                 PText = TV_S.Nodes(I - 1).Text
                                 PImage = TV_S.Nodes(I - 1).ImageIndex
@@ -420,6 +433,7 @@ Public Class AccountScr2_Frm
                                 TV_S.Nodes(I).Text = PText
                                 TV_S.Nodes(I).ImageIndex = PImage
                                 TV_S.Nodes(I).SelectedImageIndex = PSelImage
+                                TV_S.Nodes(I).Name = TV_S.Nodes(I - 1).Name
                             End If
                             '----------------------------------------------
                             TV_S.SelectedNode = TV_S.Nodes(0)
@@ -455,12 +469,14 @@ Public Class AccountScr2_Frm
                     PText0 = TV_S.Nodes(TV_S.SelectedNode.Index).Text
                     PImage0 = TV_S.Nodes(TV_S.SelectedNode.Index).ImageIndex
                     PSelImage0 = TV_S.Nodes(TV_S.SelectedNode.Index).SelectedImageIndex
+                    Dim PName0 As String = TV_S.Nodes(TV_S.SelectedNode.Index).Name
                     If CTVSNodeIndex < (TV_S.Nodes.Count) Then
                         For I As Integer = CTVSNodeIndex To TV_S.Nodes.Count - 1
                             If I = (TV_S.Nodes.Count - 1) Then
                                 TV_S.Nodes(I).Text = PText0
                                 TV_S.Nodes(I).ImageIndex = PImage0
                                 TV_S.Nodes(I).SelectedImageIndex = PSelImage0
+                                TV_S.Nodes(I).Name = PName0
                             Else
                                 PText = TV_S.Nodes(I + 1).Text
                                 PImage = TV_S.Nodes(I + 1).ImageIndex
@@ -468,6 +484,7 @@ Public Class AccountScr2_Frm
                                 TV_S.Nodes(I).Text = PText
                                 TV_S.Nodes(I).ImageIndex = PImage
                                 TV_S.Nodes(I).SelectedImageIndex = PSelImage
+                                TV_S.Nodes(I).Name = TV_S.Nodes(I + 1).Name
                             End If
                             TV_S.SelectedNode = TV_S.Nodes(TV_S.Nodes.Count - 1)
                             TV_S.Select()
@@ -558,9 +575,9 @@ Public Class AccountScr2_Frm
     ''' </summary>
     Private Sub Search_Lbl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Search_Lbl.Click
         '######################################################
+        Dim NewCon As ADODB.Connection = Nothing
         Try
             If (Search_Txt.Text = "") Then Exit Sub
-            Dim NewCon As ADODB.Connection
             Dim NewRst As ADODB.Recordset
             Dim SQL As String
             TV_M.Nodes.Clear()
@@ -586,8 +603,10 @@ Public Class AccountScr2_Frm
                 Next I
             End If
             NewRst.Close()
+            NewCon.Close()
             Exit Sub
         Catch ex As Exception
+            If NewCon IsNot Nothing AndAlso NewCon.State <> ADODB.ObjectStateEnum.adStateClosed Then NewCon.Close()
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         '######################################################
@@ -627,6 +646,7 @@ Public Class AccountScr2_Frm
                     Next I
                 End If
                 NewRst.Close()
+                NewCon.Close()
             ElseIf e.KeyCode = Keys.Down Then
                 TV_M.Focus()
             End If
@@ -686,6 +706,7 @@ Public Class AccountScr2_Frm
                 TV_M.Nodes.Clear()
             End If
             NewRst.Close()
+            NewCon.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -817,6 +838,8 @@ Public Class AccountScr2_Frm
                 TV_M.Nodes.Add(AccCode, AccCode, ParentImageIndex, ParentImageIndex)
             Else
                 TV_M.Nodes.Clear()
+                RstL.Close()
+                ConL.Close()
                 Exit Sub
             End If
             RstL.Close()
@@ -875,9 +898,8 @@ Public Class AccountScr2_Frm
                 Next I
                 TV_M.Select()
                 TV_M.ExpandAll()
-                ' This looks up NewfromAccSelect among the root-level nodes, which here hold only
-                ' the group itself.
-                TV_M.Nodes(NewfromAccSelect).EnsureVisible()
+                ' This brings the matched node into view.
+                If SearchedList.Length > 0 Then SearchedList(SearchedList.Length - 1).EnsureVisible()
                 NewfromAccSelect = ""
             Else
                 TV_M.ExpandAll()
