@@ -84,13 +84,17 @@ Partial Public Class Control_Frm
             Next
         End If
         Stat_Type_Rs.Close()
+        Acc_Db.Close()
 
         Acc_TV.ExpandAll()
-        ' With no top-level rows the tree is empty, and this line raises into Err_Control.
-        Acc_TV.Nodes.Item(0).EnsureVisible()
+        ' With no top-level rows the tree is empty, so the first node is shown only when present.
+        If Acc_TV.Nodes.Count > 0 Then
+            Acc_TV.Nodes.Item(0).EnsureVisible()
+        End If
 
         Exit Sub
 Err_Control:
+        If Acc_Db.State <> ObjectStateEnum.adStateClosed Then Acc_Db.Close()
         'check database connection
         DBCheckCommunicated()
         ' The message appears only while the database still answers.
@@ -194,6 +198,10 @@ Err_Control:
         Exit Sub
         'Check if the DB is still connected
 err_control:
+        If AR_Child_Rs.State <> ObjectStateEnum.adStateClosed Then AR_Child_Rs.Close()
+        If AR_Child_Db.State <> ObjectStateEnum.adStateClosed Then AR_Child_Db.Close()
+        If AR_Rs.State <> ObjectStateEnum.adStateClosed Then AR_Rs.Close()
+        If Acc_Db.State <> ObjectStateEnum.adStateClosed Then Acc_Db.Close()
         DBCheckCommunicated()
         If DBConnected = True Then
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
@@ -201,7 +209,7 @@ err_control:
     End Sub
 
     Sub Populate_Parent()
-        ' Any failure is swallowed by the empty Catch, leaving the list cleared or partly filled.
+        ' Any failure is reported from the Catch and may leave the list cleared or partly filled.
         Try
             Dim COA_Db As New Connection
             Dim COA_Rs As New Recordset
@@ -222,7 +230,12 @@ err_control:
                 Next
             End If
             COA_Rs.Close()
+            COA_Db.Close()
         Catch ex As Exception
+            DBCheckCommunicated()
+            If DBConnected = True Then
+                MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+            End If
         End Try
     End Sub
 
@@ -248,7 +261,12 @@ err_control:
                 Next
             End If
             COA_Rs.Close()
+            COA_Db.Close()
         Catch ex As Exception
+            DBCheckCommunicated()
+            If DBConnected = True Then
+                MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+            End If
         End Try
     End Sub
 
@@ -274,7 +292,12 @@ err_control:
                 Next
             End If
             COA_Rs.Close()
+            COA_Db.Close()
         Catch ex As Exception
+            DBCheckCommunicated()
+            If DBConnected = True Then
+                MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+            End If
         End Try
     End Sub
 

@@ -421,7 +421,7 @@ L0:
             MyRSP.Open(strSQLP, MyConnectionP, _
               CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
-            ' Any error is swallowed, so the list can be left empty or only partly filled.
+            ' Any error is reported from the Catch and may leave the list empty or only partly filled.
             If MyRSP.RecordCount > 0 Then
                 MyRSP.MoveFirst()
                 ' Counting with RecordCount works because of the static cursor, which reports the
@@ -433,8 +433,12 @@ L0:
 
             End If
             MyRSP.Close()
+            MyConnectionP.Close()
         Catch ex As Exception
-            ' Do nothing
+            DBCheckCommunicated()
+            If DBConnected = True Then
+                MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+            End If
         End Try
     End Sub
 
@@ -468,8 +472,12 @@ L0:
 
             End If
             MyRSP.Close()
+            MyConnectionP.Close()
         Catch ex As Exception
-            'Do Nothing
+            DBCheckCommunicated()
+            If DBConnected = True Then
+                MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+            End If
         End Try
     End Sub
 
