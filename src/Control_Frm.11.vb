@@ -102,6 +102,8 @@ Partial Public Class Control_Frm
 
 ' The message appears only if DBConnected is True after DBCheckCommunicated has run.
 ErrorHandle:
+        If (RST1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RST1.Close()
+        If (CONN1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then CONN1.Close()
         GlobalSubs.DBCheckCommunicated()
         If GlobalSubs.DBConnected = True Then
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
@@ -269,6 +271,10 @@ ErrorHandle:
         Exit Sub
 
 ErrorHandle:
+        If (RST3.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RST3.Close()
+        If (CONN3.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then CONN3.Close()
+        If (RST1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RST1.Close()
+        If (CONN1.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then CONN1.Close()
         GlobalSubs.DBCheckCommunicated()
         If GlobalSubs.DBConnected = True Then
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
