@@ -12,7 +12,7 @@ Partial Public Class Control_Frm
         Dim RS As New Recordset
         Dim SQL As String
         Dim Acc_type As String
-        Dim NextID As Integer
+        Dim NextID As String
         Dim LevelNo, CurrentLvl As Integer
 
         Dim ChildDBConn As New Connection
@@ -87,7 +87,7 @@ Partial Public Class Control_Frm
                     End If
                 End If
 
-                If Acc_type = "Group" Then
+                If Acc_type = "Group" AndAlso CurrentLvl > 0 Then
 
                     ' instr(...)=1 matches every row whose Parent begins with this account's ID.
                     ' Those rows take the moved group's new order number in the same LevelN
@@ -113,22 +113,24 @@ Partial Public Class Control_Frm
                     ' Rows whose Parent begins with the swapped sibling's ID take its new order
                     ' number (CurrentLvl). This keeps those rows in step with their group. NextID
                     ' is set only when a sibling held PreviousLvl.
-                    OtherOtherSQL = "select * from COA where instr(COA.Parent,'" & NextID & "')=1"
+                    If NextID <> "" Then
+                        OtherOtherSQL = "select * from COA where instr(COA.Parent,'" & Replace(NextID, "'", "''") & "')=1"
 
-                    OtherOtherDBConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
-                    OtherOtherDBConn.Open()
-                    OtherOtherDBConn.BeginTrans()
-                    OtherOtherRS.Open(OtherOtherSQL, OtherOtherDBConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+                        OtherOtherDBConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
+                        OtherOtherDBConn.Open()
+                        OtherOtherDBConn.BeginTrans()
+                        OtherOtherRS.Open(OtherOtherSQL, OtherOtherDBConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
-                    If OtherOtherRS.RecordCount > 0 Then
-                        OtherOtherRS.MoveFirst()
+                        If OtherOtherRS.RecordCount > 0 Then
+                            OtherOtherRS.MoveFirst()
 
-                        For k As Integer = 0 To OtherOtherRS.RecordCount - 1
-                            OtherOtherRS.Fields("level" & LevelNo).Value = CurrentLvl
-                            OtherOtherRS.Update()
+                            For k As Integer = 0 To OtherOtherRS.RecordCount - 1
+                                OtherOtherRS.Fields("level" & LevelNo).Value = CurrentLvl
+                                OtherOtherRS.Update()
 
-                            OtherOtherRS.MoveNext()
-                        Next
+                                OtherOtherRS.MoveNext()
+                            Next
+                        End If
                     End If
 
                 End If
@@ -233,10 +235,12 @@ Partial Public Class Control_Frm
 
         End If
 
-        ChildDBConn.CommitTrans()
+        If ChildDBConn.State = 1 Then
+            ChildDBConn.CommitTrans()
 
-        ChildRS.Close()
-        ChildDBConn.Close()
+            ChildRS.Close()
+            ChildDBConn.Close()
+        End If
 
         ' State 1 means the connection is open. The group connections are opened only for Group
         ' accounts, so only those are committed here.
@@ -252,6 +256,11 @@ Partial Public Class Control_Frm
 
             OtherOtherRS.Close()
             OtherOtherDBConn.Close()
+        End If
+
+        If AccDBConn.State = 1 Then
+            RS.Close()
+            AccDBConn.Close()
         End If
 
         Exit Sub
@@ -271,6 +280,10 @@ ErrorHandler:
         If OtherOtherDBConn.State = 1 Then
             OtherOtherDBConn.RollbackTrans()
             OtherOtherDBConn.Close()
+        End If
+
+        If AccDBConn.State = 1 Then
+            AccDBConn.Close()
         End If
 
         ' The message is shown only when the database can be reached again.
@@ -370,7 +383,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Dim FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
 
 
         If ctl.Name = "Account_Txt" Then
@@ -398,7 +411,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Dim FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
 
         If ctl.Name = "Stat_Type_Lst" Then
             StatType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -421,7 +434,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Dim FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
 
         If ctl.Name = "CustType_Cbx" Then
             CustType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -440,7 +453,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Dim FReg As New Font("Level0f", 8, FontStyle.Regular)
+        Static FReg As New Font("Level0f", 8, FontStyle.Regular)
 
         If ctl.Name = "Stat_Type_Lst" Then
             StatType_Lbl.BackColor = Color.FromArgb(64, 64, 64)
@@ -463,7 +476,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Dim FReg As New Font("Level0f", 8, FontStyle.Regular)
+        Static FReg As New Font("Level0f", 8, FontStyle.Regular)
 
         If ctl.Name = "Account_Txt" Then
             Account_Lbl.BackColor = Color.FromArgb(64, 64, 64)

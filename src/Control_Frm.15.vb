@@ -224,7 +224,7 @@ Partial Public Class Control_Frm
         On Error GoTo Err1
         Dim Level As Integer
         Dim AccType As String
-        Dim YellowNode_Index As Integer
+        Dim YellowNode_Index As String
         Dim Db1, Db2 As New ADODB.Connection
         Dim Rs1, Rs2 As New ADODB.Recordset
         Dim Sql1, Sql2 As String
@@ -282,7 +282,7 @@ Partial Public Class Control_Frm
                             Rs.Fields("level" & CStr(Level)).Value = NNIndex
                         ElseIf Rs.Fields("level" & CStr(Level)).Value = NNIndex Then
                             Rs.Fields("level" & CStr(Level)).Value = Ind_Index
-                            ' Keeps the swapped sibling's Acc_ID, converted to Integer, so its
+                            ' Keeps the swapped sibling's Acc_ID as text, so its
                             ' descendants can be renumbered below.
                             YellowNode_Index = Rs.Fields("Acc_ID").Value
                         End If
@@ -311,7 +311,7 @@ Partial Public Class Control_Frm
                 End If
 
                 ' The swapped sibling's descendants take the old position in the same way.
-                Sql2 = "select * from COA where instr(COA.Parent,'" & YellowNode_Index & "')=1"
+                Sql2 = "select * from COA where instr(COA.Parent,'" & Replace(YellowNode_Index, "'", "''") & "')=1"
 
                 Db2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
                 Db2.Open()
