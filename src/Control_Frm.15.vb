@@ -6,10 +6,10 @@ Partial Public Class Control_Frm
     ''' error is swallowed and leaves the tree as far as it got.
     ''' </summary>
     Public Sub Populate_CustImport_TV()
+        Dim Db, Db1 As New ADODB.Connection
+        Dim Rs, Rs1 As New ADODB.Recordset
         Try
             ImportCust_TV.Nodes.Clear()
-            Dim Db, Db1 As New ADODB.Connection
-            Dim Rs, Rs1 As New ADODB.Recordset
             Dim Sql, Sql1 As String
             Dim Level, Level1 As Integer
             Dim NodeCount, SubNodeCount As Integer
@@ -76,6 +76,10 @@ Partial Public Class Control_Frm
             Rs.Close()
             Db.Close()
         Catch ex As Exception
+            If Rs1.State = 1 Then Rs1.Close()
+            If Db1.State = 1 Then Db1.Close()
+            If Rs.State = 1 Then Rs.Close()
+            If Db.State = 1 Then Db.Close()
         End Try
     End Sub
 
@@ -237,6 +241,7 @@ Partial Public Class Control_Frm
         Dim GLevel As Integer
         Dim CIsExpand As Boolean
         Dim YellowNodeLastChildIsExpanded As Boolean
+        Dim YellowIsGroup As Boolean
 
         ' Top-level nodes have no siblings to swap with in this scheme, so they are never moved.
         If Acc_TV.SelectedNode.Parent Is Nothing Then Exit Sub
@@ -285,6 +290,7 @@ Partial Public Class Control_Frm
                             ' Keeps the swapped sibling's Acc_ID as text, so its
                             ' descendants can be renumbered below.
                             YellowNode_Index = Rs.Fields("Acc_ID").Value
+                            YellowIsGroup = (CStr(Rs.Fields("Type").Value) = "Group")
                         End If
                         Rs.Update()
                         Rs.MoveNext()
@@ -310,6 +316,9 @@ Partial Public Class Control_Frm
                     Next
                 End If
 
+            End If
+
+            If YellowIsGroup Then
                 ' The swapped sibling's descendants take the old position in the same way.
                 Sql2 = "select * from COA where instr(COA.Parent,'" & Replace(YellowNode_Index, "'", "''") & "')=1"
 
@@ -434,6 +443,9 @@ Partial Public Class Control_Frm
             Db2.Close()
         End If
 
+        If Rs3.State = 1 Then Rs3.Close()
+        If Db3.State = 1 Then Db3.Close()
+
         Exit Sub
 
 Err1:
@@ -451,6 +463,9 @@ Err1:
             Db2.RollbackTrans()
             Db2.Close()
         End If
+
+        If Rs3.State = 1 Then Rs3.Close()
+        If Db3.State = 1 Then Db3.Close()
 
         ' The error message is shown only if the database can still be reached.
         DBCheckCommunicated()
