@@ -85,6 +85,8 @@ Partial Public Class Control_Frm
         ExcelApplication.Visible = True : ExcelApplication.UserControl = True
         Exit Sub
 Err_ExportToExcel_Btm_Click:
+        If aRSs.State = ADODB.ObjectStateEnum.adStateOpen Then aRSs.Close()
+        If Dblcnn.State = ADODB.ObjectStateEnum.adStateOpen Then Dblcnn.Close()
         MsgBox("An error has occurred. Please try again later!", , Me.Text) : Exit Sub
     End Sub
     'Customer->Add
@@ -147,7 +149,7 @@ Err_ExportToExcel_Btm_Click:
                 CustExpandLevel = 1
                 CustPlusMinus_Btm.BackgroundImage = My.Resources.button_minus_blue48x48
             End If
-            Up_Btm.Enabled = False : Down_Btm.Enabled = False : Delete_Btm.Enabled = False
+            CustUp_Btm.Enabled = False : CustDown_Btm.Enabled = False : CustDelete_Btm.Enabled = False
             Main_Frm.Delete_Tsm.Enabled = False
             'Make the first level of the tv selected so that all the entries will be visible.
             Cust_TV.SelectedNode = Cust_TV.Nodes.Item(0)
@@ -305,7 +307,7 @@ Err_ExportToExcel_Btm_Click:
                 CustCompanyName_Txt.ReadOnly = True
                 CustStreet_Txt.ReadOnly = True : CustCity_Txt.ReadOnly = True
                 CustZipCode_Txt.ReadOnly = True : CustCountry_Txt.ReadOnly = True
-                CustPhoneNo_Mdt.ReadOnly = True : CustFaxNo_Mdt.ReadOnly = False
+                CustPhoneNo_Mdt.ReadOnly = True : CustFaxNo_Mdt.ReadOnly = True
                 'Lavender Back Colors
                 CustomerID_Txt.BackColor = Color.Lavender : CustCompanyName_Txt.BackColor = Color.Lavender
                 CustStreet_Txt.BackColor = Color.Lavender : CustCity_Txt.BackColor = Color.Lavender
