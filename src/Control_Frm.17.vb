@@ -6,9 +6,9 @@ Partial Public Class Control_Frm
     Inherits System.Windows.Forms.Form
 
     Private Sub CustUp_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustUp_Btm.Click
-        ' A statement that raises an error is skipped and the next one runs. So the method always
-        ' runs to the end, including the commits.
-        On Error Resume Next
+        ' A statement that raises an error jumps to label 100, which rolls back the open
+        ' transactions and closes the connections.
+        On Error GoTo 100
 
         Dim TempConnection As New Connection
         Dim TempRecordset As New Recordset
@@ -107,7 +107,7 @@ Partial Public Class Control_Frm
                 End If
 
                 'sort treview accounts
-                If AccountType = "Group" Then
+                If AccountType = "Group" AndAlso EndLevel > 0 Then
                     'edit children of selected node
                     SameParent_SQLStringCount2 = "select * from COA where instr(COA.Parent,'" & Replace(Account_ID, "'", "''") & "')=1"
                     ' The query above uses instr(...)=1, so it matches every account whose Parent
@@ -149,6 +149,9 @@ Partial Public Class Control_Frm
                 End If
             End If
 
+            If TempRecordset.State = ObjectStateEnum.adStateOpen Then TempRecordset.Close()
+            If TempConnection.State = ObjectStateEnum.adStateOpen Then TempConnection.Close()
+
             'depends on  selected node
             If Cust_TV.SelectedNode IsNot Nothing Then
                 ' The public field is overwritten with the selected node's index before every
@@ -164,9 +167,10 @@ Partial Public Class Control_Frm
                 End If
                 ' Index 0 is already the first child, so the tree stays as it is.
                 If CTVSNodeIndex > 0 Then
-                    ' The tree is rearranged only for depth 3 or 2. If no COA row matched,
-                    ' MaxLevel stays 0 and only the final EnsureVisible runs.
-                    If MaxLevel = 3 Then
+                    ' Cust_TV's roots are the customer groups, so an account of COA level 3 sits
+                    ' one level down here. If no COA row matched, MaxLevel stays 0 and only the
+                    ' final EnsureVisible runs.
+                    If MaxLevel = 3 AndAlso Cust_TV.SelectedNode.Level = 2 Then
                         ParentIndex = Cust_TV.SelectedNode.Parent.Index
                         GrandParentIndex = Cust_TV.SelectedNode.Parent.Parent.Index
                         ' The clone is taken before Remove so the subtree can be inserted again at
@@ -178,7 +182,7 @@ Partial Public Class Control_Frm
                         ' becomes 3.
                         Cust_TV.Nodes(GrandParentIndex).Nodes(ParentIndex).Nodes.Insert(SiblingNodeIndex, selected)
                         Cust_TV.SelectedNode = Cust_TV.Nodes(GrandParentIndex).Nodes(ParentIndex).Nodes(SiblingNodeIndex)
-                    ElseIf MaxLevel = 2 Then
+                    ElseIf MaxLevel > 0 Then
                         ParentIndex = Cust_TV.SelectedNode.Parent.Index
                         Dim selected As TreeNode = Cust_TV.SelectedNode.Clone
                         ' The expanded state is read before Remove and applied again to the
@@ -232,6 +236,7 @@ Partial Public Class Control_Frm
             ChildrenConnection.RollbackTrans()
             ChildrenConnection.Close()
         End If
+        If TempConnection.State = ObjectStateEnum.adStateOpen Then TempConnection.Close()
 
         'sort treeview accounts
         If SameParent_ConnCount2.State = ObjectStateEnum.adStateOpen Then
@@ -259,9 +264,9 @@ Partial Public Class Control_Frm
     End Sub
 
     Private Sub CustDown_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustDown_Btm.Click
-        ' A statement that raises an error is skipped and the next one runs. So the method always
-        ' runs to the end, including the commits.
-        On Error Resume Next
+        ' A statement that raises an error jumps to label 100, which rolls back the open
+        ' transactions and closes the connections.
+        On Error GoTo 100
 
         Dim TempConnection As New Connection
         Dim TempRecordset As New Recordset
@@ -333,7 +338,7 @@ Partial Public Class Control_Frm
                 ChildrenRecordset.Open(ChildrenSQLString, ChildrenConnection, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
                 If ChildrenRecordset.RecordCount > 0 Then
                     ChildrenRecordset.MoveFirst()
-                    If ChildrenRecordset.RecordCount > EndLevel Then
+                    If ChildrenRecordset.RecordCount > LevelChanged Then
                         While (ChildrenRecordset.EOF = False)
                             If ChildrenRecordset.Fields.Item("level" & CStr(MaxLevel)).Value = EndLevel Then
                                 ChildrenRecordset.Fields.Item("level" & CStr(MaxLevel)).Value = LevelChanged
@@ -351,7 +356,7 @@ Partial Public Class Control_Frm
                 End If
 
                 'sort treview accounts
-                If AccountType = "Group" Then
+                If AccountType = "Group" AndAlso ChildrenRecordset.RecordCount > LevelChanged Then
                     'edit children of selected node
                     SameParent_SQLStringCount2 = "select * from COA where instr(COA.Parent,'" & Replace(Account_ID, "'", "''") & "')=1"
                     SameParent_ConnCount2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
@@ -391,6 +396,8 @@ Partial Public Class Control_Frm
                 End If
                 'sort treeview accounts
             End If
+            If TempRecordset.State = ObjectStateEnum.adStateOpen Then TempRecordset.Close()
+            If TempConnection.State = ObjectStateEnum.adStateOpen Then TempConnection.Close()
 
             If Cust_TV.SelectedNode IsNot Nothing Then
                 CTVSNodeIndex = Cust_TV.SelectedNode.Index
@@ -402,9 +409,10 @@ Partial Public Class Control_Frm
                 End If
                 ' The last child has no sibling below it, so the tree stays as it is.
                 If CTVSNodeIndex < Cust_TV.SelectedNode.Parent.Nodes.Count - 1 Then
-                    ' The tree is rearranged only for depth 3 or 2. If no COA row matched,
-                    ' MaxLevel stays 0 and only the final EnsureVisible runs.
-                    If MaxLevel = 3 Then
+                    ' Cust_TV's roots are the customer groups, so an account of COA level 3 sits
+                    ' one level down here. If no COA row matched, MaxLevel stays 0 and only the
+                    ' final EnsureVisible runs.
+                    If MaxLevel = 3 AndAlso Cust_TV.SelectedNode.Level = 2 Then
 
                         ParentIndex = Cust_TV.SelectedNode.Parent.Index
                         GrandParentIndex = Cust_TV.SelectedNode.Parent.Parent.Index
@@ -415,7 +423,7 @@ Partial Public Class Control_Frm
                         ' example, index 1 of 4 goes to 2.
                         Cust_TV.Nodes(GrandParentIndex).Nodes(ParentIndex).Nodes.Insert(SiblingNodeIndex, selected)
                         Cust_TV.SelectedNode = Cust_TV.Nodes(GrandParentIndex).Nodes(ParentIndex).Nodes(SiblingNodeIndex)
-                    ElseIf MaxLevel = 2 Then
+                    ElseIf MaxLevel > 0 Then
                         ParentIndex = Cust_TV.SelectedNode.Parent.Index
                         Dim selected As TreeNode = Cust_TV.SelectedNode.Clone
                         ' The expanded state is read before Remove and applied again to the
@@ -474,7 +482,7 @@ Partial Public Class Control_Frm
             ChildrenConnection.RollbackTrans()
             ChildrenConnection.Close()
         End If
-
+        If TempConnection.State = ObjectStateEnum.adStateOpen Then TempConnection.Close()
 
         If SameParent_ConnCount2.State = ObjectStateEnum.adStateOpen Then
             SameParent_ConnCount2.RollbackTrans()
@@ -531,7 +539,7 @@ Partial Public Class Control_Frm
 
         Dim CustControl As Control = CType(sender, Control)
         ' The same bold font object is given to every highlighted label.
-        Dim LCustAccount_LblFont As New Font("Level0f", 10, FontStyle.Bold)
+        Static LCustAccount_LblFont As New Font("Level0f", 10, FontStyle.Bold)
 
         Select Case CustControl.Name
             Case "CustAccount_Txt"
