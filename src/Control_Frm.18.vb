@@ -269,6 +269,17 @@ Partial Public Class Control_Frm
 
 
         Catch ex As Exception
+            If CustDetRS IsNot Nothing AndAlso (CustDetRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then CustDetRS.Close()
+            If ADOQuery IsNot Nothing AndAlso (ADOQuery.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then ADOQuery.Close()
+            If AcctsRS IsNot Nothing AndAlso (AcctsRS.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then AcctsRS.Close()
+            If ADOConnect IsNot Nothing AndAlso (ADOConnect.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then ADOConnect.Close()
+            If ExcelWrkSht IsNot Nothing Then
+                Try
+                    ExcelSubs.ExcelWorkbook.Close(False)
+                    If ExcelSubs.ExcelApplication.Workbooks.Count = 0 Then ExcelSubs.ExcelApplication.Quit()
+                Catch
+                End Try
+            End If
             MsgBox("An error has occurred. Please try again later!", , Me.Text)
         Finally
         End Try
