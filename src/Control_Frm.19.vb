@@ -401,7 +401,7 @@ err_handler:
         FYActivation_Cbx.Items.Add("")
         FYActivation_Btm.Enabled = False
 
-        If Not IsDBNull(MaxYear) Then
+        If MaxYear <> 0 Then
             ' The next year is offered only if it is at most one year ahead of the current year.
             ' With this year Y and last stored FY Y, Y+1 is offered. With last stored FY Y+1, Y+2
             ' is not offered.
@@ -575,6 +575,10 @@ err_handler:
         If InitSettings_con.State = 1 Then
             InitSettings_con.RollbackTrans()
             InitSettings_con.Close()
+        End If
+
+        If DBCon.State = 1 Then
+            DBCon.Close()
         End If
         '***Check the database connection***
         DBCheckCommunicated()
