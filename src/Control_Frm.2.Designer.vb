@@ -505,7 +505,7 @@ Partial Class Control_Frm
         Me.ChartType_Cbx.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ChartType_Cbx.ForeColor = System.Drawing.Color.Black
         Me.ChartType_Cbx.FormattingEnabled = True
-        Me.ChartType_Cbx.Items.AddRange(New Object() {"RangeColumn", "Range", "Area", "Bar", "Line", "Point", "BoxPlot", "Spline", "SplineArea", "SplineRange", "RangeColumn"})
+        Me.ChartType_Cbx.Items.AddRange(New Object() {"RangeColumn", "Range", "Area", "Bar", "Line", "Point", "BoxPlot", "Spline", "SplineArea", "SplineRange"})
         Me.ChartType_Cbx.Location = New System.Drawing.Point(155, 157)
         Me.ChartType_Cbx.Margin = New System.Windows.Forms.Padding(0)
         Me.ChartType_Cbx.Name = "ChartType_Cbx"
