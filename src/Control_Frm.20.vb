@@ -143,6 +143,10 @@ Partial Public Class Control_Frm
 
 err_Renamed:
 
+        If myConnection3.State = ADODB.ObjectStateEnum.adStateOpen Then
+            myConnection3.Close()
+        End If
+
         ' The handler rolls back only connections that are still open. A connection that was
         ' already committed and closed is left as it is.
         If myConnection1.State = ADODB.ObjectStateEnum.adStateOpen Then
@@ -210,9 +214,9 @@ err_Renamed:
 
             myRecordSet1.Fields("TaxRate").Value = TaxRate_Txt.Text
 
-            CompanySet = True
-
             myRecordSet1.Update()
+
+            CompanySet = True
 
         End If
 
@@ -373,6 +377,9 @@ err_Renamed:
 
     Public Sub Populate_OB_Dgv()
 
+        Dim myConnection1 As New ADODB.Connection, myConnection2 As New ADODB.Connection
+        Dim myRecordSet1 As New ADODB.Recordset, myRecordset2 As New ADODB.Recordset
+
         ' Any error is swallowed, which can leave the grid partly filled.
         Try
 
@@ -381,8 +388,6 @@ err_Renamed:
             OB_Dgv.Rows.Clear()
 
             Dim S As String, i As Integer
-            Dim myConnection1 As New ADODB.Connection, myConnection2 As New ADODB.Connection
-            Dim myRecordSet1 As New ADODB.Recordset, myRecordset2 As New ADODB.Recordset
 
             ' Sorting by the level columns puts each group before its children, which gives the
             ' grid its hierarchy order.
@@ -473,6 +478,13 @@ err_Renamed:
             End If
 
         Catch ex As Exception
+
+            If myRecordSet1.State = ADODB.ObjectStateEnum.adStateOpen Then
+                myRecordSet1.Close()
+            End If
+            If myConnection1.State = ADODB.ObjectStateEnum.adStateOpen Then
+                myConnection1.Close()
+            End If
 
         End Try
 
