@@ -98,6 +98,10 @@ Partial Public Class Control_Frm
 
         Exit Sub
 ErrorHandler:
+        If Rs2.State = ObjectStateEnum.adStateOpen Then Rs2.Close()
+        If Conn2.State = ObjectStateEnum.adStateOpen Then Conn2.Close()
+        If Rs.State = ObjectStateEnum.adStateOpen Then Rs.Close()
+        If Conn.State = ObjectStateEnum.adStateOpen Then Conn.Close()
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Error coccured. Upload file could not be located")
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Please contact Support for possible solutions for this issue..")
         ' The "try again" box is shown only when DBConnected is True after the database check.
@@ -117,7 +121,7 @@ ErrorHandler:
     End Sub
 
     Function CheckOBDate() As String
-        On Error Resume Next
+        On Error GoTo OBDateError
         Dim Sql As String
         Dim Conn As New ADODB.Connection
         Dim Rs As New ADODB.Recordset
@@ -153,6 +157,12 @@ ErrorHandler:
         End If
         Rs.Close()
         Conn.Close()
+        Exit Function
+OBDateError:
+        If Rs.State = ObjectStateEnum.adStateOpen Then Rs.Close()
+        If Conn.State = ObjectStateEnum.adStateOpen Then Conn.Close()
+        OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "The following error occured: " & Err.Description)
+        CheckOBDate = "Not OK"
     End Function
     Private Sub OBMth_Cbx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OBMth_Cbx.SelectedIndexChanged
         On Error Resume Next
@@ -224,6 +234,7 @@ ERR1:
         Dim Conn3 As New ADODB.Connection
         Dim Rs3 As New ADODB.Recordset
         Dim Comm3 As New ADODB.Command
+        Dim UploadOpened As Boolean = False
         OBExportToExcel_Btm.Enabled = False
         OBZeroSuppression_Chx.Enabled = False
         ' Export and zero suppression stay locked until an import ends with a balanced sheet.
@@ -256,6 +267,7 @@ ERR1:
         End If
 
 
+        UploadOpened = True
         ' Every grid amount is reset to zero first. Accounts missing from the file then show zero
         ' instead of an earlier upload's figure.
         For n = 0 To OB_Dgv.RowCount - 1
@@ -269,6 +281,7 @@ ERR1:
             MsgBox("Please make sure you use the correct Upload file. Press on the Open Upload File button to open the opening balances import template and try again", MsgBoxStyle.Critical, Me.Text)
             OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Please make sure you use the correct Upload file")
             OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Press on the Open Upload File button to open the opening balances import template and try again")
+            ExcelWorkbook.Close(False)
             Exit Sub
         End If
         ' BSCheck_Lbl is cleared so an earlier result cannot carry into this check.
@@ -288,6 +301,7 @@ ERR1:
                 OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Some Accounts ID are missing from the file. Please do not change any values in the columns other than the Opening Balance column!" & vbNewLine)
                 OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Import function aborted.." & vbNewLine)
                 Console.Beep()
+                ExcelWorkbook.Close(False)
                 Exit Sub
             End If
             If Not IsNumeric(ExcelWorkbook.Worksheets(1).cells(n, 1).value) Then
@@ -333,6 +347,8 @@ ERR1:
             OBRecordsPerc_Lbl.Left = OBUploadInfo_Txt.Width - OBRecordsPerc_Lbl.Width - 5
         Next
 
+        ExcelWorkbook.Close(False)
+        UploadOpened = False
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Calculating total for each Group. Please wait...")
         CalculateParentsTotal()
         ' Save is enabled and EditMode is set only when BSCheck_Lbl reads 0 after the group
@@ -363,6 +379,7 @@ ROLLBACK:
         If Conn3.State = ObjectStateEnum.adStateOpen Then
             Conn3.RollbackTrans()
         End If
+        If UploadOpened Then ExcelWorkbook.Close(False)
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "The following error occured: " & Err.Description)
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Opening balance Import Failed. Please try again!")
         Console.Beep()
