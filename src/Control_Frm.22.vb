@@ -35,6 +35,11 @@ Partial Public Class Control_Frm
                 OBBrowse_Btm.Focus()
                 Exit Sub
             End If
+            If FileIO.FileSystem.FileExists(Path) = False Then
+                OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & "Please enter a valid path for the upload file")
+                Console.Beep()
+                Exit Sub
+            End If
             ' An Excel process that is still running is reused. Otherwise a new Excel application
             ' is started.
             CheckExcelProccess()
@@ -43,11 +48,6 @@ Partial Public Class Control_Frm
             Else
                 ExcelApplication = New Excel.ApplicationClass
                 ExcelWorkbook = ExcelApplication.Workbooks.Add(Path)
-            End If
-            If FileIO.FileSystem.FileExists(Path) = False Then
-                OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & "Please enter a valid path for the upload file")
-                Console.Beep()
-                Exit Sub
             End If
             ' Column 2 is cleared first so accounts missing from the file stay blank.
             ' CalculateParentsTotal skips blank values through IsNumeric.
@@ -176,10 +176,10 @@ ErrorTrap:
                             ' InStr = 1 is a prefix match. Group "101" collects every later row
                             ' whose ID starts with "101", such as "1010001".
                             If InStr(OB_Dgv.Item(0, rowA).Value, dbrs.Fields("Acc_ID").Value) = 1 Then
-                                ' Only values longer than five characters are added, so "0.00"
-                                ' never contributes while "1,250.00" does.
-                                If Len(OB_Dgv.Item(2, rowA).Value) > 5 Then
-                                    GroupTotal = GroupTotal + Convert.ToDecimal(OB_Dgv.Item(2, rowA).Value)
+                                ' Every non-blank value is added, so "0.00" adds nothing while
+                                ' "1,250.00" and "(1,250.00)" do.
+                                If Len(OB_Dgv.Item(2, rowA).Value) > 0 Then
+                                    GroupTotal = GroupTotal + CDec(OB_Dgv.Item(2, rowA).Value)
                                 End If
                             End If
                         End If
@@ -224,8 +224,8 @@ ErrorTrap:
                     For rowA = row + 1 To OB_Dgv.RowCount - 1
                         If IsNumeric(OB_Dgv.Item(2, rowA).Value) = True Then
                             If InStr(OB_Dgv.Item(0, rowA).Value, dbrs.Fields("Acc_ID").Value) = 1 Then
-                                If Len(OB_Dgv.Item(2, rowA).Value) > 5 Then
-                                    GroupTotal = GroupTotal + Convert.ToDecimal(OB_Dgv.Item(2, rowA).Value)
+                                If Len(OB_Dgv.Item(2, rowA).Value) > 0 Then
+                                    GroupTotal = GroupTotal + CDec(OB_Dgv.Item(2, rowA).Value)
                                 End If
                             End If
                         End If
