@@ -94,6 +94,8 @@ Err_:
          Else
             Exit Sub
          End If
+      Else
+         Exit Sub
       End If
 
       Dim strFY = "select * from FiscalYears where FiscalYears.FY=" & "'" & Replace(OBYear, "'", "''") & "'"
@@ -140,10 +142,13 @@ Err_:
       Dim strBalance As String
 
       GLCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-      GLCn.Open()
+      DebitCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+      DebitCn.Open()
+      ' The resets below share the transaction of the row writes, so they are committed together.
+      DebitCn.BeginTrans()
       strBalance = "select * from Balances where Balances.FiscalYear=" & "'" & Replace(OBYear_Cbx.Text, "'", "''") & "'"
 
-      BalanceRs.Open(strBalance, GLCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+      BalanceRs.Open(strBalance, DebitCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
       If BalanceRs.RecordCount > 0 Then
          ' Every opening balance for the year is set to 0 first, so an account left out of the
          ' grid does not keep an older value.
@@ -155,12 +160,10 @@ Err_:
          Next
       End If
       BalanceRs.Close()
-      GLCn.Close()
 
-      GLCn.Open()
       strBalance = "select * from Movements where Movements.FiscalYear=" & "'" & Replace(OBYear_Cbx.Text, "'", "''") & "'"
 
-      BalanceRs.Open(strBalance, GLCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+      BalanceRs.Open(strBalance, DebitCn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
       If BalanceRs.RecordCount > 0 Then
          BalanceRs.MoveFirst()
          For I = 0 To BalanceRs.RecordCount - 1
@@ -170,13 +173,7 @@ Err_:
          Next
       End If
       BalanceRs.Close()
-      GLCn.Close()
 
-      DebitCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-      DebitCn.Open()
-
-
-      DebitCn.BeginTrans()
       Dim TempStrMovements As String
       DebitRowCount = OB_Dgv.RowCount - 1
       For I = 0 To OB_Dgv.RowCount - 1
@@ -266,8 +263,8 @@ Err_:
       OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Please wait...")
       OBRecordsPerc_Lbl.Text = FormatPercent(1, 0, TriState.True, TriState.True, TriState.True)
 
-      ' The per-account recalculation runs only after the commits above. It reuses GLCn, which was
-      ' closed earlier.
+      ' The per-account recalculation runs only after the commits above. It uses GLCn, which is
+      ' opened here.
       GLCn.Open()
       strBalance = "select * from Movements where Movements.FiscalYear=" & "'" & Replace(OBYear_Cbx.Text, "'", "''") & "'"
 
@@ -292,6 +289,14 @@ Err_:
 ' Rolls back and closes whichever transactional connection is still open. The message box appears
 ' only if DBCheckCommunicated leaves DBConnected True.
 Err_:
+      If BalanceRs.State = 1 Then
+         BalanceRs.Close()
+      End If
+
+      If GLCn.State = 1 Then
+         GLCn.Close()
+      End If
+
       If DebitCn.State = 1 Then
          DebitCn.RollbackTrans()
          DebitCn.Close()
@@ -320,7 +325,7 @@ Err_:
    ''' combo boxes. Nothing is done unless DBConnected is True.
    ''' </summary>
    Public Sub ViewOB()
-      On Error Resume Next
+      On Error GoTo Err_
       Dim strGL As String
       Dim strInitialSettings As String
 
@@ -333,7 +338,7 @@ Err_:
       Dim FYCn As New ADODB.Connection
       Dim GLRs As New ADODB.Recordset
       Dim FYRs As New ADODB.Recordset
-      strGL = "select * from Balances where Balances.FiscalYear"
+      strGL = "select * from Balances where Balances.FiscalYear=" & "'" & Replace(InitialSettings.OBYear, "'", "''") & "'"
 
       GLCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
       GLCn.Open()
@@ -412,6 +417,21 @@ NextRecord:
       FYRs.Close()
       FYCn.Close()
 
+      Exit Sub
+Err_:
+      If GLRs IsNot Nothing AndAlso GLRs.State = 1 Then
+         GLRs.Close()
+      End If
+      If GLCn IsNot Nothing AndAlso GLCn.State = 1 Then
+         GLCn.Close()
+      End If
+      If FYRs IsNot Nothing AndAlso FYRs.State = 1 Then
+         FYRs.Close()
+      End If
+      If FYCn IsNot Nothing AndAlso FYCn.State = 1 Then
+         FYCn.Close()
+      End If
+      MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
    End Sub
    Private Sub OBRecordsPerc_Lbl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OBRecordsPerc_Lbl.TextChanged
       On Error Resume Next
