@@ -39,15 +39,15 @@ Partial Public Class Control_Frm
                     ' YesNoCancel is used, but No and Cancel both land in the Else branch and roll
                     ' back.
                     If MsgBox("Are you sure you want to unlock this fiscal year for posting entries?", MsgBoxStyle.YesNoCancel, Me.Text) = MsgBoxResult.Yes Then
-                        FYStatus_Dgv(3, e.RowIndex).Value = "Unlocked"
-                        FYStatus_Dgv(3, e.RowIndex).Style.BackColor = Color.Lime
-                        FYStatus_Dgv(3, e.RowIndex).Style.ForeColor = Color.Black
-                        FYStatus_Dgv(4, e.RowIndex).Value = "Lock"
                         cmd.CommandText = "Update FiscalYears set FiscalYears.Status='Unlocked' where FiscalYears.FY=?"
                         ' The parameter is adVarWChar with size 255, so FY values longer than 255
                         ' characters do not fit.
                         cmd.Parameters.Append(cmd.CreateParameter("FY", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, If(FYDts, "")))
                         cmd.Execute()
+                        FYStatus_Dgv(3, e.RowIndex).Value = "Unlocked"
+                        FYStatus_Dgv(3, e.RowIndex).Style.BackColor = Color.Lime
+                        FYStatus_Dgv(3, e.RowIndex).Style.ForeColor = Color.Black
+                        FYStatus_Dgv(4, e.RowIndex).Value = "Lock"
                     Else
                         CN.RollbackTrans()
                         CN.Close()
@@ -55,15 +55,15 @@ Partial Public Class Control_Frm
                     End If
                 Else
                     If MsgBox("Are you sure you want to lock this fiscal year for posting entries?", MsgBoxStyle.YesNoCancel, Me.Text) = MsgBoxResult.Yes Then
-                        FYStatus_Dgv(3, e.RowIndex).Value = "Locked"
-                        FYStatus_Dgv(3, e.RowIndex).Style.BackColor = Color.Red
-                        FYStatus_Dgv(3, e.RowIndex).Style.ForeColor = Color.White
-                        FYStatus_Dgv(4, e.RowIndex).Value = "Unlock"
                         ' The command text differs from the unlock branch only in the status
                         ' literal. Both branches bind the same single FY parameter.
                         cmd.CommandText = "Update FiscalYears set FiscalYears.Status ='Locked' where FiscalYears.FY=?"
                         cmd.Parameters.Append(cmd.CreateParameter("FY", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, If(FYDts, "")))
                         cmd.Execute()
+                        FYStatus_Dgv(3, e.RowIndex).Value = "Locked"
+                        FYStatus_Dgv(3, e.RowIndex).Style.BackColor = Color.Red
+                        FYStatus_Dgv(3, e.RowIndex).Style.ForeColor = Color.White
+                        FYStatus_Dgv(4, e.RowIndex).Value = "Unlock"
                     Else
                         CN.RollbackTrans()
                         CN.Close()
@@ -136,8 +136,8 @@ err_:   If CN.State = 1 Then
         FromFile = RestoreFile_Txt.Text
         ToFile = FolderPath & DBFileName
 
-        ' No, Cancel and any error all end at label 100, so every one of them shows the same
-        ' "cancelled" message.
+        ' No, Cancel and any error all end at label 100. No and Cancel show the "cancelled"
+        ' message and an error shows its description.
         If MsgBox("Are you sure you want to restore the data from file: " & vbCrLf & FromFile, MsgBoxStyle.YesNoCancel, Me.Text) = MsgBoxResult.Yes Then
             ' Overwrite is True, so the current database file is replaced without a further
             ' prompt.
@@ -149,7 +149,11 @@ err_:   If CN.State = 1 Then
             GoTo 100
         End If
         Exit Sub
-100:    MsgBox("Restore function cancelled", MsgBoxStyle.OkOnly, Me.Text)
+100:    If Err.Number = 0 Then
+            MsgBox("Restore function cancelled", MsgBoxStyle.OkOnly, Me.Text)
+        Else
+            MsgBox("The following error occured: " & Err.Description & vbCrLf & "Please try again!", MsgBoxStyle.OkOnly, Me.Text)
+        End If
     End Sub
 
     Private Sub Backup_Btm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Backup_Btm.Click
