@@ -333,10 +333,9 @@ DBNetwork_Rbt_CheckedChanged_Error:
         DBCheck()
         Dim wrString As String
         Dim TempFolderPath As String
-        ' Creating the StreamWriter here overwrites the connection-string file immediately, before
-        ' the new folder is chosen. With On Error Resume Next, a later failure still leaves the
-        ' file emptied or rewritten.
-        Dim ConnStr As New StreamWriter(LocalFolderPath + ConnStringFileName)
+        ' The connection-string file is opened for writing only after the new folder has been
+        ' prepared, so a failed copy or move leaves the earlier file as it was.
+        Dim ConnStr As StreamWriter
 
         ' TempFolderPath is set only when a configuration exists and is reachable. It is the
         ' source folder for the move below, so it must be captured before FolderPath is
@@ -367,6 +366,7 @@ DBNetwork_Rbt_CheckedChanged_Error:
         ' With no connection, a fresh database file is copied from PFFolderPath only when none
         ' exists at the target. With a connection, the whole current database folder is moved to
         ' the new location.
+        Err.Clear()
         If DBConnected = False Then
             ' FolderPath and DBFileName are joined with no separator added.
             If My.Computer.FileSystem.FileExists(FolderPath + DBFileName) = False Then
@@ -381,9 +381,15 @@ DBNetwork_Rbt_CheckedChanged_Error:
 
         End If
 
+        If Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Text)
+            Exit Sub
+        End If
+
         ' Only SubFolderPath is written, as a single line. FolderPath is always rebuilt by
         ' appending "/ETARDB" to it.
         wrString = SubFolderPath
+        ConnStr = New StreamWriter(LocalFolderPath + ConnStringFileName)
         ConnStr.WriteLine(wrString)
         ConnStr.Close()
 
@@ -546,10 +552,10 @@ DBNetwork_Rbt_CheckedChanged_Error:
                 End If
             End If
         Else
-            ' "0" is refused whenever the text already starts with "0", wherever the caret is.
-            ' With "0.5" in the box, "0.50" cannot be typed, while "10" is fine.
+            ' "0" is refused only when the text is exactly "0", so "00" cannot be typed,
+            ' while "0.05" and "10" are fine.
             If e.KeyChar = "0" Then
-                If TaxRate_Txt.Text.StartsWith("0") Then
+                If TaxRate_Txt.Text = "0" Then
                     e.Handled = True
                 End If
             Else
