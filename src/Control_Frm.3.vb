@@ -296,7 +296,7 @@ Partial Public Class Control_Frm
         BSCheck_Lbl.Top = BalanceCheck_Lbl.Top
 
         DBConfig_Pnl.Width = MainBody_Pnl.Width
-        MainBody_Pnl.Height = MainBody_Pnl.Height
+        DBConfig_Pnl.Height = MainBody_Pnl.Height
         DBConfig_Pnl.Left = 0
     End Sub
 
