@@ -58,6 +58,10 @@ Partial Public Class Control_Frm
             cCtrl.Top = 0
         Next
 
+        CompanyInfo_Pnl.Left = 0
+        CompanyInfo_Pnl.Width = MainBody_Pnl.Width
+        CompanyInfo_Pnl.Height = MainBody_Pnl.Height
+
         'Positions the COAEntry panel
         COAEntry_Pnl.Top = 0
 
