@@ -82,6 +82,9 @@ Partial Public Class Control_Frm
             If Rs2.Fields("Level").Value = 0 Then
                 If Type_Cbx.Text = "Account" Then
                     MsgBox("Accounts can't be created on that level!" & vbCrLf & "Please create a Group and then create your Account under that Group")
+                    Conn2.Close()
+                    Conn1.RollbackTrans()
+                    Conn1.Close()
                     Return
                 Else
                     SQL3 = "select * from COA where COA.level = 1 and COA.level0=" & Rs2.Fields("Level0").Value & " and COA.Stat_Type='" & Rs2.Fields("Stat_Type").Value & "'"
@@ -119,6 +122,11 @@ Partial Public Class Control_Frm
                     ' index 3 gives 4 * 100 + 3 = 403.
                     If Index_New = 99 Then
                         MsgBox("You have reached the maximum number of Groups that can be created on this level! This Group can not be created!")
+                        Conn_Index.Close()
+                        Conn3.Close()
+                        Conn2.Close()
+                        Conn1.RollbackTrans()
+                        Conn1.Close()
                         Return
                     End If
                     ' For a level-1 parent, accounts and groups share one Index sequence, because
@@ -154,6 +162,11 @@ Partial Public Class Control_Frm
                 End If
                 If Index_New = 99 Then
                     MsgBox("You have reached the maximum number of Groups that can be created on this level! This Group can not be created!")
+                    Conn_Index.Close()
+                    Conn3.Close()
+                    Conn2.Close()
+                    Conn1.RollbackTrans()
+                    Conn1.Close()
                     Return
                 Else
                     If Type_Cbx.Text = "Account" Then
@@ -174,6 +187,9 @@ Partial Public Class Control_Frm
                 ' Account.
                 If Type_Cbx.Text = "Group" Then
                     MsgBox("You can't create a Group on this last Level! Please change your Type selection to Account")
+                    Conn2.Close()
+                    Conn1.RollbackTrans()
+                    Conn1.Close()
                     Return
                 End If
 
@@ -211,6 +227,12 @@ Partial Public Class Control_Frm
 
             Rs2.Close()
             Conn2.Close()
+        Else
+            MsgBox("Please choose a parent Group!")
+            Conn2.Close()
+            Conn1.RollbackTrans()
+            Conn1.Close()
+            Return
         End If
 
         ' Rs1, opened for the name check, is reused to insert the row, so it must stay open until
@@ -339,6 +361,9 @@ err_control_frm:
             Conn_Det.RollbackTrans()
             Conn_Det.Close()
         End If
+        If Conn2.State = 1 Then Conn2.Close()
+        If Conn3.State = 1 Then Conn3.Close()
+        If Conn_Index.State = 1 Then Conn_Index.Close()
         GlobalSubs.DBCheckCommunicated()
         If DBConnected = True Then
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)

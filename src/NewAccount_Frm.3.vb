@@ -63,8 +63,7 @@ Partial Public Class NewAccount_Frm
         MyRSP.Open(strSQLP, MyConnectionP, _
           CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
-        ' If no parent row matches, this whole branch is skipped: AccID, Index and the level
-        ' values stay 0, Cat and ParentAR_ID stay Nothing, and the row is still added below.
+        ' If no parent row matches, the entry is refused and nothing is written.
         If MyRSP.RecordCount > 0 Then
             MyRSP.MoveFirst()
 
@@ -85,6 +84,9 @@ Partial Public Class NewAccount_Frm
 
                 If Type_Cbx.Text = "Account" Then
                     MsgBox("Accounts can't be created on that level!" & vbCrLf & "Please create a Group and then create your Account under that Group")
+                    MyConnectionP.Close()
+                    MyConnection.RollbackTrans()
+                    MyConnection.Close()
                     Exit Sub
                 End If
 
@@ -139,6 +141,11 @@ Partial Public Class NewAccount_Frm
                 ' Index 99 is refused, so the appended part stays within two digits.
                 If Index = 99 Then
                     MsgBox("You have reached the maximum number of Groups that can be created on this level! This Group can not be created!")
+                    MyConnection2P.Close()
+                    MyConnection1P.Close()
+                    MyConnectionP.Close()
+                    MyConnection.RollbackTrans()
+                    MyConnection.Close()
                     Exit Sub
                 End If
                 ' A level-1 group ID is the parent ID followed by two index digits, e.g. parent 3
@@ -202,6 +209,11 @@ Partial Public Class NewAccount_Frm
                 End If
                 If Index = 99 Then
                     MsgBox("You have reached the maximum number of Groups that can be created on this level! This Group can not be created!")
+                    MyConnection2P.Close()
+                    MyConnection1P.Close()
+                    MyConnectionP.Close()
+                    MyConnection.RollbackTrans()
+                    MyConnection.Close()
                     Exit Sub
                 End If
 
@@ -229,6 +241,9 @@ Partial Public Class NewAccount_Frm
 
                 If Type_Cbx.Text = "Group" Then
                     MsgBox("You can't create a Group on this last Level! Please change your Type selection to Account")
+                    MyConnectionP.Close()
+                    MyConnection.RollbackTrans()
+                    MyConnection.Close()
                     Exit Sub
                 End If
 
@@ -297,6 +312,12 @@ Partial Public Class NewAccount_Frm
 
             MyRSP.Close()
             MyConnectionP.Close()
+        Else
+            MsgBox("Please choose a parent Group!")
+            MyConnectionP.Close()
+            MyConnection.RollbackTrans()
+            MyConnection.Close()
+            Exit Sub
         End If
 
         ' The new row is added through MyRS, the recordset opened for the duplicate-name query, so
