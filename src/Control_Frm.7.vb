@@ -56,9 +56,14 @@ Partial Public Class Control_Frm
                 rs1.Close()
                 conn1.Close()
                 rs.Close()
+                conn.RollbackTrans()
                 conn.Close()
+                mAccConnection.RollbackTrans()
+                mAccConnection.Close()
                 Exit Sub
             End If
+            rs1.Close()
+            conn1.Close()
             rs.MoveFirst()
             Dim OldAcc As String
             OldAcc = rs.Fields("Account").Value
@@ -96,6 +101,13 @@ Partial Public Class Control_Frm
             My.Forms.Main_Frm.InfoTimer.Enabled = True
             SaveDone()
         End If
+        If rs.State = 1 Then rs.Close()
+        If conn.State = 1 Then
+            conn.RollbackTrans()
+            conn.Close()
+        End If
+        mAccConnection.RollbackTrans()
+        mAccConnection.Close()
         Exit Sub
 
 exit_:
@@ -106,6 +118,12 @@ exit_:
         If conn.State = 1 Then
             conn.RollbackTrans()
             conn.Close()
+        End If
+        If rs1.State = 1 Then rs1.Close()
+        If conn1.State = 1 Then conn1.Close()
+        If mAccConnection.State = 1 Then
+            mAccConnection.RollbackTrans()
+            mAccConnection.Close()
         End If
 
         GlobalSubs.DBCheckCommunicated()
@@ -160,9 +178,14 @@ exit_:
                 rs1.Close()
                 conn1.Close()
                 rs.Close()
+                conn.RollbackTrans()
                 conn.Close()
+                mAccConnection.RollbackTrans()
+                mAccConnection.Close()
                 Exit Sub
             End If
+            rs1.Close()
+            conn1.Close()
             rs.MoveFirst()
             Dim Sql2 As String
             Dim OldCust As String
@@ -234,6 +257,13 @@ exit_:
             CustSaveDone()
 
         End If
+        If rs.State = 1 Then rs.Close()
+        If conn.State = 1 Then
+            conn.RollbackTrans()
+            conn.Close()
+        End If
+        mAccConnection.RollbackTrans()
+        mAccConnection.Close()
         Exit Sub
 
 exit_:
@@ -248,6 +278,11 @@ exit_:
         If conn2.State = 1 Then
             conn2.RollbackTrans()
             conn2.Close()
+        End If
+        If conn1.State = 1 Then conn1.Close()
+        If mAccConnection.State = 1 Then
+            mAccConnection.RollbackTrans()
+            mAccConnection.Close()
         End If
         GlobalSubs.DBCheckCommunicated()
         If GlobalSubs.DBConnected = True Then
