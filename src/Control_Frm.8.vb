@@ -67,6 +67,8 @@ Partial Public Class Control_Frm
             lvlrst = rst.Fields("level" & lvl).Value
             If rst.Fields("Profile").Value = "System" Then
                 MsgBox("Account: " & acc & " is a system Account/Group. System accounts can't be deleted!")
+                rst.Close()
+                cnn.Close()
                 Exit Sub
 
             End If
@@ -78,12 +80,16 @@ Partial Public Class Control_Frm
                 If MsgBox("Are you sure you want to delete this customer account?", MsgBoxStyle.YesNoCancel) <> vbYes Then
                     Cust_TV.SelectedNode.BackColor = Color.Black
                     Cust_TV.Select()
+                    rst.Close()
+                    cnn.Close()
                     Exit Sub
                 End If
             Else
                 If MsgBox("Are you sure you want to delete this customer group?", MsgBoxStyle.YesNoCancel) <> vbYes Then
                     Cust_TV.SelectedNode.BackColor = Color.Black
                     Cust_TV.Select()
+                    rst.Close()
+                    cnn.Close()
                     Exit Sub
                 End If
 
@@ -108,14 +114,21 @@ Partial Public Class Control_Frm
             If [type] = "Account" Then
                 MsgBox("This account can not be deleted because amounts are posted to it in either this year or a previous fiscal year.")
                 Cust_TV.SelectedNode.BackColor = Color.Black
+                rst.Close()
+                cnn.Close()
                 Exit Sub
             Else
                 MsgBox("This group can't be deleted because one (or more) of it's children accounts contain balances in either this year or a previous fiscal year.")
                 Cust_TV.SelectedNode.BackColor = Color.Black
+                rst.Close()
+                cnn.Close()
                 Exit Sub
             End If
 
         End If
+
+        rst.Close()
+        cnn.Close()
 
         cnn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
         cnn2.Open()
@@ -199,8 +212,12 @@ Partial Public Class Control_Frm
 
         cmd4.ActiveConnection = cnn4
 
-        ' Customer details are removed by ID prefix for accounts and groups alike.
-        cmd4.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(CustAccID_Txt.Text, "'", "''") & "')=1"
+        ' Customer details are removed by exact ID for an account and by ID prefix for a group.
+        If [type] = "Account" Then
+            cmd4.CommandText = "Delete from Customers_Details where Customers_Details.Acc_ID='" & Replace(CustAccID_Txt.Text, "'", "''") & "'"
+        Else
+            cmd4.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(CustAccID_Txt.Text, "'", "''") & "')=1"
+        End If
         cmd4.Execute()
 
         ' Selection moves to the next sibling first, otherwise to the previous one, before the
@@ -303,6 +320,12 @@ L0:
             cnn4.RollbackTrans()
             cnn4.Close()
         End If
+        If rst.State = ObjectStateEnum.adStateOpen Then rst.Close()
+        If cnn.State = ObjectStateEnum.adStateOpen Then cnn.Close()
+        If rstChild.State = ObjectStateEnum.adStateOpen Then rstChild.Close()
+        If cnnChild.State = ObjectStateEnum.adStateOpen Then cnnChild.Close()
+        If rst3.State = ObjectStateEnum.adStateOpen Then rst3.Close()
+        If cnn3.State = ObjectStateEnum.adStateOpen Then cnn3.Close()
         ' The generic message is shown only if DBConnected is true after DBCheckCommunicated.
         DBCheckCommunicated()
         If DBConnected Then

@@ -156,8 +156,12 @@ Partial Public Class Control_Frm
             Cn4.BeginTrans()
             'Deleting customer default account
             AddCustAccount.ActiveConnection = Cn4
-            ' Customer default rows are matched by prefix on the deleted ID, so a group takes its customers' rows with it.
-            AddCustAccount.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "')=1"
+            ' Customer default rows are matched by exact ID for an account and by prefix for a group, so a group takes its customers' rows with it.
+            If Acc_Type = "Account" Then
+                AddCustAccount.CommandText = "Delete from Customers_Details where Customers_Details.Acc_ID='" & Replace(AccID_Txt.Text, "'", "''") & "'"
+            Else
+                AddCustAccount.CommandText = "Delete from Customers_Details where instr(Customers_Details.Acc_ID,'" & Replace(AccID_Txt.Text, "'", "''") & "')=1"
+            End If
             AddCustAccount.Execute()
             'End of deleting customer default account
             If Not Acc_TV.SelectedNode.NextNode Is Nothing Then
