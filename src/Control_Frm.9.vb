@@ -43,6 +43,8 @@ Partial Public Class Control_Frm
                     Dim val As String
                     val = "Account: " & Acc_Name & " is a system Account/Group. System accounts can't be deleted!"
                     MsgBox(val, MsgBoxStyle.OkOnly)
+                    RS1.Close()
+                    Cn1.Close()
                     Exit Sub
                 End If
                 ' Red marks the node awaiting confirmation. Every exit path that follows resets it
@@ -51,6 +53,8 @@ Partial Public Class Control_Frm
                 If Acc_Type = "Account" Then
                     ' Both No and Cancel abort the delete.
                     If MsgBox("Are you sure you want to delete this account?", vbYesNoCancel) <> vbYes Then
+                        RS1.Close()
+                        Cn1.Close()
                         Acc_TV.SelectedNode.BackColor = Color.Black
                         Acc_TV.Select()
                         Me.Focus()
@@ -58,6 +62,8 @@ Partial Public Class Control_Frm
                     End If
                 Else
                     If MsgBox("Are you sure you want to delete this group?", vbYesNoCancel) <> vbYes Then
+                        RS1.Close()
+                        Cn1.Close()
                         Acc_TV.SelectedNode.BackColor = Color.Black
                         Acc_TV.Select()
                         Me.Focus()
@@ -89,6 +95,8 @@ Partial Public Class Control_Frm
                 Me.Focus()
                 Exit Sub
             End If
+            RS1.Close()
+            Cn1.Close()
             Cn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
             Cn2.Open()
             ' The COA changes are made inside this transaction. It is committed only at the end,
@@ -254,6 +262,12 @@ Partial Public Class Control_Frm
         Exit Sub
 ' Any failure rolls back whichever transaction is still open and restores the node colour.
 ErrHand:
+        If RS1.State = ObjectStateEnum.adStateOpen Then RS1.Close()
+        If Cn1.State = ObjectStateEnum.adStateOpen Then Cn1.Close()
+        If RS3.State = ObjectStateEnum.adStateOpen Then RS3.Close()
+        If Cn3.State = ObjectStateEnum.adStateOpen Then Cn3.Close()
+        If RS6.State = ObjectStateEnum.adStateOpen Then RS6.Close()
+        If Cn6.State = ObjectStateEnum.adStateOpen Then Cn6.Close()
         Acc_TV.SelectedNode.BackColor = Color.Black
         Acc_TV.Select()
         If Cn2.State = ObjectStateEnum.adStateOpen Then
