@@ -235,9 +235,12 @@ Line1:
                         col += 1
                     Next
                 Next
+                virtualcol = 0
                 For col = 0 To .Columns.Count - 1
-                    virtualcol = col + 1
-                    If .Columns(col).Visible = True Then XLWkShts.Columns(virtualcol).AutoFit()
+                    If .Columns(col).Visible = True Then
+                        virtualcol += 1
+                        XLWkShts.Columns(virtualcol).AutoFit()
+                    End If
                 Next col
             End With
 
