@@ -542,7 +542,7 @@ Err_:
             Dim _cellString As String = String.Empty
             Dim hOffset As Integer
             Dim vOffset As Integer = DG_Report.Top
-            Dim headerFont As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim headerFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
             Dim strFormat As New StringFormat
             hOffset = DG_Report.Left
 
@@ -562,6 +562,7 @@ Err_:
             GxPrint.DrawLine(Pens.Black, DG_Report.Left, DG_Report.Top, hOffset, DG_Report.Top)
             'Draw Bottom Line 
             GxPrint.DrawLine(Pens.Black, DG_Report.Left, vOffset + DG_Report.Rows.Item(0).Height, hOffset, vOffset + DG_Report.Rows.Item(0).Height)
+            headerFont.Dispose()
         Catch ex As Exception
         End Try
     End Sub
@@ -588,8 +589,8 @@ Err_:
     Private Sub DrawGridViewRows(ByVal GxPrint As Graphics)
         Try
             Dim RowNumber As Integer = 1
-            Dim regularFont As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Regular)
-            Dim headerFont As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim regularFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
+            Dim headerFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
             Dim vOffset As Integer = DG_Report.Top
 
             Dim hOffset As Integer
@@ -648,6 +649,8 @@ Err_:
             Next
             'Draw Last Vertical Lines
             GxPrint.DrawLine(Pens.Black, j, DG_Report.Top, j, vOffset)
+            regularFont.Dispose()
+            headerFont.Dispose()
         Catch ex As Exception
         End Try
     End Sub

@@ -910,7 +910,7 @@ ErrHandler:
 
             Dim strHeader As String = String.Empty
             Dim iStart As Integer = DG_Report.Top
-            Dim f As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim f As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
             Dim drawFormat As New StringFormat()
             Dim idx As Integer = DG_Report.Left
 
@@ -928,6 +928,7 @@ ErrHandler:
             GxPrint.DrawLine(Pens.Black, DG_Report.Left, DG_Report.Top, idx, DG_Report.Top)
             GxPrint.DrawLine(Pens.Black, DG_Report.Left, iStart + DG_Report.Rows(0).Height, idx, iStart + DG_Report.Rows(0).Height)
 
+            f.Dispose()
 
         Catch ex As Exception
         End Try
@@ -956,8 +957,8 @@ ErrHandler:
         Try
 
             Dim i As Integer = 1
-            Dim f As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Regular)
-            Dim f1 As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim f As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
+            Dim f1 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
             Dim iBottom As Integer = DG_Report.Top
             Dim iStart As Integer
@@ -1016,6 +1017,9 @@ ErrHandler:
             Next
 
             GxPrint.DrawLine(Pens.Black, sRight, DG_Report.Top, sRight, iBottom)
+
+            f.Dispose()
+            f1.Dispose()
 
         Catch ex As Exception
         End Try
