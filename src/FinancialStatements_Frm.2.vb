@@ -617,6 +617,12 @@ Partial Public Class FinancialStatements_Frm
 ErrorHandler:
         ' Every runtime error in the sub ends here. If the database can no longer be reached the
         ' form is disposed; otherwise the user only sees a generic message.
+        If rs.State <> ObjectStateEnum.adStateClosed Then
+            rs.Close()
+        End If
+        If con.State <> ObjectStateEnum.adStateClosed Then
+            con.Close()
+        End If
         GlobalSubs.DBCheckCommunicated()
         If Not GlobalSubs.DBConnected Then
             Me.Dispose()
