@@ -3,6 +3,8 @@ Partial Public Class FinancialStatements_Frm
     Inherits System.Windows.Forms.Form
 
     Sub Populate_AccSelection_TV()
+        Dim CB As New ADODB.Connection
+        Dim CF As New ADODB.Connection
         Try
             ' Without a fiscal year the method returns before clearing anything, so the grid keeps
             ' its previous rows.
@@ -20,8 +22,6 @@ Partial Public Class FinancialStatements_Frm
             Dim FilterCount As Integer
             Dim ColCount, X As Integer
             Dim XCount As Integer
-            Dim CB As New ADODB.Connection
-            Dim CF As New ADODB.Connection
             Dim RS, RS2 As New ADODB.Recordset
             Dim ErrN As Integer
 
@@ -101,7 +101,6 @@ Partial Public Class FinancialStatements_Frm
 100:                    ErrN = 100
                         RS.MoveNext()
                     Next
-                    CF.Close()
                     ' The closing Net Income After Tax row is appended only to a full Profit &
                     ' Loss hierarchy, never in accounts-only mode.
                     If Stat_Type_Lst.Text = "Profit & Loss" And AccountsOnly = False Then
@@ -145,7 +144,10 @@ Partial Public Class FinancialStatements_Frm
                 Next
                 CB.Close()
             End If
+            CF.Close()
         Catch ex As Exception
+            If CF.State <> ADODB.ObjectStateEnum.adStateClosed Then CF.Close()
+            If CB.State <> ADODB.ObjectStateEnum.adStateClosed Then CB.Close()
             ' If the database is no longer reachable, the form is disposed instead of showing the
             ' retry message.
             DBCheckCommunicated()
@@ -182,6 +184,7 @@ Partial Public Class FinancialStatements_Frm
 
             Next
         Next
+        CF.Close()
     End Sub
     Sub Expand()
         On Error Resume Next
@@ -260,6 +263,7 @@ Partial Public Class FinancialStatements_Frm
             End If
             RS.Close()
             CF.Close()
+            CF2.Close()
         Else
             ' The loop runs backwards so that RemoveAt does not shift rows that have not been
             ' visited yet.
@@ -380,7 +384,10 @@ Partial Public Class FinancialStatements_Frm
         Try
             If DG_Report.Rows.Count > 1 Then
                 DG_Report.ContextMenuStrip = ContextMenuStrip1
-                If e.Button = Windows.Forms.MouseButtons.Right Then AddHandler ContextMenuStrip1.Click, AddressOf ContextMenuStrip1_Click
+                If e.Button = Windows.Forms.MouseButtons.Right Then
+                    RemoveHandler ContextMenuStrip1.Click, AddressOf ContextMenuStrip1_Click
+                    AddHandler ContextMenuStrip1.Click, AddressOf ContextMenuStrip1_Click
+                End If
 
             Else
                 DG_Report.ContextMenuStrip = Nothing
@@ -406,7 +413,7 @@ Partial Public Class FinancialStatements_Frm
     End Sub
     Private Sub DG_Report_RowLeave(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG_Report.RowLeave
         On Error Resume Next
-        If DG_Report.SelectedRows Is Nothing Then
+        If DG_Report.SelectedRows.Count = 0 Then
             HideSelectedItemsToolStripMenuItem.Enabled = False
             Hideselecteditems_CMItem.Enabled = False
             KeepOnlySelectedItemsToolStripMenuItem.Enabled = False
