@@ -130,6 +130,7 @@ Partial Public Class FinancialStatements_Frm
             objPopup.Width = Me.Width
             objPopup.Height = Me.Height
             objPopup.ShowDialog()
+            objPopup.Dispose()
         Catch exp As Exception
             MessageBox.Show(exp.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -173,7 +174,7 @@ Partial Public Class FinancialStatements_Frm
             ' Page coordinates mirror where the grid sits on the form, using DG_Report.Left and
             ' Top as the print origin.
             Dim distanceFromTop As Integer = DG_Report.Top
-            Dim objFont As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim objFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
             Dim objFormat As New StringFormat
             Dim distanceMoved As Integer
 
@@ -194,6 +195,7 @@ Partial Public Class FinancialStatements_Frm
 
             'Draw Header Bottom Line
             GxPrint.DrawLine(Pens.Black, DG_Report.Left, distanceFromTop + DG_Report.Rows(0).Height, distanceMoved, distanceFromTop + DG_Report.Rows(0).Height)
+            objFont.Dispose()
 
         Catch exp As Exception
         End Try
@@ -202,7 +204,7 @@ Partial Public Class FinancialStatements_Frm
     Public Sub PrepareHeader(ByVal GxPrint As Graphics)
         Try
             'PRINT HEADER
-            Dim objFontHeader As New Font(New FontFamily("Arial"), 10, FontStyle.Bold)
+            Dim objFontHeader As New Font("Arial", 10, FontStyle.Bold)
             Dim str_FiscalYear_Hdr, str_FiscalYear_Data, Project_Cost_Category_Hdr, Project_Cost_Category_Data, Period_Hdr, Period_Data As String
             Dim InitialStart As Integer = DG_Report.Left
 
@@ -236,6 +238,7 @@ Partial Public Class FinancialStatements_Frm
                 End If
                 GxPrint.DrawString(Period_Data, objFontHeader, Brushes.Black, 150, 75)
             End If
+            objFontHeader.Dispose()
 
         Catch exp As Exception
         End Try
@@ -244,8 +247,8 @@ Partial Public Class FinancialStatements_Frm
     Private Sub DrawGridViewRows(ByVal GxPrint As Graphics)
         Try
             Dim rowsIndex As Integer = 1
-            Dim objFont As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Regular)
-            Dim objFontHdr As New Font(New FontFamily("Microsoft Sans Serif"), 10, FontStyle.Bold)
+            Dim objFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
+            Dim objFontHdr As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
             Dim distanceFromTop As Integer = DG_Report.Top
             Dim totalTop As Integer
             Dim distanceMoved As Integer
@@ -264,7 +267,7 @@ Partial Public Class FinancialStatements_Frm
                         strToPrint = String.Empty
                         ' A DBNull cell prints as empty text.
                         If Not IsDBNull(gCell.Value) Then
-                            strToPrint = CType(gCell.Value, String)
+                            strToPrint = CType(gCell.FormattedValue, String)
                         End If
                         If strToPrint = "Total" Then
                             GxPrint.DrawString(strToPrint, objFontHdr, Brushes.Black, distanceFromLeft, distanceFromTop)
@@ -297,11 +300,13 @@ Partial Public Class FinancialStatements_Frm
             Next
             ' The closing right border runs from the grid top down by one header band plus every
             ' row height. It sits at the right edge reached by the last row.
-            distanceFromTop += DG_Report.Rows(0).Height
+            distanceFromTop = DG_Report.Top + DG_Report.Rows(0).Height
             For Ctr = 0 To DG_Report.RowCount - 1
                 distanceFromTop += DG_Report.Rows(Ctr).Height
             Next Ctr
             GxPrint.DrawLine(Pens.Black, distanceMoved, DG_Report.Top, distanceMoved, distanceFromTop)
+            objFont.Dispose()
+            objFontHdr.Dispose()
         Catch exp As Exception
         End Try
     End Sub
