@@ -17,6 +17,7 @@ Partial Public Class FinancialStatements_Frm
         ' A static cursor is used so that RecordCount returns a real count; a forward-only cursor
         ' would report -1.
         Rs1.Open(SqlStat1, Conn1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        Try
         If Rs1.RecordCount > 0 Then
             Rs1.MoveFirst()
             ' Only rows whose Name matches one of the settings below are changed. Rows with other
@@ -55,9 +56,12 @@ Partial Public Class FinancialStatements_Frm
                 End If
                 Rs1.MoveNext()
             Loop
+        End If
+        Finally
+            If Rs1.EditMode <> EditModeEnum.adEditNone Then Rs1.CancelUpdate()
             Rs1.Close()
             Conn1.Close()
-        End If
+        End Try
     End Sub
 
     Private Sub LevelSelection_Cbx_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles LevelSelection_Cbx.SelectedIndexChanged
