@@ -903,7 +903,8 @@ Partial Class FinancialStatements_Frm
         '
         Me.AccountsOnly_Mitem.BackColor = System.Drawing.Color.White
         Me.AccountsOnly_Mitem.Name = "AccountsOnly_Mitem"
-        Me.AccountsOnly_Mitem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.AccountsOnly_Mitem.ShortcutKeys = CType(((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift) _
+            Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
         Me.AccountsOnly_Mitem.Size = New System.Drawing.Size(245, 22)
         Me.AccountsOnly_Mitem.Text = "Accounts Only"
         '
