@@ -24,6 +24,11 @@ Partial Public Class GE_Frm
 
         TransID_Txt.Text = ""
         TransDesc_Txt.Text = ""
+        TransactionType_Cbx.Text = ""
+        InvoiceNo_Txt.Text = ""
+        CheckNo_Txt.Text = ""
+        InvoiceDueDate_Dtp.Value = Today
+        PaymentDueDate_Dtp.Value = Today
 
         Dr_Entry.Rows.Clear()
         Cr_Entry.Rows.Clear()
@@ -99,8 +104,7 @@ Partial Public Class GE_Frm
 
             ' Only the first GE row for the entry is read.
             If Record3.RecordCount > 0 Then
-                ' A null field leaves the control showing its earlier value, because only
-                ' TransID_Txt and TransDesc_Txt are cleared above.
+                ' A null field leaves the control showing the cleared value set above.
                 If Not IsDBNull(Record3.Fields("Trans_Type").Value) Then
                     TransactionType_Cbx.Text = Record3.Fields("Trans_Type").Value
                 End If
@@ -220,6 +224,9 @@ Partial Public Class GE_Frm
 ' Any error above lands here, with grids and header possibly half-filled. If the database is gone,
 ' the form is disposed rather than left open.
 ErrorHandler:
+        If Conn IsNot Nothing AndAlso Conn.State <> ObjectStateEnum.adStateClosed Then Conn.Close()
+        If Conn_2 IsNot Nothing AndAlso Conn_2.State <> ObjectStateEnum.adStateClosed Then Conn_2.Close()
+        If Conn3 IsNot Nothing AndAlso Conn3.State <> ObjectStateEnum.adStateClosed Then Conn3.Close()
         DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()
@@ -315,6 +322,8 @@ ErrorHandler:
         Exit Sub
 
 ErrorHandler:
+        If Conn IsNot Nothing AndAlso Conn.State <> ObjectStateEnum.adStateClosed Then Conn.Close()
+        If Conn_2 IsNot Nothing AndAlso Conn_2.State <> ObjectStateEnum.adStateClosed Then Conn_2.Close()
         DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()
