@@ -31,8 +31,8 @@ Partial Public Class GE_Frm
         TransNo_Txt.BackColor = Color.WhiteSmoke
         TransDesc_Txt.BackColor = Color.White
         
-        ' In every branch, entering Edit clears the loaded check and invoice numbers and resets
-        ' both due dates to today. Only which fields are editable differs by type.
+        ' Entering Edit clears the check and invoice numbers and resets the due dates to today,
+        ' except for the fields that the transaction type edits. Which fields are editable differs by type.
         If TransactionType_Cbx.Text = "Depreciation" Then
             CheckNo_Txt.ReadOnly = True
             CheckNo_Txt.BackColor = Color.WhiteSmoke
@@ -67,9 +67,7 @@ Partial Public Class GE_Frm
                     PaymentDueDate_Dtp.Enabled = False
                     InvoiceDueDate_Dtp.Enabled = True
                     PaymentDueDate_Dtp.Value = Today
-                    InvoiceDueDate_Dtp.Value = Today
                     CheckNo_Txt.Text = ""
-                    InvoiceNo_Txt.Text = ""
                 Else
                     ' Prepaid Expenses, Expenses Payment, Payment to Vendor and Other Payments
                     ' edit the check number and payment due date.
@@ -80,9 +78,7 @@ Partial Public Class GE_Frm
                         InvoiceNo_Txt.BackColor = Color.WhiteSmoke
                         PaymentDueDate_Dtp.Enabled = True
                         InvoiceDueDate_Dtp.Enabled = False
-                        PaymentDueDate_Dtp.Value = Today
                         InvoiceDueDate_Dtp.Value = Today
-                        CheckNo_Txt.Text = ""
                         InvoiceNo_Txt.Text = ""
                     Else
                         If TransactionType_Cbx.Text = "Expenses Payment" Then
@@ -92,9 +88,7 @@ Partial Public Class GE_Frm
                             InvoiceNo_Txt.BackColor = Color.WhiteSmoke
                             PaymentDueDate_Dtp.Enabled = True
                             InvoiceDueDate_Dtp.Enabled = False
-                            PaymentDueDate_Dtp.Value = Today
                             InvoiceDueDate_Dtp.Value = Today
-                            CheckNo_Txt.Text = ""
                             InvoiceNo_Txt.Text = ""
                         Else
                             If TransactionType_Cbx.Text = "Payment to Vendor" Then
@@ -104,9 +98,7 @@ Partial Public Class GE_Frm
                                 InvoiceNo_Txt.BackColor = Color.WhiteSmoke
                                 PaymentDueDate_Dtp.Enabled = True
                                 InvoiceDueDate_Dtp.Enabled = False
-                                PaymentDueDate_Dtp.Value = Today
                                 InvoiceDueDate_Dtp.Value = Today
-                                CheckNo_Txt.Text = ""
                                 InvoiceNo_Txt.Text = ""
                             Else
                                 If TransactionType_Cbx.Text = "Other Payments" Then
@@ -116,9 +108,7 @@ Partial Public Class GE_Frm
                                     InvoiceNo_Txt.BackColor = Color.WhiteSmoke
                                     PaymentDueDate_Dtp.Enabled = True
                                     InvoiceDueDate_Dtp.Enabled = False
-                                    PaymentDueDate_Dtp.Value = Today
                                     InvoiceDueDate_Dtp.Value = Today
-                                    CheckNo_Txt.Text = ""
                                     InvoiceNo_Txt.Text = ""
                                 Else
                                     ' Depreciation, Accruals/Payables and any unlisted type allow
@@ -439,8 +429,12 @@ Partial Public Class GE_Frm
             '200:
         End If
 
+        RFindTrans1.Close()
+        dbconnect1.Close()
         Exit Sub
 L1:
+        If RFindTrans1.State = ObjectStateEnum.adStateOpen Then RFindTrans1.Close()
+        If dbconnect1.State = ObjectStateEnum.adStateOpen Then dbconnect1.Close()
         ' If the database can no longer be reached, the form is disposed. Otherwise the user only
         ' gets a message.
         DBCheckCommunicated()
