@@ -18,6 +18,7 @@ Partial Public Class GE_Frm
         Dim Profityr_Cmd As New ADODB.Command
         Dim Profityr_RS As New ADODB.Recordset
         Dim ProfityrSQL As String
+        Dim TransBegun As Boolean
 
         Dim PeriodCn As New ADODB.Connection
         Dim PeriodCmd As New ADODB.Command
@@ -57,9 +58,9 @@ Partial Public Class GE_Frm
 
         For counter = 0 To Profityr_RS.RecordCount - 1
 
-            ' Both bounds are strict. A date equal to FirstDayinFY or LastDayinFY matches no year,
-            ' so the lock check never applies to it.
-            If (Convert.ToDateTime(TransDate_Dtp.Value) > Profityr_RS.Fields("FirstDayinFY").Value) And (Convert.ToDateTime(TransDate_Dtp.Value) < Profityr_RS.Fields("LastDayinFY").Value) Then
+            ' Both bounds are inclusive. A date equal to FirstDayinFY or LastDayinFY belongs to
+            ' that year.
+            If (Convert.ToDateTime(TransDate_Dtp.Value).Date >= Profityr_RS.Fields("FirstDayinFY").Value) And (Convert.ToDateTime(TransDate_Dtp.Value).Date <= Profityr_RS.Fields("LastDayinFY").Value) Then
 
                 ' The first matching year that is not "Locked" ends the search. A locked match
                 ' refuses the delete.
@@ -84,9 +85,10 @@ Partial Public Class GE_Frm
 
         Profityr_Cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Profityr_Cn.Open()
-        ' From here the writes run inside transactions on three connections. They are committed at
+        ' From here the writes run inside one transaction on this connection. It is committed at
         ' the end or rolled back under RollBackTrans.
         Profityr_Cn.BeginTrans()
+        TransBegun = True
 
         Profityr_Cmd.ActiveConnection = Profityr_Cn
         Profityr_Cmd.CommandText = "Delete from Transactions where Transactions.Trans_Id='" & Replace(Convert.ToString(TransID), "'", "''") & "'"
@@ -140,7 +142,7 @@ Partial Public Class GE_Frm
             If Dr_Entry.Item(0, x).Value <> "" And Dr_Entry.Item(1, x).Value <> "" And Dr_Entry.Item(2, x).Value <> "" And Dr_Entry.Item(3, x).Value <> 0 Then
 
                 PeriodSQL = "select * from Movements where Movements.Acc_ID = '" & Replace(Convert.ToString(Dr_Entry.Item(1, x).Value), "'", "''") & "' and Movements.FiscalYear ='" & Replace(Convert.ToString(FiscalYear), "'", "''") & "'"
-                Mov_Newprofityr_RS.Open(PeriodSQL, Mov_Newprofityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                Mov_Newprofityr_RS.Open(PeriodSQL, Profityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
                 CatCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                 CatSQL = "select COA.Cat from COA where COA.Acc_ID= '" & Replace(Convert.ToString(Dr_Entry.Item(1, x).Value), "'", "''") & "'"
@@ -234,7 +236,7 @@ Partial Public Class GE_Frm
                 CurrentPeriodTaxBalance = CurrentPeriodTaxBalance + Dr_Entry.Item(5, x).Value
             Next
             PeriodSQL = "select * from Movements where Movements.Acc_ID = '2030003' and Movements.FiscalYear ='" & Replace(Convert.ToString(FiscalYear), "'", "''") & "'"
-            Mov_Newprofityr_RS.Open(PeriodSQL, Mov_Newprofityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            Mov_Newprofityr_RS.Open(PeriodSQL, Profityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             If Mov_Newprofityr_RS.RecordCount > 0 Then
                 Mov_Newprofityr_RS.MoveFirst()
                 ' A DBNull tax value is left as it is rather than turned negative.
@@ -253,7 +255,7 @@ Partial Public Class GE_Frm
             If Cr_Entry.Item(0, x).Value <> "" And Cr_Entry.Item(1, x).Value <> "" And Cr_Entry.Item(2, x).Value <> "" And Cr_Entry.Item(3, x).Value <> 0 Then
 
                 PeriodSQL = "select * from Movements where Movements.Acc_ID = '" & Replace(Convert.ToString(Cr_Entry.Item(1, x).Value), "'", "''") & "' and Movements.FiscalYear ='" & Replace(Convert.ToString(FiscalYear), "'", "''") & "'"
-                Mov_Newprofityr_RS.Open(PeriodSQL, Mov_Newprofityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                Mov_Newprofityr_RS.Open(PeriodSQL, Profityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
                 CatCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                 CatSQL = "select COA.Cat from COA where COA.Acc_ID= '" & Replace(Convert.ToString(Cr_Entry.Item(1, x).Value), "'", "''") & "'"
@@ -328,7 +330,7 @@ Partial Public Class GE_Frm
         Next
 
         PeriodSQL = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & Replace(Convert.ToString(FiscalYear), "'", "''") & "'"
-        Mov_Newprofityr_RS.Open(PeriodSQL, Mov_Newprofityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        Mov_Newprofityr_RS.Open(PeriodSQL, Profityr_Cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         If Mov_Newprofityr_RS.RecordCount > 0 Then
             Mov_Newprofityr_RS.MoveFirst()
             ' Assigns rather than adds, because the total already started from the stored value.
@@ -379,7 +381,7 @@ Partial Public Class GE_Frm
 
 RollBackTrans:
         If Profityr_Cn.State = 1 Then
-            Profityr_Cn.RollbackTrans()
+            If TransBegun Then Profityr_Cn.RollbackTrans()
             Profityr_Cn.Close()
         End If
         If Mov_Newprofityr_Cn.State = 1 Then
@@ -390,6 +392,8 @@ RollBackTrans:
             Mov_Profityr_Cn.RollbackTrans()
             Mov_Profityr_Cn.Close()
         End If
+        If CatRS.State = 1 Then CatRS.Close()
+        If CatCn.State = 1 Then CatCn.Close()
         ' If the database cannot be reached, the form disposes itself instead of showing the retry
         ' message.
         Call DBCheckCommunicated()
