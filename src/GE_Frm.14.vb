@@ -74,7 +74,7 @@ Partial Public Class GE_Frm
 
     Private Sub TransactionType_Cbx_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionType_Cbx.GotFocus
 
-        Dim TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Bold))
+        Static TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Bold))
 
         TransactionType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransactionType_Lbl.Font = TransTypeSelectfont
@@ -83,7 +83,7 @@ Partial Public Class GE_Frm
     End Sub
 
     Private Sub TransactionType_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionType_Cbx.LostFocus
-        Dim TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Regular))
+        Static TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Regular))
 
         TransactionType_Lbl.BackColor = Color.Transparent
         TransactionType_Lbl.Font = TransTypeSelectfont
@@ -95,8 +95,8 @@ Partial Public Class GE_Frm
         On Error Resume Next
         BeginNewRow(Cr_Entry)
 
-        Dim Fontsize As New Font("Level0f", 8.25!, (FontStyle.Regular))
-        Dim Fontsize2 As New Font("Level0f", 8.25!, (FontStyle.Bold))
+        Static Fontsize As New Font("Level0f", 8.25!, (FontStyle.Regular))
+        Static Fontsize2 As New Font("Level0f", 8.25!, (FontStyle.Bold))
         Save_Btm.Enabled = False
 
         ' Every header font is reset to regular first, so only the header of the column being
@@ -176,14 +176,14 @@ Partial Public Class GE_Frm
 
         If EditMode = True Then
 
-            If e.ColumnIndex = 1 And Dr_Entry.Columns(0).ReadOnly = False Then
+            If e.ColumnIndex = 1 And Cr_Entry.Columns(1).ReadOnly = False Then
                 If Cr_Entry.CurrentCell.Value = "" Then
                     AccountList_Frm.FromForm = Me.Name
                     AccountList_Frm.AccTag = CrAccount
                     AccountList_Frm.GroupFilter_Cbx.Enabled = False
                     AccountList_Frm.ShowDialog()
                 End If
-            ElseIf e.ColumnIndex = 0 And Dr_Entry.Columns(1).ReadOnly = False Then
+            ElseIf e.ColumnIndex = 0 And Cr_Entry.Columns(0).ReadOnly = False Then
                 If Cr_Entry.CurrentCell.Value = "" Then
                     ShowAccID = False
                     AccountList_Frm.FromForm = Me.Name
@@ -231,7 +231,7 @@ Partial Public Class GE_Frm
                 Desc2.HeaderCell.Style.ForeColor = Color.White
             End If
 
-            Dim FontSize As New Font("Level0f", 8.25!, (FontStyle.Regular))
+            Static FontSize As New Font("Level0f", 8.25!, (FontStyle.Regular))
             Account2.HeaderCell.Style.Font = FontSize
             AccID2.HeaderCell.Style.Font = FontSize
             DrCr2.HeaderCell.Style.Font = FontSize
@@ -269,6 +269,7 @@ Partial Public Class GE_Frm
                 If Cr_Entry.CurrentCell.Value <> "" Then
 
                     SQL = "select * from COA where COA.Account = ? and COA.type = 'Account'"
+                    Err.Clear()
                     RS.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     RS.Open()
                     Cmd.ActiveConnection = RS
@@ -278,6 +279,11 @@ Partial Public Class GE_Frm
                     ' size of 4.
                     Cmd.Parameters.Append(Cmd.CreateParameter("Account", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Max(1, Len(CStr(Cr_Entry.CurrentCell.Value))), CStr(Cr_Entry.CurrentCell.Value)))
                     RS2.Open(Cmd, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+                    If Err.Number <> 0 Then
+                        MsgBox(Err.Description, MsgBoxStyle.Critical)
+                        RS.Close()
+                        Exit Sub
+                    End If
 
                     ' A static cursor reports a real RecordCount, so 0 here reliably means no COA
                     ' row of type 'Account' has this name.
@@ -318,6 +324,7 @@ Partial Public Class GE_Frm
                 If IsNumeric(Cr_Entry.CurrentCell.Value) Then
 
                     SQL = "select * from COA where COA.Acc_ID = ? and COA.type = 'Account'"
+                    Err.Clear()
                     RS.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     RS.Open()
                     Cmd.ActiveConnection = RS
@@ -325,6 +332,11 @@ Partial Public Class GE_Frm
                     ' The number is sent as text, in the same way as the account name above.
                     Cmd.Parameters.Append(Cmd.CreateParameter("Acc_ID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Max(1, Len(CStr(Cr_Entry.CurrentCell.Value))), CStr(Cr_Entry.CurrentCell.Value)))
                     RS2.Open(Cmd, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+                    If Err.Number <> 0 Then
+                        MsgBox(Err.Description, MsgBoxStyle.Critical)
+                        RS.Close()
+                        Exit Sub
+                    End If
 
                     If RS2.RecordCount = 0 Then
                         Cr_Entry.CurrentCell.Style.ForeColor = Color.Red
