@@ -449,7 +449,7 @@ Partial Public Class GE_Frm
     End Sub
 
     Private Sub Edit_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Edit_Btm.Click
-        On Error Resume Next
+        On Error GoTo FiscalYearCheckFailed
 
         Dim Connection As New ADODB.Connection
         Dim Command As New ADODB.Command
@@ -472,9 +472,9 @@ Partial Public Class GE_Frm
 
             For Index As Integer = 0 To RecordSet.RecordCount - 1 Step +1
 
-                ' Both date bounds are strict, so a transaction dated exactly on FirstDayinFY or
-                ' LastDayinFY matches no fiscal year here and editing goes ahead.
-                If CDate(TransDate_Dtp.Value) > RecordSet.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) < RecordSet.Fields("LastDayinFY").Value Then
+                ' Both date bounds are inclusive, so a transaction dated exactly on FirstDayinFY or
+                ' LastDayinFY belongs to that fiscal year.
+                If CDate(TransDate_Dtp.Value) >= RecordSet.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= RecordSet.Fields("LastDayinFY").Value Then
                     If RecordSet.Fields("Status").Value = "Locked" Then
                         MsgBox("This Transaction can not be edited because Fiscal Year: " + FiscalYear + " is already closed!", MsgBoxStyle.Critical, Me.Text)
                         TransDate_Dtp.Focus() : RecordSet.Close() : Connection.Close()
@@ -491,7 +491,13 @@ Partial Public Class GE_Frm
         RecordSet.Close() : Connection.Close()
 
         ' Edit() is reached unless the matching year is Locked.
+        On Error Resume Next
         Edit()
+        Exit Sub
+FiscalYearCheckFailed:
+        If (RecordSet.State And ObjectStateEnum.adStateOpen) <> 0 Then RecordSet.Close()
+        If (Connection.State And ObjectStateEnum.adStateOpen) <> 0 Then Connection.Close()
+        MsgBox("The fiscal year status could not be checked, so this transaction can not be edited now." & vbNewLine & Err.Description, MsgBoxStyle.Critical, Me.Text)
     End Sub
 
     Private Sub PLugDrDiff_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PLugDrDiff_Btm.Click
