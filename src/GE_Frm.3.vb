@@ -207,7 +207,7 @@ Partial Public Class GE_Frm
             TransNo_Txt.Focus()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -331,7 +331,7 @@ Partial Public Class GE_Frm
     Private Sub Dr_Entry_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Dr_Entry.CellContentDoubleClick
         On Error Resume Next
         If EditMode = True Then
-            If e.ColumnIndex = 1 And Dr_Entry.Columns(0).ReadOnly = False Then
+            If e.ColumnIndex = 1 And Dr_Entry.Columns(1).ReadOnly = False Then
                 If Dr_Entry.CurrentCell.Value = "" Then
                     AccountList_Frm.FromForm = Me.Name
                     AccountList_Frm.AccTag = DrAccount
@@ -340,7 +340,7 @@ Partial Public Class GE_Frm
                     AccountList_Frm.GroupFilter_Cbx.Enabled = False
                     AccountList_Frm.ShowDialog()
                 End If
-            ElseIf e.ColumnIndex = 0 And Dr_Entry.Columns(1).ReadOnly = False Then
+            ElseIf e.ColumnIndex = 0 And Dr_Entry.Columns(0).ReadOnly = False Then
                 If Dr_Entry.CurrentCell.Value = "" Then
                     ShowAccID = False
                     AccountList_Frm.FromForm = Me.Name
@@ -462,7 +462,7 @@ Partial Public Class GE_Frm
                     ' A static cursor is used so that RecordCount gives a real count. A
                     ' forward-only cursor reports -1, which would never match the zero test below.
                     rs.Open(SQL, conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
-                    Dim rowcount As Integer
+                    Dim rowcount As Integer = -1
                     rowcount = rs.RecordCount
                     ' No match: the name turns red, the typed text goes to SearchTxt, the cell is
                     ' emptied and the picker opens with its group filter off.
@@ -476,7 +476,7 @@ Partial Public Class GE_Frm
                         Dr_Entry.CurrentCell.Value = Nothing
                         AccountList_Frm.GroupFilter_Cbx.Enabled = False
                         AccountList_Frm.ShowDialog()
-                    Else
+                    ElseIf rowcount > 0 Then
                         Dr_Entry.CurrentCell.Style.ForeColor = Color.Black
                         ' A match fills the Account ID from Acc_Id, so name and ID always describe
                         ' the same account.
@@ -508,7 +508,7 @@ Partial Public Class GE_Frm
                     ' the SQL.
                     cmd.Parameters.Append(cmd.CreateParameter("AccID", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, CStr(Dr_Entry.CurrentCell.Value)))
                     rs.Open(cmd, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
-                    Dim rowcount As Integer
+                    Dim rowcount As Integer = -1
                     rowcount = rs.RecordCount
                     If rowcount = 0 Then
                         Dr_Entry.CurrentCell.Style.ForeColor = Color.Red
@@ -518,7 +518,7 @@ Partial Public Class GE_Frm
                         Dr_Entry.CurrentCell.Value = Nothing
                         AccountList_Frm.GroupFilter_Cbx.Enabled = False
                         AccountList_Frm.ShowDialog()
-                    Else
+                    ElseIf rowcount > 0 Then
                         Dr_Entry.CurrentCell.Style.ForeColor = Color.Black
                         Dr_Entry.Rows(Dr_Entry.CurrentCell.RowIndex).Cells(0).Value = rs.Fields("Account").Value
                         Dr_Entry(2, e.RowIndex).Value = "Dr"
