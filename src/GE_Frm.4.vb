@@ -3,6 +3,8 @@ Imports System.Drawing.Imaging
 Partial Public Class GE_Frm
     Inherits System.Windows.Forms.Form
 
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' A row whose amount won't convert makes the addition fail; On Error Resume Next skips that
     ''' assignment, so the row adds nothing and no error is shown.
@@ -113,8 +115,12 @@ Partial Public Class GE_Frm
             e.Paint(e.CellBounds, DataGridViewPaintParts.All)
 
             Dim copy As Bitmap = My.Resources.run16x16
-            Dim newIcon As Icon = Icon.FromHandle(copy.GetHicon())
+            Dim hIcon As IntPtr = copy.GetHicon()
+            Dim newIcon As Icon = Icon.FromHandle(hIcon)
             e.Graphics.DrawIcon(newIcon, e.CellBounds.Left + 3, e.CellBounds.Top + 3)
+            newIcon.Dispose()
+            DestroyIcon(hIcon)
+            copy.Dispose()
 
             ' This stops the default painting from covering the icon.
             e.Handled = True
@@ -172,9 +178,9 @@ Partial Public Class GE_Frm
 
             Else
                 If e.KeyChar = "0" Then
-                    ' The zero check reads TransNo_Txt, not the cell being edited, and it drops
-                    ' every zero while that text starts with "0".
-                    If TransNo_Txt.Text.StartsWith("0") Then    'Avoiding start with zero
+                    ' The zero check reads the cell being edited, and it drops a zero only
+                    ' while that text is empty.
+                    If Dr_Entry.EditingControl.Text = "" Then    'Avoiding start with zero
                         e.Handled = True
                     End If
                 Else
@@ -192,7 +198,7 @@ Partial Public Class GE_Frm
                 End If
             Else
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then    'Avoiding start with zero
+                    If Dr_Entry.EditingControl.Text = "" Then    'Avoiding start with zero
                         e.Handled = True
                     End If
                 Else
@@ -224,7 +230,7 @@ Partial Public Class GE_Frm
 
             Else
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then    'Avoiding start with zero
+                    If Cr_Entry.EditingControl.Text = "" Then    'Avoiding start with zero
                         e.Handled = True
                     End If
                 Else
@@ -242,7 +248,7 @@ Partial Public Class GE_Frm
                 End If
             Else
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then    'Avoiding start with zero
+                    If Cr_Entry.EditingControl.Text = "" Then    'Avoiding start with zero
                         e.Handled = True
                     End If
                 Else
