@@ -41,7 +41,7 @@ Partial Public Class GE_Frm
 
         Conn.BeginTrans()
         Command.ActiveConnection = Conn
-        Command1.ActiveConnection = Conn1
+        Command1.ActiveConnection = Conn
 
         Conn1.BeginTrans()
 
@@ -90,6 +90,7 @@ Partial Public Class GE_Frm
                 If Tax.Visible = True Then
                     TotalTax = TotalTax + Dr_Entry.Item(5, i).Value
                     Dr_Amt = Dr_Entry.Item(5, i).Value
+                    Cr_Amt = 0
 
                     Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, Tax_Position, DrCr) values ('" & "2030003" & "', '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Dr_Amt & ", " & Cr_Amt & ", '" & "Sales Tax Paid: " & ReplaceApost(Dr_Entry.Rows(i).Cells(0).Value) & "', " & i & "," & 1 & ", ?)"
                     SetTextParameters(Command1, Dr_Entry.Rows.Item(i).Cells(2).Value)
@@ -127,7 +128,7 @@ Partial Public Class GE_Frm
 
         Conn2.BeginTrans()
 
-        Command2.ActiveConnection = Conn2
+        Command2.ActiveConnection = Conn
 
         Command2.CommandText = "Insert into GE (Trans_ID, Fiscal_Year, Trans_No, Trans_Desc, Trans_Date, Trans_Type, Invoice_No, InvoiceDue_Date, Check_No, CheckDue_Date) values ('" & TransID & "', '" & FiscalYear & "'," & TransNo & ", '" & ReplaceApost(TransDesc_Txt.Text) & "',' " & Convert.ToDateTime(TransDate_Dtp.Text) & "', ? ,'" & ReplaceApost(InvoiceNo_Txt.Text) & "','" & InvoiceDueDate_Dtp.Value & "','" &
             ReplaceApost(CheckNo_Txt.Text) & "','" & PaymentDueDate_Dtp.Value & "')"
@@ -139,7 +140,7 @@ Partial Public Class GE_Frm
         QStr3 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
         Conn3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         Conn3.Open()
-        RS3.Open(QStr3, Conn3, 3, 3)
+        RS3.Open(QStr3, Conn, 3, 3)
         If RS3.RecordCount > 0 Then
             RS3.MoveFirst()
             If RS3.Fields(Period).Value Is DBNull.Value Then
@@ -161,7 +162,7 @@ Partial Public Class GE_Frm
         Conn5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         Conn5.Open()
         Conn5.BeginTrans()
-        Command5.ActiveConnection = Conn5
+        Command5.ActiveConnection = Conn
 
         'Dr
         For i = 0 To Dr_Entry.RowCount - 1
@@ -352,7 +353,7 @@ Partial Public Class GE_Frm
         If TotalTax > 0 Then
             QStr1 = "select * from Movements where Movements.Acc_ID = '2030003' and Movements.FiscalYear ='" & FiscalYear & "'"
 
-            RS5.Open(QStr1, Conn5, 3, 3)
+            RS5.Open(QStr1, Conn, 3, 3)
             If RS5.RecordCount > 0 Then
                 RS5.MoveFirst()
                 If RS5.Fields(Period).Value Is DBNull.Value Then
@@ -561,7 +562,7 @@ Partial Public Class GE_Frm
 
         'Advance
         QStr1 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
-        RS5.Open(QStr1, Conn5, 3, 3)
+        RS5.Open(QStr1, Conn, 3, 3)
 
 
         If RS5.RecordCount > 0 Then
@@ -623,6 +624,14 @@ Partial Public Class GE_Frm
         InfoAll = Main_Frm.ToolStripStatusLabel.Text
         Exit Sub
 errorHandler:
+
+        If RS5.State = 1 Then
+            If RS5.EditMode <> ADODB.EditModeEnum.adEditNone Then RS5.CancelUpdate()
+            RS5.Close()
+        End If
+        If RS4.State = 1 Then RS4.Close()
+        If Conn4.State = 1 Then Conn4.Close()
+        If Conn3.State = 1 Then Conn3.Close()
 
         If Conn.State = 1 Then
             Conn.RollbackTrans()

@@ -64,7 +64,7 @@ Partial Public Class GE_Frm
         objCon.Open()
         objCon.BeginTrans()
 
-        OpenRecordset(objrs, objCon, s_SQL_entry, TransID)
+        OpenRecordset(objrs, dbCon, s_SQL_entry, TransID)
 
         If objrs.RecordCount > 0 Then
             objrs.MoveFirst()
@@ -108,7 +108,7 @@ Partial Public Class GE_Frm
         objConGE.Open()
         objConGE.BeginTrans()
 
-        OpenRecordset(objrsGE, objConGE, s_SQL, TransID)
+        OpenRecordset(objrsGE, dbCon, s_SQL, TransID)
 
         ' When no GE row exists for TransID, the header fields are skipped without an error.
         If objrsGE.RecordCount > 0 Then
@@ -138,11 +138,10 @@ Partial Public Class GE_Frm
                 & "Data Source=" & FolderPath & DBFileName _
                 & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
 
-        ' This connection never begins a transaction. A row added below stays in the table even if
-        ' the later steps roll back.
+        ' A row added below is written through dbCon, so it rolls back with the later steps.
         UDR.Open()
 
-        OpenRecordset(objrs_UDR, UDR, s_SQL_UDR, FiscalYear)
+        OpenRecordset(objrs_UDR, dbCon, s_SQL_UDR, FiscalYear)
         ' Both month values are read before any change, with Null taken as 0. When no row exists,
         ' a new one is added and both values stay 0.
         If objrs_UDR.RecordCount > 0 Then
@@ -189,7 +188,7 @@ Partial Public Class GE_Frm
                 If Dr_Entry.Item(0, a).Value <> "" And Dr_Entry.Item(1, a).Value <> 0 And Dr_Entry.Item(2, a).Value <> "" And Dr_Entry.Item(3, a).Value <> 0 Then
                     Dim sSql_Dr = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear = ?"
 
-                    OpenRecordset(objrs1, objCon1, sSql_Dr, Dr_Entry.Item(1, a).Value, FiscalYear)
+                    OpenRecordset(objrs1, dbCon, sSql_Dr, Dr_Entry.Item(1, a).Value, FiscalYear)
 
                     AccInfo1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" _
                         & "Data Source=" & FolderPath & DBFileName _
@@ -287,7 +286,7 @@ Partial Public Class GE_Frm
             ' and a missing row is created with it.
             If Tax.Visible Then
                 Dim sSql_TaxAmount = "select * from Movements where Movements.Acc_ID = '2030003' and Movements.FiscalYear = ?"
-                OpenRecordset(objrs1, objCon1, sSql_TaxAmount, FiscalYear)
+                OpenRecordset(objrs1, dbCon, sSql_TaxAmount, FiscalYear)
 
                 If objrs1.RecordCount > 0 Then
                     objrs1.MoveFirst()
@@ -319,7 +318,7 @@ Partial Public Class GE_Frm
                 If Cr_Entry.Item(0, a).Value <> "" And Cr_Entry.Item(1, a).Value <> 0 And Cr_Entry.Item(2, a).Value <> "" And Cr_Entry.Item(3, a).Value <> 0 Then
                     Dim sSql_Cr = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear = ?"
 
-                    OpenRecordset(objrs1, objCon1, sSql_Cr, Cr_Entry.Item(1, a).Value, FiscalYear)
+                    OpenRecordset(objrs1, dbCon, sSql_Cr, Cr_Entry.Item(1, a).Value, FiscalYear)
 
                     AccInfo1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" _
                         & "Data Source=" & FolderPath & DBFileName _
@@ -402,7 +401,7 @@ Partial Public Class GE_Frm
             ' gives 1000 + 100 - 150 = 950.
             Dim s_SQL_Cash_Old = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear = ?"
 
-            OpenRecordset(objrs1, objCon1, s_SQL_Cash_Old, FiscalYear)
+            OpenRecordset(objrs1, dbCon, s_SQL_Cash_Old, FiscalYear)
             If objrs1.RecordCount > 0 Then
                 objrs1.MoveFirst()
                 objrs1.Fields(Period).Value = NewUDR
@@ -433,7 +432,7 @@ Partial Public Class GE_Frm
             If Dr_Entry.Item(0, a2).Value <> "" And Dr_Entry.Item(1, a2).Value <> 0 And Dr_Entry.Item(2, a2).Value <> "" And Dr_Entry.Item(3, a2).Value <> 0 Then
                 Dim sSql_Dr = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear = ?"
 
-                OpenRecordset(objrs1, objCon1, sSql_Dr, Dr_Entry.Item(1, a2).Value, FiscalYear)
+                OpenRecordset(objrs1, dbCon, sSql_Dr, Dr_Entry.Item(1, a2).Value, FiscalYear)
 
                 AccInfo1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" _
                     & "Data Source=" & FolderPath & DBFileName _
@@ -538,7 +537,7 @@ Partial Public Class GE_Frm
         ' Period amount.
         If Tax.Visible Then
             Dim sSql_TaxAmount = "select * from Movements where Movements.Acc_ID = '2030003' and Movements.FiscalYear = ?"
-            OpenRecordset(objrs1, objCon1, sSql_TaxAmount, FiscalYear)
+            OpenRecordset(objrs1, dbCon, sSql_TaxAmount, FiscalYear)
 
             If objrs1.RecordCount > 0 Then
                 objrs1.MoveFirst()
@@ -574,7 +573,7 @@ Partial Public Class GE_Frm
             If Cr_Entry.Item(0, a2).Value <> "" And Cr_Entry.Item(1, a2).Value <> 0 And Cr_Entry.Item(2, a2).Value <> "" And Cr_Entry.Item(3, a2).Value <> 0 Then
                 Dim sSql_Cr = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear = ?"
 
-                OpenRecordset(objrs1, objCon1, sSql_Cr, Cr_Entry.Item(1, a2).Value, FiscalYear)
+                OpenRecordset(objrs1, dbCon, sSql_Cr, Cr_Entry.Item(1, a2).Value, FiscalYear)
 
                 AccInfo1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" _
                     & "Data Source=" & FolderPath & DBFileName _
@@ -673,7 +672,7 @@ Partial Public Class GE_Frm
         Dim s_SQL_Cash = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear = ?"
         ' Both month columns of account 3010001 are written as totals here. Both started from the
         ' stored values read earlier.
-        OpenRecordset(objrs1, objCon1, s_SQL_Cash, FiscalYear)
+        OpenRecordset(objrs1, dbCon, s_SQL_Cash, FiscalYear)
         If objrs1.RecordCount > 0 Then
             objrs1.MoveFirst()
             objrs1.Fields(OldPeriod).Value = OldUDR
@@ -682,9 +681,8 @@ Partial Public Class GE_Frm
         End If
 
 SavingIsOver2:
-        ' Each connection has its own transaction, and they commit one after another in this
-        ' order. They do not commit as one unit. If a later step fails, ErrHandler rolls back only
-        ' the connections that are still open.
+        ' Every write above went through dbCon, so its commit saves the whole change as one unit.
+        ' The other connections commit empty transactions.
         If dbCon.State = ObjectStateEnum.adStateOpen Then
             dbCon.CommitTrans()
             dbCon.Close()

@@ -279,7 +279,7 @@ Partial Public Class SO_Frm
         Cnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Cnn.Open()
         Cnn.BeginTrans()
-        Cmd.ActiveConnection = Cnn
+        Cmd.ActiveConnection = SaveCnn
         Cmd.CommandText = "Insert into SO (Trans_ID, Fiscal_Year, Trans_No, Trans_Desc, Trans_Date, SO_No, SO_Date, Customer_ID, CustomerAcc_ID, SalesAcc_ID, Salesperson, Job,Payment_Terms, Due_Date, Subtotal, Tax, Total, Status) values ('" & TransID & "', '" & FiscalYear & "'," & TransNo & ", ?,' " & TransDate_Dtp.Value & "',?,'" & OrderDate_Dtp.Value & "',?,'" & CustomerAccID & "', '" & SalesAccID & "', ?, ?, ?, '" & DueDate_Dtp.Value & "', " & InvSubtotal & ", " & InvTax & ", " & InvTotal & ",'Open')"
         AddTextParam(Cmd, TransDesc_Txt.Text)
         AddTextParam(Cmd, OrderNo_Txt.Text)
@@ -292,7 +292,7 @@ Partial Public Class SO_Frm
         SCnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         SCnn.Open()
         SCnn.BeginTrans()
-        SCmd.ActiveConnection = SCnn
+        SCmd.ActiveConnection = SaveCnn
 
 
         For i As Integer = 0 To DG_Entry.RowCount - 1
@@ -329,9 +329,9 @@ Partial Public Class SO_Frm
         InfoAll = Main_Frm.ToolStripStatusLabel.Text
 
 
-        ' Each insert ran on its own connection and transaction, so nothing is committed until all
-        ' three inserts, SavedDone and the success message have run. Commits then go in the order
-        ' header, order, lines.
+        ' Every insert ran on SaveCnn, in its one transaction, so nothing is committed until all
+        ' three inserts, SavedDone and the success message have run; the other connections commit
+        ' empty transactions.
         If SaveCnn.State = ObjectStateEnum.adStateOpen Then
             SaveCnn.CommitTrans()
             SaveCnn.Close()

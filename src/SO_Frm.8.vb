@@ -220,7 +220,7 @@ Partial Public Class SO_Frm
         Cnn1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
         Cnn1.Open()
         Cnn1.BeginTrans()
-        Cmd1.ActiveConnection = Cnn1
+        Cmd1.ActiveConnection = Cnn
         Cmd1.CommandText = "Update SO " &
                             "set SO.Trans_Desc=?" &
                             ", SO.SO_No=?" &
@@ -255,7 +255,7 @@ Partial Public Class SO_Frm
         Cnn3.Open()
         Cnn3.BeginTrans()
         sSQLCmd = "select * from SO_Details where SO_Details.Trans_ID = ?"
-        Cmd3.ActiveConnection = Cnn3
+        Cmd3.ActiveConnection = Cnn
         Cmd3.CommandText = sSQLCmd
         AddTextParam(Cmd3, TransID_Txt.Text)
         ' Cursor type 3 and lock type 3 are the ADO static cursor and optimistic lock; the static
@@ -293,8 +293,8 @@ Partial Public Class SO_Frm
 
         Rs3.Close()
 
-        ' Each of the three connections commits its own transaction, in this order, only after
-        ' every statement above has succeeded.
+        ' Every statement above ran on Cnn, so its commit saves the order as one unit, only after
+        ' every statement has succeeded; the other connections commit empty transactions.
         If Cnn.State = 1 Then
             Cnn.CommitTrans()
             Cnn.Close()

@@ -97,14 +97,14 @@ Partial Public Class SO_Frm
         DB_Conn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
         DB_Conn2.Open()
         DB_Conn2.BeginTrans()
-        DB_Comm2.ActiveConnection = DB_Conn2
+        DB_Comm2.ActiveConnection = DB_Conn
         DB_Comm2.CommandText = "Delete from SO where SO.Trans_Id='" & Replace(TransID, "'", "''") & "'"
         DB_Comm2.Execute()
 
         DB_Conn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
         DB_Conn4.Open()
         DB_Conn4.BeginTrans()
-        DB_Comm4.ActiveConnection = DB_Conn4
+        DB_Comm4.ActiveConnection = DB_Conn
         DB_Comm4.CommandText = "Delete from SO_Details where SO_Details.Trans_Id='" & Replace(TransID, "'", "''") & "'"
         DB_Comm4.Execute()
 
