@@ -64,7 +64,7 @@ Partial Public Class GE_Frm
         RS4.Close()
         Conn4.Close()
 
-        Command.CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date, Amount, Trans_Desc, Origin) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & Username & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & TransAmount & ", '" &
+        Command.CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date, Amount, Trans_Desc, Origin) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & Username & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & Convert.ToString(TransAmount, System.Globalization.CultureInfo.InvariantCulture) & ", '" &
         ReplaceApost(TransDesc_Txt.Text) & "','" & Origin & "')"
         Command.Execute()
 
@@ -83,7 +83,7 @@ Partial Public Class GE_Frm
                     Cr_Amt = Dr_Entry.Item(3, i).Value
 
                 End If
-                Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, Tax_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Dr_Amt & ", " & Cr_Amt & ", '" & ReplaceApost(Dr_Entry.Rows.Item(i).Cells(4).Value) & "', " & i & "," & 0 & ", ?)"
+                Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, Tax_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Convert.ToString(Dr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Cr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(Dr_Entry.Rows.Item(i).Cells(4).Value) & "', " & i & "," & 0 & ", ?)"
                 SetTextParameters(Command1, Dr_Entry.Rows.Item(i).Cells(1).Value, Dr_Entry.Rows.Item(i).Cells(2).Value)
                 Command1.Execute()
 
@@ -92,7 +92,7 @@ Partial Public Class GE_Frm
                     Dr_Amt = Dr_Entry.Item(5, i).Value
                     Cr_Amt = 0
 
-                    Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, Tax_Position, DrCr) values ('" & "2030003" & "', '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Dr_Amt & ", " & Cr_Amt & ", '" & "Sales Tax Paid: " & ReplaceApost(Dr_Entry.Rows(i).Cells(0).Value) & "', " & i & "," & 1 & ", ?)"
+                    Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, Tax_Position, DrCr) values ('" & "2030003" & "', '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Convert.ToString(Dr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Cr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", '" & "Sales Tax Paid: " & ReplaceApost(Dr_Entry.Rows(i).Cells(0).Value) & "', " & i & "," & 1 & ", ?)"
                     SetTextParameters(Command1, Dr_Entry.Rows.Item(i).Cells(2).Value)
                     Command1.Execute()
 
@@ -113,7 +113,7 @@ Partial Public Class GE_Frm
 
                 End If
 
-                Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Dr_Amt & ", " & Cr_Amt & ", '" & ReplaceApost(Cr_Entry.Rows.Item(i).Cells(4).Value) & "', " & i & ", ?)"
+                Command1.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & Convert.ToString(Dr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", " & Convert.ToString(Cr_Amt, System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(Cr_Entry.Rows.Item(i).Cells(4).Value) & "', " & i & ", ?)"
                 SetTextParameters(Command1, Cr_Entry.Rows.Item(i).Cells(1).Value, Cr_Entry.Rows.Item(i).Cells(2).Value)
                 Command1.Execute()
 

@@ -41,7 +41,7 @@ Partial Public Class GE_Frm
         dbCon.BeginTrans() 'Begin transaction...
 
         cmd.ActiveConnection = dbCon
-        cmd.CommandText = "Update Transactions set Amount=" & TransAmount _
+        cmd.CommandText = "Update Transactions set Amount=" & Convert.ToString(TransAmount, System.Globalization.CultureInfo.InvariantCulture) _
             & ", Trans_Date=?, Trans_Desc=?, Last_Updated=? where Transactions.Trans_ID=?"
         ' Jet binds ? markers by position, so these four values must stay in the same order as the
         ' markers in the text.
@@ -759,6 +759,22 @@ ErrHandler:
         If objConGE.State = ObjectStateEnum.adStateOpen Then
             objConGE.RollbackTrans()
             objConGE.Close()
+        End If
+
+        If objrs_AccInfo1.State = ObjectStateEnum.adStateOpen Then
+            objrs_AccInfo1.Close()
+        End If
+
+        If AccInfo1.State = ObjectStateEnum.adStateOpen Then
+            AccInfo1.Close()
+        End If
+
+        If objrs_UDR.State = ObjectStateEnum.adStateOpen Then
+            objrs_UDR.Close()
+        End If
+
+        If UDR.State = ObjectStateEnum.adStateOpen Then
+            UDR.Close()
         End If
 
         ' If the database cannot be reached after the check, the form disposes itself instead of
