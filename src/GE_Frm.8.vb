@@ -1,6 +1,9 @@
 Partial Public Class GE_Frm
     Inherits System.Windows.Forms.Form
 
+    Private ReadOnly LabelBoldFont As New Font("Level0f", 8.25, FontStyle.Bold)
+    Private ReadOnly LabelRegularFont As New Font("Level0f", 8.25, FontStyle.Regular)
+
     ''' <summary>
     ''' Returns the form to browse mode after a delete. Both grids are emptied and made read-only,
     ''' the header fields are blanked, and the transaction number is cleared and focused so the next
@@ -288,7 +291,7 @@ Partial Public Class GE_Frm
             Save_Btm.Enabled = False
         End If
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim GridFont As Font = LabelBoldFont
 
         ' The label stays highlighted while the picker has focus. LostFocus restores the
         ' transparent, black, regular style.
@@ -307,7 +310,7 @@ Partial Public Class GE_Frm
 
         On Error Resume Next
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim GridFont As Font = LabelRegularFont
         TransDate_Lbl.BackColor = Color.Transparent
         TransDate_Lbl.ForeColor = Color.Black
         TransDate_Lbl.Font = GridFont
@@ -322,7 +325,7 @@ Partial Public Class GE_Frm
 
         On Error Resume Next
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim GridFont As Font = LabelBoldFont
 
         Dr_Entry.ClearSelection()
         Cr_Entry.ClearSelection()
@@ -341,7 +344,7 @@ Partial Public Class GE_Frm
 
         On Error Resume Next
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim GridFont As Font = LabelRegularFont
 
         TransDesc_Lbl.Font = GridFont
         TransDesc_Lbl.BackColor = Color.Transparent
