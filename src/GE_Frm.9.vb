@@ -37,14 +37,14 @@ Partial Public Class GE_Frm
 29:     rst1.Open(SQLT1, cnn1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 30:     If rst1.RecordCount > 0 Then : rst1.MoveFirst()
 31:         For i = 0 To rst1.RecordCount - 1
-32:             If Convert.ToDateTime(TransDate_Dtp.Value) >= rst1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) <= rst1.Fields("LastDayinFY").Value Then
+32:             If Convert.ToDateTime(TransDate_Dtp.Value.Date) >= rst1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value.Date) <= rst1.Fields("LastDayinFY").Value Then
 33:                 If rst1.Fields("Status").Value <> "Locked" Then GoTo 100
-34:                 MsgBox("No Transactions can be made to a locked Fiscal Year!" & vbCrLf & "Fiscal Year: " & FiscalYear & " is closed.", vbOKOnly, "Journal Entry") : TransDate_Dtp.Focus() : Exit Sub
+34:                 MsgBox("No Transactions can be made to a locked Fiscal Year!" & vbCrLf & "Fiscal Year: " & rst1.Fields("FY").Value & " is closed.", vbOKOnly, "Journal Entry") : rst1.Close() : cnn1.Close() : TransDate_Dtp.Focus() : Exit Sub
 35:             End If
 36:             rst1.MoveNext()
 37:         Next
-38:         MsgBox("Activation is required for any new fiscal year! After activating the fiscal year, you will be able to post entries to it.", vbOKOnly, Me.Text) : TransDate_Dtp.Focus() : Exit Sub
 39:     End If
+38:     MsgBox("Activation is required for any new fiscal year! After activating the fiscal year, you will be able to post entries to it.", vbOKOnly, Me.Text) : rst1.Close() : cnn1.Close() : TransDate_Dtp.Focus() : Exit Sub
 100:    FiscalYear = rst1.Fields("FY").Value : TransMonth = Month(TransDate_Dtp.Value) : FiscalYear_Cbx.Text = FiscalYear
 101:    If i <> rst1.RecordCount - 1 Then : rst1.MoveNext()
 102:        If rst1.Fields("OB_CF").Value = "Y" Then
@@ -101,6 +101,8 @@ Partial Public Class GE_Frm
 153:    End If
 154:    Exit Sub
 1:      MsgBox("An error has occurred. Please try again later!", vbOKOnly, Me.Text)
+        If rst1 IsNot Nothing AndAlso rst1.State <> ADODB.ObjectStateEnum.adStateClosed Then rst1.Close()
+        If cnn1 IsNot Nothing AndAlso cnn1.State <> ADODB.ObjectStateEnum.adStateClosed Then cnn1.Close()
     End Sub
 
     Private Sub SelectAcc_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectDrAcc_Btm.Click
