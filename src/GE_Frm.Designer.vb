@@ -1015,7 +1015,7 @@ Partial Class GE_Frm
         Me.DeleteCrRow_Btm.Name = "DeleteCrRow_Btm"
         Me.DeleteCrRow_Btm.Size = New System.Drawing.Size(58, 40)
         Me.DeleteCrRow_Btm.TabIndex = 19
-        Me.DeleteCrRow_Btm.Text = "Delete Row\"
+        Me.DeleteCrRow_Btm.Text = "Delete Row"
         Me.DeleteCrRow_Btm.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.DeleteCrRow_Btm.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.ToolTip1.SetToolTip(Me.DeleteCrRow_Btm, "Delete Row")
