@@ -123,7 +123,7 @@ Public Class GlobalSubs
     ''' following year when needed.
     ''' </summary>
     Public Shared Sub CalculateBalance(ByVal FiscalYear As String, ByVal Acc_ID As String)
-        On Error Resume Next
+        On Error GoTo 0
 
         'Balances
         Dim ScnDBConn As New Connection
@@ -240,7 +240,7 @@ Public Class GlobalSubs
         If lmo.RecordCount > 0 Then
             ' The following year is marked for an opening-balance refresh only when its OB_CF is
             ' "Y"; otherwise it is left untouched.
-            If lmo.Fields("OB_CF").Value = "Y" Then
+            If Not IsDBNull(lmo.Fields("OB_CF").Value) AndAlso lmo.Fields("OB_CF").Value = "Y" Then
                 lmo.Fields("OB_Refresh").Value = "Y"
                 lmo.Update()
             End If
