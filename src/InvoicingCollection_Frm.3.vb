@@ -324,7 +324,7 @@ Partial Public Class InvoicingCollection_Frm
 
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
