@@ -272,6 +272,8 @@ Partial Public Class InvoicingCollection_Frm
 
                 ' With no matching rows the grid stays empty from the clear above, and no Total
                 ' row is added.
+                rst.Close()
+                cnOpen.Close()
                 Exit Sub
             End If
 
@@ -316,9 +318,8 @@ Partial Public Class InvoicingCollection_Frm
                 If Status_Cbx.Text = "Paid" Or Status_Cbx.Text = "Partially Paid" Then
                     ssql = ssql & " and SI.Status = '" & ReplaceApost(Status_Cbx.Text) & "'"
                 ElseIf Status_Cbx.Text = "Outstanding" Then
-                    ' Outstanding means due strictly after today and Overdue strictly before. An
-                    ' unpaid invoice due today matches neither filter.
-                    ssql = ssql & " and SI.Due_Date > #" & Format(Today, "yyyy/MM/dd") & "# and SI.Status not in ('Paid', 'Partially Paid') "
+                    ' Outstanding means due today or later and Overdue strictly before today.
+                    ssql = ssql & " and SI.Due_Date >= #" & Format(Today, "yyyy/MM/dd") & "# and SI.Status not in ('Paid', 'Partially Paid') "
                 ElseIf Status_Cbx.Text = "Overdue" Then
                     ssql = ssql & " and SI.Due_Date < #" & Format(Today, "yyyy/MM/dd") & "# and SI.Status not in ('Paid', 'Partially Paid') "
                 End If
@@ -335,7 +336,15 @@ Partial Public Class InvoicingCollection_Frm
 
 
             If WC = True Then
-                If WCOperator_Cbx.Text = "Contains" Then
+                If ColName = "CustomerAcc_ID" Then
+                    If WCOperator_Cbx.Text = "Contains" Then
+                        ssql = ssql & " and SI." & ColName & " in (Select Acc_ID from COA where COA.Account like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%')"
+                    ElseIf WCOperator_Cbx.Text = "Doesn't contain" Then
+                        ssql = ssql & " and SI." & ColName & " not in (Select Acc_ID from COA where COA.Account like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%')"
+                    Else
+                        ssql = ssql & " and SI." & ColName & " " & [Operator] & " '" & GetAcc_ID(WCCriteria_Txt.Text) & "'"
+                    End If
+                ElseIf WCOperator_Cbx.Text = "Contains" Then
                     ssql = ssql & " and SI." & ColName & " like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%'"
                 ElseIf WCOperator_Cbx.Text = "Doesn't contain" Then
                     ssql = ssql & " and SI." & ColName & " not like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%'"
@@ -472,8 +481,12 @@ Partial Public Class InvoicingCollection_Frm
 
             Else
 
+                rst.Close()
+                cnOpen.Close()
                 Exit Sub
             End If
+            rst.Close()
+            cnOpen.Close()
         ElseIf Type_Cbx.Text = "Receipts" Then
             Select Case Sort_Btm.Text
                 Case "Trans Date"
@@ -508,7 +521,15 @@ Partial Public Class InvoicingCollection_Frm
 
 
             If WC = True Then
-                If WCOperator_Cbx.Text = "Contains" Then
+                If ColName = "CustomerAcc_ID" Then
+                    If WCOperator_Cbx.Text = "Contains" Then
+                        ssql = ssql & " and RC." & ColName & " in (Select Acc_ID from COA where COA.Account like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%')"
+                    ElseIf WCOperator_Cbx.Text = "Doesn't contain" Then
+                        ssql = ssql & " and RC." & ColName & " not in (Select Acc_ID from COA where COA.Account like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%')"
+                    Else
+                        ssql = ssql & " and RC." & ColName & " " & [Operator] & " '" & GetAcc_ID(WCCriteria_Txt.Text) & "'"
+                    End If
+                ElseIf WCOperator_Cbx.Text = "Contains" Then
                     ssql = ssql & " and RC." & ColName & " like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%'"
                 ElseIf WCOperator_Cbx.Text = "Doesn't contain" Then
                     ssql = ssql & " and RC." & ColName & " not like '%" & ReplaceApost(WCCriteria_Txt.Text) & "%'"
@@ -601,14 +622,19 @@ Partial Public Class InvoicingCollection_Frm
                 DG_Report.Rows.Add()
                 DG_Report.Item(0, DG_Report.RowCount - 1).Value = "Total"
                 For i = 0 To DG_Report.RowCount - 2
-                    ' Only receipt header rows are summed. The balance is the receipt amount less
-                    ' the amount in column 10, which is filled on the header row only when the
-                    ' receipt has exactly one detail line.
+                    ' Receipt amounts are summed from header rows only. Applied amounts in column
+                    ' 10 come from the header row when the receipt has one detail line, or from its
+                    ' detail rows when it has several; each is subtracted from that receipt's balance.
                     If (DG_Report.Item(1, i).Value <> "") Then
+                        J = i
                         OverAllTotal += DG_Report.Item(6, i).Value
                         AmtReceived += DG_Report.Item(10, i).Value
                         DG_Report.Item(11, i).Value = DG_Report.Item(6, i).Value - DG_Report.Item(10, i).Value
                         DG_Report.Item(11, i).Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                        Balance = OverAllTotal - AmtReceived
+                    Else
+                        AmtReceived += DG_Report.Item(10, i).Value
+                        DG_Report.Item(11, J).Value = DG_Report.Item(11, J).Value - DG_Report.Item(10, i).Value
                         Balance = OverAllTotal - AmtReceived
                     End If
 
@@ -627,8 +653,12 @@ Partial Public Class InvoicingCollection_Frm
 
             Else
 
+                rst.Close()
+                cnOpen.Close()
                 Exit Sub
             End If
+            rst.Close()
+            cnOpen.Close()
 
         End If
 
@@ -636,6 +666,10 @@ Partial Public Class InvoicingCollection_Frm
 ' Any error in the run lands here, and rows already added stay in the grid. If the database
 ' connection is gone the form is disposed; otherwise a general message is shown.
 err_Renamed:
+        If rst1.State = ObjectStateEnum.adStateOpen Then rst1.Close()
+        If cnOpen1.State = ObjectStateEnum.adStateOpen Then cnOpen1.Close()
+        If rst.State = ObjectStateEnum.adStateOpen Then rst.Close()
+        If cnOpen.State = ObjectStateEnum.adStateOpen Then cnOpen.Close()
         DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()
