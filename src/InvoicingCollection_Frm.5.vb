@@ -159,8 +159,8 @@ Partial Public Class InvoicingCollection_Frm
         ' Receipts keep the linked invoice in column 7, and the other report types use column 6.
         ' These numbers must match the columns JumpToDoc reads.
         If Type_Cbx.Text <> "Receipts" Then
-            If e.ColumnIndex = 1 Or e.ColumnIndex = 6 Then
-                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value <> "" Then
+            If (e.ColumnIndex = 1 Or e.ColumnIndex = 6) And e.RowIndex >= 0 Then
+                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
                     ' JumpToDoc does not reset AppStarting; the next CellMouseMove sets Hand or
                     ' Default again.
                     DG_Report.Cursor = Cursors.AppStarting
@@ -169,8 +169,8 @@ Partial Public Class InvoicingCollection_Frm
                 End If
             End If
         Else
-            If e.ColumnIndex = 1 Or e.ColumnIndex = 7 Then
-                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value <> "" Then
+            If (e.ColumnIndex = 1 Or e.ColumnIndex = 7) And e.RowIndex >= 0 Then
+                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
                     DG_Report.Cursor = Cursors.AppStarting
 
                     JumpToDoc()
@@ -214,6 +214,7 @@ Partial Public Class InvoicingCollection_Frm
                                 SO_Frm.Show()
                                 SO_Frm.Focus()
                             End If
+                            Conn.Close()
                             Exit Sub
                         End If
 
@@ -252,6 +253,7 @@ Partial Public Class InvoicingCollection_Frm
                                     SI_Frm.Show()
                                     SI_Frm.Focus()
                                 End If
+                                Conn.Close()
                                 Exit Sub
                             End If
 
@@ -281,6 +283,7 @@ Partial Public Class InvoicingCollection_Frm
                                 SI_Frm.Show()
                                 SI_Frm.Focus()
                             End If
+                            Conn.Close()
                             Exit Sub
                         End If
 
@@ -309,6 +312,7 @@ Partial Public Class InvoicingCollection_Frm
                                     RC_Frm.Show()
                                     RC_Frm.Focus()
                                 End If
+                                Conn.Close()
                                 Exit Sub
                             End If
 
@@ -338,6 +342,7 @@ Partial Public Class InvoicingCollection_Frm
                                 RC_Frm.Show()
                                 RC_Frm.Focus()
                             End If
+                            Conn.Close()
                             Exit Sub
                         End If
 
@@ -365,6 +370,7 @@ Partial Public Class InvoicingCollection_Frm
                                     SI_Frm.Show()
                                     SI_Frm.Focus()
                                 End If
+                                Conn.Close()
                                 Exit Sub
                             End If
 
@@ -410,16 +416,16 @@ err_:
         On Error Resume Next
 
         If Type_Cbx.Text <> "Receipts" Then
-            If e.ColumnIndex = 1 Or e.ColumnIndex = 6 Then
-                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value <> "" Then
+            If (e.ColumnIndex = 1 Or e.ColumnIndex = 6) And e.RowIndex >= 0 Then
+                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
                     DG_Report.Cursor = Cursors.AppStarting
 
                     JumpToDoc()
                 End If
             End If
         Else
-            If e.ColumnIndex = 1 Or e.ColumnIndex = 7 Then
-                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value <> "" Then
+            If (e.ColumnIndex = 1 Or e.ColumnIndex = 7) And e.RowIndex >= 0 Then
+                If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
                     DG_Report.Cursor = Cursors.AppStarting
 
                     JumpToDoc()
@@ -472,7 +478,7 @@ err_:
     Private Sub DG_Report_CellMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DG_Report.CellMouseUp
         On Error Resume Next
 
-        If (e.ColumnIndex = 1 Or e.ColumnIndex = 6) And e.RowIndex >= 0 Then
+        If (e.ColumnIndex = 1 Or (e.ColumnIndex = 6 And Type_Cbx.Text <> "Receipts")) And e.RowIndex >= 0 Then
             If DG_Report.Item(e.ColumnIndex, e.RowIndex).Value <> "" Then
                 DG_Report.Cursor = Cursors.AppStarting
 
