@@ -699,10 +699,9 @@ Partial Public Class InvoicingCollection_Frm
         'Add Autofitting
         For l As Integer = 0 To DG_Report.Columns.Count - 1
 
-            m = l + 1
-
             If DG_Report.Columns(l).Visible = True Then
 
+                m = m + 1
                 xl.Columns(m).AutoFit()
 
             End If
@@ -833,10 +832,9 @@ Err_Handler:
         'Add Autofitting
         For l As Integer = 0 To DG_Report.Columns.Count - 1
 
-            m = l + 1
-
             If DG_Report.Columns(l).Visible = True Then
 
+                m = m + 1
                 xl.Columns(m).AutoFit()
 
             End If
