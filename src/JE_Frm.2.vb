@@ -353,10 +353,10 @@ Partial Public Class JE_Frm
         On Error Resume Next
 
         If EditMode = True Then
-            If e.ColumnIndex = 1 And DG_Entry.Columns(0).ReadOnly = False Then
+            If e.ColumnIndex = 1 And DG_Entry.Columns(1).ReadOnly = False Then
                 AccountList_Frm.FromForm = Me.Name
                 AccountList_Frm.ShowDialog()
-            ElseIf e.ColumnIndex = 0 And DG_Entry.Columns(1).ReadOnly = False Then
+            ElseIf e.ColumnIndex = 0 And DG_Entry.Columns(0).ReadOnly = False Then
                 ShowAccID = False
                 AccountList_Frm.FromForm = Me.Name
                 AccountList_Frm.ShowDialog()
