@@ -99,9 +99,9 @@ Partial Public Class JE_Frm
                     End If
                 End If
             Else
-                ' A zero is rejected when TransNo_Txt starts with "0", whatever the cell holds.
+                ' A zero is rejected when the cell's text is only "0", so no repeated leading zero.
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then
+                    If DG_Entry.EditingControl.Text = "0" Then
                         e.Handled = True
                     End If
                 Else
@@ -119,7 +119,7 @@ Partial Public Class JE_Frm
                 End If
             Else
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then
+                    If DG_Entry.EditingControl.Text = "0" Then
                         e.Handled = True
                     End If
                 Else
