@@ -51,7 +51,7 @@ Partial Public Class GE_Frm
         Conn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         Conn4.Open()
 
-        RS4.Open(QStr4, Conn4, 3, 3)
+        RS4.Open(QStr4, Conn, 3, 3)
 
         If RS4.Fields(0).Value Is DBNull.Value Then
             TransNo = 1

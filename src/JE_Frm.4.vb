@@ -32,7 +32,7 @@ Partial Public Class JE_Frm
         sql = "select max(Trans_No) from Transactions where Transactions.Type= '" & TransType & "' and Transactions.Fiscal_Year='" & FiscalYear & "'"
         cnn3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         cnn3.Open()
-        rs.Open(sql, cnn3, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
+        rs.Open(sql, cnn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
 
         If rs.Fields(0).Value Is DBNull.Value Then
             TransNo = 1
@@ -45,7 +45,7 @@ Partial Public Class JE_Frm
         rs.Close()
         cnn3.Close()
 
-        cmd.CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date, Amount, Trans_Desc, Origin) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & Username & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & TransAmount & ", '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Origin & "')"
+        cmd.CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date, Amount, Trans_Desc, Origin) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & Username & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Origin & "')"
         cmd.Execute()
 
         Dim DebitVal, CreditVal, RevExVal As Decimal
@@ -60,8 +60,8 @@ Partial Public Class JE_Frm
                     CreditVal = DG_Entry(3, iRow).Value
                 End If
                 cmdI = New ADODB.Command
-                cmdI.ActiveConnection = cnn2
-                cmdI.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & DebitVal & ", " & CreditVal & ", '" & ReplaceApost(DG_Entry.Rows(iRow).Cells(4).Value) & "', " & iRow & ",?)"
+                cmdI.ActiveConnection = cnn
+                cmdI.CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID,Description, Trans_Date, Fiscal_Year ,TransMonth, Debit, Credit, Line_Desc, Line_Position, DrCr) values (?, '" & TransType & "' , '" & TransID & "', '" & ReplaceApost(TransDesc_Txt.Text) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "'," & TransMonth & "," & DebitVal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CreditVal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(DG_Entry.Rows(iRow).Cells(4).Value) & "', " & iRow & ",?)"
                 AppendTextParameter(cmdI, DG_Entry.Rows(iRow).Cells(1).Value)
                 AppendTextParameter(cmdI, DG_Entry.Rows(iRow).Cells(2).Value)
                 cmdI.Execute()
@@ -73,7 +73,7 @@ Partial Public Class JE_Frm
         sql2 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
         cnn3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         cnn3.Open()
-        rsRevEx.Open(sql2, cnn3, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
+        rsRevEx.Open(sql2, cnn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
         If rsRevEx.RecordCount > 0 Then
             rsRevEx.MoveFirst()
             If rsRevEx.Fields(Period).Value Is DBNull.Value Then
@@ -109,7 +109,7 @@ Partial Public Class JE_Frm
             If DG_Entry(0, iRow).Value <> "" And DG_Entry(1, iRow).Value <> 0 And DG_Entry(2, iRow).Value <> "" And DG_Entry(3, iRow).Value <> 0 Then
                 cmd3 = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear = ?"
                 Dim cmdMov As New ADODB.Command
-                cmdMov.ActiveConnection = cnn4
+                cmdMov.ActiveConnection = cnn
                 cmdMov.CommandText = cmd3
                 AppendTextParameter(cmdMov, DG_Entry(1, iRow).Value)
                 AppendTextParameter(cmdMov, FiscalYear)
@@ -245,7 +245,7 @@ Partial Public Class JE_Frm
             End If
         Next
         sql3 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
-        rs.Open(sql3, cnn4, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
+        rs.Open(sql3, cnn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockPessimistic)
 
         If rs.RecordCount > 0 Then
             rs.MoveFirst()
@@ -296,6 +296,10 @@ ErrorMsg:
         If cnn2.State = 1 Then
             cnn2.RollbackTrans()
             cnn2.Close()
+        End If
+
+        If cnn3.State = 1 Then
+            cnn3.Close()
         End If
 
         If cnn4.State = 1 Then

@@ -42,7 +42,7 @@ Partial Public Class JE_Frm
         CN.BeginTrans()
         CMD.ActiveConnection = CN
         CMD.CommandText = "Update Transactions set" &
-        " Amount=" & TransAmount & ", Trans_Date='" & TransDate_Dtp.Value &
+        " Amount=" & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Trans_Date='" & TransDate_Dtp.Value &
         "', Trans_Desc='" & ReplaceApost(TransDesc_Txt.Text) &
         "', Last_Updated='" & Today & " " & TimeOfDay &
         "' where Transactions.Trans_ID='" & SqlText(TransID) & "'"

@@ -100,7 +100,7 @@ Partial Public Class RC_Frm
             " Trans_Desc) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & _
             TransType & "' ,'" & Today & " " & TimeOfDay & "','" & _
             ReplaceApost(Username) & "','" & Convert.ToDateTime(Me.TransDate_Dtp.Text) & _
-            "'," & TransAmount & ", '" & ReplaceApost(Me.TransDesc_Txt.Text) & "')"
+            "'," & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(Me.TransDesc_Txt.Text) & "')"
         RC1.Execute()
 
         'part 2: inputting the receipt (RC) and GL tables
@@ -124,7 +124,7 @@ Partial Public Class RC_Frm
                 "', '" & ReplaceApost(Me.ReceiptType_Cbx.Text) & "','" & ReplaceApost(Me.ReceiptNo_Txt.Text) & _
                 "','" & Me.ReceiptDate_Dtp.Value & "', '" & ReplaceApost(Me.CheckNo_Txt.Text) & _
                 "', '" & ReplaceApost(Me.CustomerBank_Txt.Text) & "', '" & _
-                ReplaceApost(Me.DueDate_Dtp.Text) & "', '" & ReplaceApost(Status) & "'," & TransAmount & ")"
+                ReplaceApost(Me.DueDate_Dtp.Text) & "', '" & ReplaceApost(Status) & "'," & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
 
         RC2.Execute()
 
@@ -140,7 +140,7 @@ Partial Public Class RC_Frm
                 " values ('" & CashAcc_ID & "', '" & TransType & "' , '" & _
                 TransID & "', '" & ReplaceApost(Me.TransDesc_Txt.Text) & _
                 "', '" & CStr(Convert.ToDateTime(Me.TransDate_Dtp.Text)) & "','" & FiscalYear & "', " & TransMonth & _
-                ", " & TransAmount & ", 0,  0, 'Dr' )"
+                ", " & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 0,  0, 'Dr' )"
         RC3.Execute()
 
         RC3.CommandText = _
@@ -149,7 +149,7 @@ Partial Public Class RC_Frm
                 " values ('" & Customer_ID & "', '" & TransType & "' , '" & _
                 TransID & "', '" & ReplaceApost(Me.TransDesc_Txt.Text) & _
                 "', '" & CStr(Convert.ToDateTime(Me.TransDate_Dtp.Text)) & "','" & FiscalYear & "', " & TransMonth & _
-                " , 0 ," & TransAmount & ", 1, 'Cr' )"
+                " , 0 ," & TransAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 1, 'Cr' )"
         RC3.Execute()
 
 

@@ -103,7 +103,7 @@ Partial Public Class SI_Frm
         With DBCmd
             .ActiveConnection = DBConn
             ' Last_Updated is written from the current date and time of day.
-            .CommandText = "Update Transactions set Amount=" & InvTotal & ", Trans_Date='" & TransDate_Dtp.Value & "', Trans_Desc='" & ReplaceApost(TransDesc_Txt.Text) & "', Last_Updated='" & Date.Today & " " & TimeOfDay & "' where Transactions.Trans_ID='" & Replace(TransID_Txt.Text, "'", "''") & "'"
+            .CommandText = "Update Transactions set Amount=" & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Trans_Date='" & TransDate_Dtp.Value & "', Trans_Desc='" & ReplaceApost(TransDesc_Txt.Text) & "', Last_Updated='" & Date.Today & " " & TimeOfDay & "' where Transactions.Trans_ID='" & Replace(TransID_Txt.Text, "'", "''") & "'"
             .Execute()
         End With
 
@@ -118,7 +118,7 @@ Partial Public Class SI_Frm
 
         With SICmd
             .ActiveConnection = SIConn
-            .CommandText = "Update SI set SI.Trans_Desc=' " & ReplaceApost(TransDesc_Txt.Text) & "', SI.Trans_Date='" & TransDate_Dtp.Value & "', SI.SI_No='" & Replace(InvoiceNo_Txt.Text, "'", "''") & "', SI.SI_Date='" & InvoiceDate_Dtp.Value & "', SI.Customer_ID='" & ReplaceApost(CustomerID_Txt.Text) & "', SI.Job='" & ReplaceApost(Job_Txt.Text) & "', SI.Salesperson='" & ReplaceApost(Salesperson_Txt.Text) & "', SI.Payment_Terms='" & ReplaceApost(PaymentTerms_Txt.Text) & "', SI.Due_Date='" & DueDate_Dtp.Value & "', SI.Subtotal=" & InvSubtotal & ", SI.Tax= " & InvTax & ", SI.Total= " & InvTotal & " where SI.Trans_ID='" & Replace(TransID_Txt.Text, "'", "''") & "'"
+            .CommandText = "Update SI set SI.Trans_Desc=' " & ReplaceApost(TransDesc_Txt.Text) & "', SI.Trans_Date='" & TransDate_Dtp.Value & "', SI.SI_No='" & Replace(InvoiceNo_Txt.Text, "'", "''") & "', SI.SI_Date='" & InvoiceDate_Dtp.Value & "', SI.Customer_ID='" & ReplaceApost(CustomerID_Txt.Text) & "', SI.Job='" & ReplaceApost(Job_Txt.Text) & "', SI.Salesperson='" & ReplaceApost(Salesperson_Txt.Text) & "', SI.Payment_Terms='" & ReplaceApost(PaymentTerms_Txt.Text) & "', SI.Due_Date='" & DueDate_Dtp.Value & "', SI.Subtotal=" & InvSubtotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", SI.Tax= " & InvTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", SI.Total= " & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where SI.Trans_ID='" & Replace(TransID_Txt.Text, "'", "''") & "'"
             .Execute()
         End With
 

@@ -61,6 +61,7 @@ Partial Public Class SI_Frm
         With conn0
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD"
             .Open()
+            .BeginTrans()
             rs0.Open(strSQL0, conn0, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rs0.Fields(0).Value Is System.DBNull.Value Then
@@ -71,17 +72,10 @@ Partial Public Class SI_Frm
             TransID = FiscalYear & "-" & TransType & "-" & TransNo
 
             rs0.Clone(LockTypeEnum.adLockUnspecified)
-            .Close()
-        End With
-
-        With conn0
-            .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD"
-            .Open()
-            .BeginTrans()
             With comm0
                 .ActiveConnection = conn0
 
-                .CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date  , Amount, Trans_Desc) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & ReplaceApost(Username) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & InvTotal & ", '" & ReplaceApost(TransDesc_Txt.Text) & "')"
+                .CommandText = "Insert into Transactions (Trans_ID, Trans_No,Fiscal_Year, Type, Date_Created, Created_By, Trans_Date  , Amount, Trans_Desc) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ,'" & Today & " " & TimeOfDay & "','" & ReplaceApost(Username) & "','" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & ReplaceApost(TransDesc_Txt.Text) & "')"
                 .Execute()
 
             End With
@@ -99,7 +93,7 @@ Partial Public Class SI_Frm
                                     & "SI_Date, Customer_ID, CustomerAcc_ID, SalesAcc_ID, Salesperson, Job," _
                                     & "Payment_Terms, Due_Date, Subtotal, Tax, Total, Status, AmtPaid) values ('" & TransID & "', '" & FiscalYear & "'," & TransNo & ", '" & ReplaceApost(TransDesc_Txt.Text) & "',' " & Convert.ToDateTime(TransDate_Dtp.Text) & "','" _
                                      & ReplaceApost(SalesOrder_Txt.Text) & "' ,'" & ReplaceApost(InvoiceNo_Txt.Text) & "','" & InvoiceDate_Dtp.Value & "','" & ReplaceApost(CustomerID_Txt.Text) & "','" & stracc2 & "', '" & stracc & "', '" & ReplaceApost(Salesperson_Txt.Text) & "'," _
-                                     & " '" & ReplaceApost(Job_Txt.Text) & "', '" & ReplaceApost(PaymentTerms_Txt.Text) & "', '" & DueDate_Dtp.Value & "', " & InvSubtotal & ", " & InvTax & ", " & InvTotal & ",'Open', 0)"
+                                     & " '" & ReplaceApost(Job_Txt.Text) & "', '" & ReplaceApost(PaymentTerms_Txt.Text) & "', '" & DueDate_Dtp.Value & "', " & InvSubtotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & InvTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'Open', 0)"
                 .Execute()
 
             End With
@@ -133,17 +127,17 @@ Partial Public Class SI_Frm
                 .ActiveConnection = conn2
                 'Dr Customer Acc
                 .CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID, Trans_Date, Fiscal_Year, Line_Desc, TransMonth, Debit, Credit,  Line_Position, DrCr) values ('" _
-                                & stracc2 & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & "," & InvTotal & ", 0 , 0,'Dr' )"
+                                & stracc2 & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & "," & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 0 , 0,'Dr' )"
                 .Execute()
 
                 'Cr Sales Acc
                 .CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID, Trans_Date, Fiscal_Year, Line_Desc, TransMonth, Debit, Credit,  Line_Position, DrCr) values ('" _
-                                & stracc & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & ", 0, " & InvSubtotal & ",  1,'Cr' )"
+                                & stracc & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & ", 0, " & InvSubtotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",  1,'Cr' )"
                 .Execute()
 
                 'Cr Tax Payable Acc
                 .CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID, Trans_Date, Fiscal_Year, Line_Desc, TransMonth, Debit, Credit,  Line_Position, DrCr) values ('" _
-                                & stracc3 & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Sales Tax Paid: Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & ", 0, " & InvTax & ",  2,'Cr' )"
+                                & stracc3 & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Sales Tax Paid: Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & ", 0, " & InvTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",  2,'Cr' )"
                 .Execute()
 
             End With

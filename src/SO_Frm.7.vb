@@ -254,6 +254,7 @@ Partial Public Class SO_Frm
         SQL = "select max (SO.Trans_No) from SO where SO.Fiscal_Year='" & FiscalYear & "'"
         SaveCnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         SaveCnn.Open()
+        SaveCnn.BeginTrans()
         SaveRS.Open(SQL, SaveCnn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         If SaveRS.Fields(0).Value Is System.DBNull.Value Then
             TransNo = 1
@@ -264,14 +265,10 @@ Partial Public Class SO_Frm
         ' same value is written to Transactions, SO and every SO_Details row.
         TransID = FiscalYear & "-" & TransType & "-" & CStr(TransNo)
         SaveRS.Clone(LockTypeEnum.adLockUnspecified)
-        SaveCnn.Close()
         'End of Populating the TransNo
 
-        SaveCnn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-        SaveCnn.Open()
-        SaveCnn.BeginTrans()
         SaveCmd.ActiveConnection = SaveCnn
-        SaveCmd.CommandText = "Insert into Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Date_Created, Created_By, Trans_Date  , Amount, Trans_Desc) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ," & "'" & Today & " " & TimeOfDay & "',?,'" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & InvTotal & ", ?)"
+        SaveCmd.CommandText = "Insert into Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Date_Created, Created_By, Trans_Date  , Amount, Trans_Desc) values ('" & TransID & "', " & TransNo & ", '" & FiscalYear & "', '" & TransType & "' ," & "'" & Today & " " & TimeOfDay & "',?,'" & Convert.ToDateTime(TransDate_Dtp.Text) & "'," & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", ?)"
         AddTextParam(SaveCmd, Username)
         AddTextParam(SaveCmd, TransDesc_Txt.Text)
         SaveCmd.Execute()
@@ -280,7 +277,7 @@ Partial Public Class SO_Frm
         Cnn.Open()
         Cnn.BeginTrans()
         Cmd.ActiveConnection = SaveCnn
-        Cmd.CommandText = "Insert into SO (Trans_ID, Fiscal_Year, Trans_No, Trans_Desc, Trans_Date, SO_No, SO_Date, Customer_ID, CustomerAcc_ID, SalesAcc_ID, Salesperson, Job,Payment_Terms, Due_Date, Subtotal, Tax, Total, Status) values ('" & TransID & "', '" & FiscalYear & "'," & TransNo & ", ?,' " & TransDate_Dtp.Value & "',?,'" & OrderDate_Dtp.Value & "',?,'" & CustomerAccID & "', '" & SalesAccID & "', ?, ?, ?, '" & DueDate_Dtp.Value & "', " & InvSubtotal & ", " & InvTax & ", " & InvTotal & ",'Open')"
+        Cmd.CommandText = "Insert into SO (Trans_ID, Fiscal_Year, Trans_No, Trans_Desc, Trans_Date, SO_No, SO_Date, Customer_ID, CustomerAcc_ID, SalesAcc_ID, Salesperson, Job,Payment_Terms, Due_Date, Subtotal, Tax, Total, Status) values ('" & TransID & "', '" & FiscalYear & "'," & TransNo & ", ?,' " & TransDate_Dtp.Value & "',?,'" & OrderDate_Dtp.Value & "',?,'" & CustomerAccID & "', '" & SalesAccID & "', ?, ?, ?, '" & DueDate_Dtp.Value & "', " & InvSubtotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & InvTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'Open')"
         AddTextParam(Cmd, TransDesc_Txt.Text)
         AddTextParam(Cmd, OrderNo_Txt.Text)
         AddTextParam(Cmd, CustomerID_Txt.Text)
