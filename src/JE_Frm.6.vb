@@ -35,8 +35,8 @@ Partial Public Class JE_Frm
         Dim Mov_RS As New ADODB.Recordset
         Dim CN_Mov As New ADODB.Connection
 
-        ' CN, CN_GL and CN_MovChild each hold their own transaction. CN_Mov and CN_COA run without
-        ' one.
+        ' Every write goes through CN and its one transaction; CN_GL and CN_MovChild commit empty
+        ' transactions. CN_Mov and CN_COA run without one.
         CN.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
         CN.Open()
         CN.BeginTrans()
@@ -52,7 +52,7 @@ Partial Public Class JE_Frm
         CN_GL.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
         CN_GL.Open()
         CN_GL.BeginTrans()
-        GL_RS.Open(GLStat, CN_GL, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+        GL_RS.Open(GLStat, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
         ' GL record j is paired with grid row j, so the Line_Position order has to match the grid
         ' row order. A grid with fewer rows than GL records raises an error and goes to Err.
         If GL_RS.RecordCount > 0 Then
@@ -82,7 +82,7 @@ Partial Public Class JE_Frm
          " and Movements.FiscalYear ='" & SqlText(FiscalYear) & "'"
         CN_Mov.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
         CN_Mov.Open()
-        Mov_RS.Open(StrMov, CN_Mov, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+        Mov_RS.Open(StrMov, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
         ' These reads seed the running retained-earnings totals, with a NULL counted as 0. When no
         ' row exists for the year, one is added so the equity update below finds it, and both
         ' totals stay at 0.
@@ -123,7 +123,7 @@ Partial Public Class JE_Frm
                 If DG_Entry.Item(0, i).Value <> "" And DG_Entry.Item(1, i).Value <> 0 And DG_Entry.Item(2, i).Value <> "" And DG_Entry.Item(3, i).Value <> 0 Then
                     StrMovChild = "select * from Movements where Movements.Acc_ID = '" & SqlText(DG_Entry.Item(1, i).Value) & "'" &
                             " and Movements.FiscalYear ='" & SqlText(FiscalYear) & "'"
-                    Mov_RSChild.Open(StrMovChild, CN_MovChild, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                    Mov_RSChild.Open(StrMovChild, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     CN_COA.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
                     StrCOA = "select COA.Cat from COA where COA.Acc_ID= '" & SqlText(DG_Entry.Item(1, i).Value) & "'"
                     CN_COA.Open()
@@ -200,7 +200,7 @@ Partial Public Class JE_Frm
 
             StrMovChild = "select * from Movements where Movements.Acc_ID = '3010001'" &
                     " and Movements.FiscalYear ='" & SqlText(FiscalYear) & "'"
-            Mov_RSChild.Open(StrMovChild, CN_MovChild, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+            Mov_RSChild.Open(StrMovChild, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             If Mov_RSChild.RecordCount > 0 Then
                 Mov_RSChild.MoveFirst()
                 ' PeriodDebit started from the stored retained-earnings value at 89, so this
@@ -218,7 +218,7 @@ Partial Public Class JE_Frm
                 If DG_Entry.Item(0, i).Value <> "" And DG_Entry.Item(1, i).Value <> 0 And DG_Entry.Item(2, i).Value <> "" And DG_Entry.Item(3, i).Value <> 0 Then
                     StrMovChild = "select * from Movements where Movements.Acc_ID = '" & SqlText(DG_Entry.Item(1, i).Value) & "'" &
                             " and Movements.FiscalYear ='" & SqlText(FiscalYear) & "'"
-                    Mov_RSChild.Open(StrMovChild, CN_MovChild, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+                    Mov_RSChild.Open(StrMovChild, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     CN_COA.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
                     StrCOA = "select COA.Cat from COA where COA.Acc_ID= '" & SqlText(DG_Entry.Item(1, i).Value) & "'"
                     CN_COA.Open()
@@ -301,7 +301,7 @@ Partial Public Class JE_Frm
 
             StrMovChild = "select * from Movements where Movements.Acc_ID = '3010001'" &
                     " and Movements.FiscalYear ='" & SqlText(FiscalYear) & "'"
-            Mov_RSChild.Open(StrMovChild, CN_MovChild, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+            Mov_RSChild.Open(StrMovChild, CN, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             If Mov_RSChild.RecordCount > 0 Then
                 Mov_RSChild.MoveFirst()
                 ' Both columns are overwritten. Each total began from its stored value at 84 and
@@ -359,6 +359,10 @@ Err:
             CN_MovChild.RollbackTrans()
             CN_MovChild.Close()
         End If
+        If COA_RS.State = 1 Then COA_RS.Close()
+        If CN_COA.State = 1 Then CN_COA.Close()
+        If Mov_RS.State = 1 Then Mov_RS.Close()
+        If CN_Mov.State = 1 Then CN_Mov.Close()
 
         DBCheckCommunicated()
 
