@@ -4,6 +4,9 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class JE_Frm
     Inherits System.Windows.Forms.Form
 
+    Private ReadOnly FocusLblFontBold As New Font("Level0f", 8.25, FontStyle.Bold)
+    Private ReadOnly FocusLblFontRegular As New Font("Level0f", 8.25, FontStyle.Regular)
+
     ''' <summary>
     ''' Returns the form to browse mode after a delete. Under On Error Resume Next, a step that
     ''' fails is skipped and the remaining resets still run.
@@ -196,7 +199,7 @@ Partial Public Class JE_Frm
             Save_Btm.Enabled = False
         End If
 
-        Dim FontB6 As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim FontB6 As Font = FocusLblFontBold
 
         TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransDate_Lbl.ForeColor = Color.White
@@ -215,7 +218,7 @@ Partial Public Class JE_Frm
 
         On Error Resume Next
 
-        Dim FontR6 As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim FontR6 As Font = FocusLblFontRegular
 
         TransDate_Lbl.BackColor = Color.Transparent
         TransDate_Lbl.ForeColor = Color.Black
@@ -227,7 +230,7 @@ Partial Public Class JE_Frm
 
         On Error Resume Next
 
-        Dim FontB6 As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim FontB6 As Font = FocusLblFontBold
 
         DG_Entry.ClearSelection()
 
@@ -247,7 +250,7 @@ Partial Public Class JE_Frm
 
         On Error Resume Next
 
-        Dim FontR6 As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim FontR6 As Font = FocusLblFontRegular
 
         TransDesc_Lbl.Font = FontR6
         TransDesc_Lbl.BackColor = Color.Transparent
@@ -321,9 +324,11 @@ Partial Public Class JE_Frm
                     End If
 
                     MsgBox("No Transactions can be made to a locked Fiscal Year! Fiscal Year: " _
-                        & FiscalYear & " is locked." & vbNewLine _
+                        & _4Recordset.Fields("FY").Value & " is locked." & vbNewLine _
                         & "To unlock a fiscal year go to control/tools/fiscal years ", vbOKOnly, Text)
                     TransDate_Dtp.Focus()
+                    _4Recordset.Close()
+                    _4Connection.Close()
                     Exit Sub
 
                 End If
@@ -336,6 +341,8 @@ Partial Public Class JE_Frm
             ' treated as belonging to a year that has not been activated.
             MsgBox("Activation is required for any new fiscal year! After activating the fiscal year, you will be able to post entries to it.", vbOKOnly, Text)
             TransDate_Dtp.Focus()
+            _4Recordset.Close()
+            _4Connection.Close()
             Exit Sub
 
         End If
@@ -392,6 +399,7 @@ Partial Public Class JE_Frm
 
             MsgBox("Total Debit amounts has to be equal total credit amounts. Please check all lines and try again!", vbOKOnly,
                    Text)
+            Exit Sub
         End If
 
         'msg for net total amounts not equal zero
@@ -476,6 +484,8 @@ Partial Public Class JE_Frm
         Exit Sub
 
 VaErr:
+        If _4Recordset.State <> ADODB.ObjectStateEnum.adStateClosed Then _4Recordset.Close()
+        If _4Connection.State <> ADODB.ObjectStateEnum.adStateClosed Then _4Connection.Close()
         MsgBox("An error has occurred. Please try again later!", vbOKOnly,
                    Text)
     End Sub
