@@ -364,8 +364,7 @@ Partial Public Class GE_Frm
         ' the navigation below depends on.
         RFindTrans1.Open(SelectTrans1, dbconnect1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
-        ' With no matching rows, FirstTrans, LastTrans, NextTrans and PreviousTrans keep whatever
-        ' values they already had.
+        ' With no matching rows, FirstTrans, LastTrans, NextTrans and PreviousTrans are cleared.
         If RFindTrans1.RecordCount > 0 Then
             RFindTrans1.MoveLast()
             LastTrans = RFindTrans1.Fields("Trans_No").Value
@@ -427,6 +426,11 @@ Partial Public Class GE_Frm
                 PreviousTrans = LastTrans
             End If
             '200:
+        Else
+            FirstTrans = 0
+            LastTrans = 0
+            NextTrans = 0
+            PreviousTrans = 0
         End If
 
         RFindTrans1.Close()

@@ -174,6 +174,10 @@ Partial Public Class JE_Frm
 ' If the database check leaves DBConnected False, the form is disposed without a message.
 ' Otherwise a generic message is shown and the form stays open.
 L1:
+        If rs_Entry IsNot Nothing AndAlso rs_Entry.State <> ObjectStateEnum.adStateClosed Then rs_Entry.Close()
+        If rs_GL IsNot Nothing AndAlso rs_GL.State <> ObjectStateEnum.adStateClosed Then rs_GL.Close()
+        If Conn1 IsNot Nothing AndAlso Conn1.State <> ObjectStateEnum.adStateClosed Then Conn1.Close()
+        If Conn2 IsNot Nothing AndAlso Conn2.State <> ObjectStateEnum.adStateClosed Then Conn2.Close()
         GlobalSubs.DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()
@@ -620,7 +624,7 @@ L1:
         rs_Entry.Open(qry_Entry, Conn1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         ' With no entries for this year and type, the First, Last, Next and Previous values are
-        ' left as they were.
+        ' cleared.
         If rs_Entry.RecordCount > 0 Then
             ' get last in recordset set it to LastTrans variable
             rs_Entry.MoveLast()
@@ -688,11 +692,20 @@ L1:
                 PreviousTrans = LastTrans
             End If
 200:
+        Else
+            FirstTrans = Nothing
+            LastTrans = Nothing
+            NextTrans = Nothing
+            PreviousTrans = Nothing
         End If
 
+        rs_Entry.Close()
+        Conn1.Close()
         Exit Sub
 
 L1:
+        If rs_Entry IsNot Nothing AndAlso rs_Entry.State <> ObjectStateEnum.adStateClosed Then rs_Entry.Close()
+        If Conn1 IsNot Nothing AndAlso Conn1.State <> ObjectStateEnum.adStateClosed Then Conn1.Close()
         GlobalSubs.DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()

@@ -393,8 +393,9 @@ Err:
 
     ''' <summary>
     ''' Loads this fiscal year's transactions of the current type in Trans_No order. From them it
-    ''' sets FirstTrans, LastTrans, CurrTrans, NextTrans and PreviousTrans. With no rows, or no row
-    ''' matching the typed number, these keep their earlier values.
+    ''' sets FirstTrans, LastTrans, CurrTrans, NextTrans and PreviousTrans. With no rows, First, Last,
+    ''' Next and Previous are cleared. With no row matching the typed number, these keep their earlier
+    ''' values.
     ''' </summary>
     Public Sub TransNavigation()
         On Error Resume Next
@@ -483,6 +484,11 @@ Err:
                 PreviousTrans = LastTrans
             End If
 200:
+        Else
+            FirstTrans = 0
+            LastTrans = 0
+            NextTrans = 0
+            PreviousTrans = 0
         End If
         rs_Trans.Clone(-1)
         DBConn_Trans.Close()

@@ -371,8 +371,8 @@ Partial Public Class SI_Frm
         ' A static cursor gives a real RecordCount. The loops below index on it, so a cursor type
         ' that reports -1 would skip them.
         RS.Open(Cmd, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
-        ' With no invoices of this type in the fiscal year, none of the navigation values are
-        ' touched, so they keep whatever they held before.
+        ' With no invoices of this type in the fiscal year, FirstTrans, LastTrans, NextTrans and
+        ' PreviousTrans are cleared.
         If RS.RecordCount > 0 Then
             RS.MoveLast()
             LastTrans = RS.Fields("Trans_No").Value
@@ -433,6 +433,11 @@ Partial Public Class SI_Frm
                 PreviousTrans = LastTrans
             End If
 200:
+        Else
+            FirstTrans = 0
+            LastTrans = 0
+            NextTrans = 0
+            PreviousTrans = 0
         End If
     End Sub
     Private Sub Date_Dtp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus, DueDate_Dtp.GotFocus, InvoiceDate_Dtp.GotFocus

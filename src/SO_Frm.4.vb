@@ -457,8 +457,12 @@ Partial Public Class SO_Frm
             ' used below.
             .Open(cmdADODB, , 3, 3)
             ' When no transactions exist for this fiscal year and type, the sub ends here and
-            ' First, Last, Curr, Next and Previous keep their old values.
+            ' First, Last, Next and Previous are cleared.
             If .RecordCount <= 0 Then
+                FirstTrans = 0
+                LastTrans = 0
+                NextTrans = 0
+                PreviousTrans = 0
                 Exit Sub
             Else
                 .MoveLast()
