@@ -160,6 +160,7 @@ ErrorMsg:
     Public Sub Delete()
         On Error GoTo ErrorMsg
         Dim CurBalance, TBalance As Decimal
+        Dim InTrans As Boolean
         Dim FiscalYearCn As New ADODB.Connection
         Dim FiscalYearCmd As New ADODB.Command
         Dim FiscalYearRst As New ADODB.Recordset
@@ -205,7 +206,7 @@ ErrorMsg:
             ' The loop stops at the first fiscal year containing the date that is not Locked. A
             ' Locked match aborts before any change. If no year matches, deletion goes ahead.
             For FiscalYearSelection = 0 To FiscalYearRst.RecordCount - 1
-                If CDate(TransDate_Dtp.Value) > FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) < FiscalYearRst.Fields("LastDayinFY").Value Then
+                If CDate(TransDate_Dtp.Value) >= FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= FiscalYearRst.Fields("LastDayinFY").Value Then
                     If FiscalYearRst.Fields("Status").Value <> "Locked" Then
                         Exit For
                     Else
@@ -237,17 +238,7 @@ ErrorMsg:
          ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         FiscalYearCn.Open()
         FiscalYearCn.BeginTrans()
-
-        'Transaction Table
-        FiscalYearCmd.ActiveConnection = FiscalYearCn
-        ' Single quotes are doubled so the ID stays inside the SQL string literal. The same
-        ' escaping is used for every value built into SQL here.
-        FiscalYearCmd.CommandText = "Delete from Transactions where Transactions.Trans_Id='" & Replace(TransID, "'", "''") & "'"
-        FiscalYearCmd.Execute()
-
-        'GL Table
-        FiscalYearCmd.CommandText = "Delete from GL where GL.Trans_Id='" & Replace(TransID, "'", "''") & "'"
-        FiscalYearCmd.Execute()
+        InTrans = True
 
         '________________________________________________________________________________________
         'Capital movements in FY
@@ -286,6 +277,17 @@ ErrorMsg:
          ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         AccCn.Open()
         AccCn.BeginTrans()
+
+        'Transaction Table
+        FiscalYearCmd.ActiveConnection = AccCn
+        ' Single quotes are doubled so the ID stays inside the SQL string literal. The same
+        ' escaping is used for every value built into SQL here.
+        FiscalYearCmd.CommandText = "Delete from Transactions where Transactions.Trans_Id='" & Replace(TransID, "'", "''") & "'"
+        FiscalYearCmd.Execute()
+
+        'GL Table
+        FiscalYearCmd.CommandText = "Delete from GL where GL.Trans_Id='" & Replace(TransID, "'", "''") & "'"
+        FiscalYearCmd.Execute()
 
         For row As Integer = 0 To DG_Entry.RowCount - 1
             CurBalance = 0
@@ -428,7 +430,7 @@ ErrorMsg:
         ' Rolls back whichever connection is still open. Then the database link is checked; if it
         ' is gone, the form disposes itself instead of showing the message.
         If FiscalYearCn.State = 1 Then
-            FiscalYearCn.RollbackTrans()
+            If InTrans Then FiscalYearCn.RollbackTrans()
             FiscalYearCn.Close()
         End If
 
@@ -436,6 +438,9 @@ ErrorMsg:
             AccCn.RollbackTrans()
             AccCn.Close()
         End If
+
+        If COARst1.State = 1 Then COARst1.Close()
+        If COACn1.State = 1 Then COACn1.Close()
 
         DBCheckCommunicated()
         If DBConnected = False Then
@@ -448,7 +453,7 @@ ErrorMsg:
 
     End Sub
     Private Sub Edit_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Edit_Btm.Click
-        On Error Resume Next
+        On Error GoTo ErrorMsg
 
 
         Dim FiscalYearCn As New ADODB.Connection
@@ -469,7 +474,7 @@ ErrorMsg:
             ' The same lock check as in Delete, so an entry dated in a Locked fiscal year cannot
             ' be opened for editing.
             For FiscalYearSelection = 0 To FiscalYearRst.RecordCount - 1
-                If CDate(TransDate_Dtp.Value) > FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) < FiscalYearRst.Fields("LastDayinFY").Value Then
+                If CDate(TransDate_Dtp.Value) >= FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= FiscalYearRst.Fields("LastDayinFY").Value Then
                     If FiscalYearRst.Fields("Status").Value <> "Locked" Then
                         Exit For
                     Else
@@ -491,6 +496,11 @@ ErrorMsg:
 
 
         Edit()
+
+        Exit Sub
+ErrorMsg:
+        If FiscalYearCn.State = 1 Then FiscalYearCn.Close()
+        MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Text)
 
     End Sub
     Private Sub DateCreated_Lbl_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateCreated_Lbl.TextChanged
