@@ -231,45 +231,48 @@ Partial Public Class MainC_Frm
         ' FolderPath and DBFileName are joined with no separator, so FolderPath must end with one.
         cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         cn.Open()
+        Try
 
-        cmd.ActiveConnection = cn
-        ' "Delete * from" is Jet SQL syntax. It removes every row and leaves the table itself in
-        ' place.
-        cmd.CommandText = "Delete * from Balances"
-        cmd.Execute()
+            cmd.ActiveConnection = cn
+            ' "Delete * from" is Jet SQL syntax. It removes every row and leaves the table itself in
+            ' place.
+            cmd.CommandText = "Delete * from Balances"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from Movements"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from Movements"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from GL"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from GL"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from Transactions"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from Transactions"
+            cmd.Execute()
 
 
-        cmd.CommandText = "Delete * from SI"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from SI"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from SI_Details"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from SI_Details"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from SO"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from SO"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from SO_Details"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from SO_Details"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from RC"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from RC"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from RC_Details"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from RC_Details"
+            cmd.Execute()
 
-        cmd.CommandText = "Delete * from GE"
-        cmd.Execute()
+            cmd.CommandText = "Delete * from GE"
+            cmd.Execute()
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     Private Sub CustStatement_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustStatement_Btm.Click
