@@ -410,6 +410,7 @@ Partial Public Class MainC_Frm
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        On Error Resume Next
         Dim mypath As String = "C:\Solmedex\Software\New folder"
         Dim mypath2 As String = "C:\Solmedex\Software\New folder 2"
 
