@@ -48,7 +48,11 @@ Partial Public Class Main_Frm
             ' program trips this check.
             If Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName).Length > 1 Then
                 MessageBox.Show("Another Instance of ELLEVIO is already running!", "ELLEVIO", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Application.Exit()
+                ' Answering No at the exit question cancels the exit; the start then goes on, with
+                ' its checks.
+                Dim ExitArgs As New System.ComponentModel.CancelEventArgs
+                Application.Exit(ExitArgs)
+                If Not ExitArgs.Cancel Then Exit Sub
             End If
 
             'Make sure that the code below finishes before loading the rest of the codes.
@@ -104,6 +108,7 @@ Partial Public Class Main_Frm
                 Dim response As HttpWebResponse = request.GetResponse()
                 Dim sr As StreamReader = New StreamReader(response.GetResponseStream)
                 Dim newestversion As String = sr.ReadToEnd()
+                sr.Close()
                 response.Close()
                 Dim currentversion As String = Application.ProductVersion
 
