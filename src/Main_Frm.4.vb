@@ -343,6 +343,8 @@ Partial Public Class Main_Frm
                         rs.Close()
                         cn.Close()
                     Else
+                        rs.Close()
+                        cn.Close()
                         SearchTxt = Search_Txt.Text
                         DocList_Frm.ShowDialog()
                     End If
