@@ -196,7 +196,7 @@ Partial Public Class Main_Frm
                 i.Text = x.text
                 OpenedForms_Btm.DropDownItems.Add(i)
                 AddHandler i.Click, AddressOf clickeventhandler
-                If ActiveMdiChild.Name Is x.name Then
+                If ActiveMdiChild IsNot Nothing AndAlso ActiveMdiChild.Name = CStr(x.name) Then
                     i.BackColor = Color.LightSkyBlue
                     i.Font = fontBold
                 End If
