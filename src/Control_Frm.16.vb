@@ -312,6 +312,7 @@ Err_ExportToExcel_Btm_Click:
                 CustomerID_Txt.BackColor = Color.Lavender : CustCompanyName_Txt.BackColor = Color.Lavender
                 CustStreet_Txt.BackColor = Color.Lavender : CustCity_Txt.BackColor = Color.Lavender
                 CustZipCode_Txt.BackColor = Color.Lavender : CustCountry_Txt.BackColor = Color.Lavender
+                CustPhoneNo_Mdt.BackColor = Color.Lavender : CustFaxNo_Mdt.BackColor = Color.Lavender
                 'Clear all inner texts
                 CustomerID_Txt.Text = "" : CustCompanyName_Txt.Text = ""
                 CustStreet_Txt.Text = "" : CustCity_Txt.Text = ""
@@ -326,6 +327,7 @@ Err_ExportToExcel_Btm_Click:
                 CustCompanyName_Txt.ReadOnly = False
                 CustStreet_Txt.ReadOnly = False : CustCity_Txt.ReadOnly = False
                 CustZipCode_Txt.ReadOnly = False : CustCountry_Txt.ReadOnly = False
+                CustPhoneNo_Mdt.ReadOnly = False : CustFaxNo_Mdt.ReadOnly = False
                 'White Back Colors
                 CustomerID_Txt.BackColor = Color.White : CustCompanyName_Txt.BackColor = Color.White
                 CustStreet_Txt.BackColor = Color.White : CustCity_Txt.BackColor = Color.White

@@ -540,7 +540,7 @@ Partial Public Class NewAccount_Frm
             CustZipCode_Txt.ReadOnly = True
             CustCountry_Txt.ReadOnly = True
             CustPhoneNo_Mdt.ReadOnly = True
-            CustFaxNo_Mdt.ReadOnly = False
+            CustFaxNo_Mdt.ReadOnly = True
 
             CustomerID_Txt.BackColor = Color.Lavender
             CustCompanyName_Txt.BackColor = Color.Lavender
@@ -548,6 +548,8 @@ Partial Public Class NewAccount_Frm
             CustCity_Txt.BackColor = Color.Lavender
             CustZipCode_Txt.BackColor = Color.Lavender
             CustCountry_Txt.BackColor = Color.Lavender
+            CustPhoneNo_Mdt.BackColor = Color.Lavender
+            CustFaxNo_Mdt.BackColor = Color.Lavender
             CustomerID_Txt.Text = ""
             CustCompanyName_Txt.Text = ""
             CustStreet_Txt.Text = ""
@@ -566,6 +568,8 @@ Partial Public Class NewAccount_Frm
             CustCity_Txt.ReadOnly = False
             CustZipCode_Txt.ReadOnly = False
             CustCountry_Txt.ReadOnly = False
+            CustPhoneNo_Mdt.ReadOnly = False
+            CustFaxNo_Mdt.ReadOnly = False
 
 
             CustomerID_Txt.BackColor = Color.White
