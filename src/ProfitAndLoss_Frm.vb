@@ -452,11 +452,11 @@ Public Class ProfitAndLoss_Frm
                 TotalPerc = 0
             Next IntC
 
-            conn2.Close()
         End If
 
         rst.Close()
         conn1.Close()
+        conn2.Close()
         TotalPerc = 0
 
         ' The rows are walked top-down, so each percentage row reads a total from the row above
@@ -505,7 +505,10 @@ Public Class ProfitAndLoss_Frm
 Err_Handler:
         ' Errors from the database land here. If the database has stopped responding, the form
         ' disposes itself instead of showing a message.
+        If rst2.State = 1 Then rst2.Close()
+        If rst.State = 1 Then rst.Close()
         If conn1.State = 1 Then conn1.Close()
+        If conn2.State = 1 Then conn2.Close()
         DBCheckCommunicated()
         If Not DBConnected Then
             MyBase.Dispose()
