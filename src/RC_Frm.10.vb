@@ -3,9 +3,8 @@ Partial Public Class RC_Frm
 
     Private Sub Edit_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Edit_Btm.Click
 
-        ' Under On Error Resume Next, a failed open or read does not stop the handler, so
-        ' execution can still reach Edit().
-        On Error Resume Next
+        ' A failed open or read jumps to EditError, so execution does not reach Edit().
+        On Error GoTo EditError
 
         Dim con As New ADODB.Connection
         Dim cmd As New ADODB.Command
@@ -25,9 +24,9 @@ Partial Public Class RC_Frm
 
             For x As Integer = 0 To rst.RecordCount - 1
 
-                ' Both comparisons are strict, so each row's own FirstDayinFY and LastDayinFY
-                ' dates do not count as inside that row's range.
-                If Convert.ToDateTime(TransDate_Dtp.Value) > rst.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) < rst.Fields("LastDayinFY").Value Then
+                ' Both comparisons are inclusive, so each row's own FirstDayinFY and LastDayinFY
+                ' dates count as inside that row's range.
+                If Convert.ToDateTime(TransDate_Dtp.Value).Date >= rst.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rst.Fields("LastDayinFY").Value Then
 
                     If rst.Fields("Status").Value <> "Locked" Then
                         ' The first unlocked year that contains the date ends the scan and goes
@@ -57,7 +56,14 @@ Partial Public Class RC_Frm
         rst.Close()
         con.Close()
 
+        On Error Resume Next
         Edit()
+        Exit Sub
+
+EditError:
+        MsgBox("The fiscal year status could not be checked: " & Err.Description, vbCritical, Me.Text)
+        If rst.State = ADODB.ObjectStateEnum.adStateOpen Then rst.Close()
+        If con.State = ADODB.ObjectStateEnum.adStateOpen Then con.Close()
 
     End Sub
 
