@@ -61,6 +61,7 @@ Partial Public Class RC_Frm
             RsCoA.Close()
             ConRC.Close()
         Catch ex As Exception
+            MsgBox("Cash accounts could not be loaded: " & ex.Message, , Text)
         End Try
 
     End Sub
@@ -473,8 +474,14 @@ Partial Public Class RC_Frm
 
         Exit Sub
 ' Any error above lands here. If the connection is gone the form disposes itself, otherwise only a
-' general message is shown. Connections opened before the error are left as they were.
+' general message is shown. Connections and recordsets opened before the error are closed first.
 L1:
+        CloseIfOpen(RsSIDetails)
+        CloseIfOpen(RsTransDetails)
+        CloseIfOpen(RsTrans)
+        CloseIfOpen(ConSI)
+        CloseIfOpen(ConRC)
+        CloseIfOpen(ConTrans)
         'check communication once again
         GlobalSubs.DBCheckCommunicated()
         If DBConnected = False Then
@@ -484,6 +491,14 @@ L1:
         End If
 
         MsgBox("An error has occurred. Please try again later!", , Text)
+    End Sub
+
+    Private Sub CloseIfOpen(ByVal Rs As Recordset)
+        If Rs IsNot Nothing AndAlso (Rs.State And ObjectStateEnum.adStateOpen) <> 0 Then Rs.Close()
+    End Sub
+
+    Private Sub CloseIfOpen(ByVal Con As Connection)
+        If Con IsNot Nothing AndAlso (Con.State And ObjectStateEnum.adStateOpen) <> 0 Then Con.Close()
     End Sub
 
     Private Sub Customer_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.GotFocus
