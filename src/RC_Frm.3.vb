@@ -5,6 +5,8 @@ Partial Public Class RC_Frm
 
 
     Private Sub Customer_Cbx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Customer_Cbx.SelectedIndexChanged
+        Dim oConn As ADODB.Connection = Nothing
+        Dim oRS1 As ADODB.Recordset = Nothing
         Try
 
 
@@ -15,9 +17,9 @@ Partial Public Class RC_Frm
                 Save_Btm.Enabled = False
                 Validate_Btm.Enabled = True
 
-                Dim oConn As New ADODB.Connection
+                oConn = New ADODB.Connection
                 Dim oConn2 As New ADODB.Connection
-                Dim oRS1 As New ADODB.Recordset
+                oRS1 = New ADODB.Recordset
                 Dim oRS2 As New ADODB.Recordset
                 Dim Strsql As String
                 Dim INVRow As Integer
@@ -26,6 +28,7 @@ Partial Public Class RC_Frm
 
                 If Customer_Cbx.Text <> "" Then
                     DG_Entry.Rows.Clear()
+                    AppliedAmount = 0
 
                     ' Doubling single quotes keeps the account ID a single SQL string literal.
                     ' Invoices marked Paid are left out, and the rest are listed oldest first.
@@ -147,6 +150,8 @@ Partial Public Class RC_Frm
 
         Catch ex As Exception
             ' Any failure while loading closes the form rather than leaving a partly filled grid.
+            If oRS1 IsNot Nothing AndAlso oRS1.State <> ADODB.ObjectStateEnum.adStateClosed Then oRS1.Close()
+            If oConn IsNot Nothing AndAlso oConn.State <> ADODB.ObjectStateEnum.adStateClosed Then oConn.Close()
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
             Dispose()
             GC.Collect()
@@ -441,7 +446,7 @@ Partial Public Class RC_Frm
                                 DG_Entry.CommitEdit(DataGridViewDataErrorContexts.Commit)
                             Else
 
-                                If DG_Entry.CurrentRow.Cells(6).Value < ((TransAmount - Validation) - DG_Entry.CurrentRow.Cells(7).Value) Then
+                                If DG_Entry.CurrentRow.Cells(6).Value <= (TransAmount - (Validation - DG_Entry.CurrentRow.Cells(7).Value)) Then
                                     AppliedAmount = (Validation - DG_Entry.CurrentRow.Cells(7).Value) + DG_Entry.CurrentRow.Cells(6).Value
                                     UnappliedAmount = TransAmount - AppliedAmount
                                     DG_Entry.CurrentRow.Cells(7).Value = DG_Entry.CurrentRow.Cells(6).Value
