@@ -66,7 +66,9 @@ Partial Public Class RC_Frm
         ' the label either way.
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim oldFont As System.Drawing.Font = Me.ReceiptType_Lbl.Font
             Me.ReceiptType_Lbl.Font = newFont
+            If oldFont IsNot Me.ReceiptType_Lbl.Font AndAlso Me.ReceiptType_Lbl.Parent IsNot Nothing AndAlso oldFont IsNot Me.ReceiptType_Lbl.Parent.Font Then oldFont.Dispose()
             Me.ReceiptType_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
             Me.ReceiptType_Lbl.ForeColor = Color.White
         End If
@@ -75,7 +77,9 @@ Partial Public Class RC_Frm
     Private Sub ReceiptType_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceiptType_Cbx.LostFocus
         On Error Resume Next
         Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim oldFont As System.Drawing.Font = Me.ReceiptType_Lbl.Font
         Me.ReceiptType_Lbl.Font = newFont
+        If oldFont IsNot Me.ReceiptType_Lbl.Font AndAlso Me.ReceiptType_Lbl.Parent IsNot Nothing AndAlso oldFont IsNot Me.ReceiptType_Lbl.Parent.Font Then oldFont.Dispose()
         Me.ReceiptType_Lbl.BackColor = Color.WhiteSmoke
         Me.ReceiptType_Lbl.ForeColor = Color.Black
     End Sub
