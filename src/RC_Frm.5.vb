@@ -53,12 +53,16 @@ Partial Public Class RC_Frm
                     MsgBox("The selected date falls in a close Fscal Year. No Entries can be made to a close Fiscal Year!" & vbNewLine & _
                       "Please select another date in an open Fiscal year", , "Journal Entry")
                     TransDate_Dtp.Focus()
+                    dbRs.Close()
+                    dbCon.Close()
                     Exit Sub
                 End If
                 dbRs.MoveNext()
             Next
             MsgBox("Please select a valid date that falls in an open Fiscal Year!", , "Journal Entry")
             TransDate_Dtp.Focus()
+            dbRs.Close()
+            dbCon.Close()
             Exit Sub
         End If
 100:    FiscalYear = dbRs.Fields("FY").Value
@@ -124,6 +128,8 @@ Partial Public Class RC_Frm
         Main_Frm.InfoTimer.Enabled = True
         Exit Sub
 Err_Handler:
+        If dbRs.State <> ObjectStateEnum.adStateClosed Then dbRs.Close()
+        If dbCon.State <> ObjectStateEnum.adStateClosed Then dbCon.Close()
         MsgBox("An error has occurred. Please try again later!", , Me.Text)
     End Sub
 End Class
