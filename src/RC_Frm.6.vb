@@ -19,6 +19,7 @@ Partial Public Class RC_Frm
         'part 1: look up the account IDs and record the transaction
 
         Dim Connection1 As New ADODB.Connection()
+        Dim Trans1Started As Boolean
         Dim RC1 As New ADODB.Command()
         Dim RS1 As New ADODB.Recordset()
         Dim SQL1 As String
@@ -57,9 +58,9 @@ Partial Public Class RC_Frm
 
         If RS1.RecordCount > 0 Then
             Do Until RS1.EOF = True
-                If RS1.Fields("Account").Value = Me.Customer_Cbx.Text Then
+                If StrComp(CStr(RS1.Fields("Account").Value), Me.Customer_Cbx.Text, CompareMethod.Text) = 0 Then
                     Customer_ID = CStr(RS1.Fields("Acc_ID").Value)
-                ElseIf RS1.Fields("Account").Value = Me.CashAcc_Cbx.Text Then
+                ElseIf StrComp(CStr(RS1.Fields("Account").Value), Me.CashAcc_Cbx.Text, CompareMethod.Text) = 0 Then
                     CashAcc_ID = CStr(RS1.Fields("Acc_ID").Value)
                 End If
                 RS1.MoveNext()
@@ -77,6 +78,8 @@ Partial Public Class RC_Frm
         Connection1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
             "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Connection1.Open()
+        Connection1.BeginTrans()
+        Trans1Started = True
         RS1.Open(SQL1, Connection1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         If RS1.Fields(0).Value Is DBNull.Value Then
@@ -87,12 +90,7 @@ Partial Public Class RC_Frm
         TransID = FiscalYear & "-" & TransType & "-" & TransNo
 
         RS1.Clone(LockTypeEnum.adLockUnspecified)
-        Connection1.Close()
 
-        Connection1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
-           "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-        Connection1.Open()
-        Connection1.BeginTrans()
         RC1.ActiveConnection = Connection1
         RC1.CommandText = _
             "Insert into Transactions (Trans_ID, Trans_No," & _
@@ -112,7 +110,7 @@ Partial Public Class RC_Frm
         Connection2.Open()
         Connection2.BeginTrans()
 
-        RC2.ActiveConnection = Connection2
+        RC2.ActiveConnection = Connection1
 
         RC2.CommandText = _
                 "Insert into RC (Trans_ID, Fiscal_Year," & _
@@ -132,7 +130,7 @@ Partial Public Class RC_Frm
         "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Connection3.Open()
         Connection3.BeginTrans()
-        RC3.ActiveConnection = Connection3
+        RC3.ActiveConnection = Connection1
 
         RC3.CommandText = _
                 "Insert into GL (Acc_ID, Trans_Type, Trans_ID, Description, Trans_Date," & _
@@ -160,7 +158,7 @@ Partial Public Class RC_Frm
         "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         Connection4.Open()
         Connection4.BeginTrans()
-        RC4.ActiveConnection = Connection4
+        RC4.ActiveConnection = Connection1
 
         Connection5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & _
         "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
@@ -192,7 +190,7 @@ Partial Public Class RC_Frm
                 'update invoice (SI) table
                 SQL2 = "select * from SI where SI.Trans_ID = '" & _
                 ReplaceApost(Convert.ToString(DG_Entry.Item(1, Z).Value)) & "'"
-                rs2.Open(SQL2, Connection5, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+                rs2.Open(SQL2, Connection1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
                 Dim InvoicePaid As Decimal
 
@@ -249,7 +247,7 @@ Partial Public Class RC_Frm
         Connection7.Open()
         Connection7.BeginTrans()
 
-        rs3.Open(SQL6, Connection7, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        rs3.Open(SQL6, Connection1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         If rs3.RecordCount > 0 Then
             rs3.MoveFirst()
@@ -280,7 +278,7 @@ Partial Public Class RC_Frm
         Next
         rs3.AddNew()
         rs3.Fields("Acc_ID").Value = Customer_ID
-        rs3.Fields("fiscalyear").Value = Me.TransDate_Dtp.Value.Year
+        rs3.Fields("fiscalyear").Value = FiscalYear
         rs3.Fields(Period).Value = -TransAmount
         rs3.Update()
 
@@ -314,7 +312,7 @@ Partial Public Class RC_Frm
         Next
         rs3.AddNew()
         rs3.Fields("Acc_ID").Value = CashAcc_ID
-        rs3.Fields("fiscalyear").Value = Me.TransDate_Dtp.Value.Year
+        rs3.Fields("fiscalyear").Value = FiscalYear
         rs3.Fields(Period).Value = TransAmount
         rs3.Update()
 
@@ -347,7 +345,6 @@ Partial Public Class RC_Frm
 
         If Connection7.State = 1 Then
             Connection7.CommitTrans()
-            rs3.Close()
             Connection7.Close()
 
         End If
@@ -356,7 +353,7 @@ Partial Public Class RC_Frm
         CalculateBalance(FiscalYear, CashAcc_ID)
 
         Me.TransNo_Txt.Text = CStr(TransNo)
-        Me.FiscalYear_Cbx.Text = CStr(Year(Me.TransDate_Dtp.Value))
+        Me.FiscalYear_Cbx.Text = CStr(FiscalYear)
         Me.TransID_Txt.Text = TransID
         SavedDone()
         MsgBox("Receipt saved successfully!", , "Receipt")
@@ -369,7 +366,7 @@ L2:
         MsgBox("One of your entries caused an error. Please check your inputs and try again!", , "Error on Invoice")
 
         If Connection1.State = 1 Then
-            Connection1.RollbackTrans()
+            If Trans1Started Then Connection1.RollbackTrans()
             Connection1.Close()
         End If
 

@@ -43,7 +43,7 @@ Partial Public Class SI_Frm
 
             If rs0.RecordCount > 0 Then
                 While rs0.EOF = False
-                    If rs0.Fields("Account").Value = Customer_Cbx.Text Then
+                    If StrComp(CStr(rs0.Fields("Account").Value), Customer_Cbx.Text, CompareMethod.Text) = 0 Then
                         stracc2 = rs0.Fields("Acc_ID").Value 'customer acc
                     ElseIf rs0.Fields("Account").Value = SalesAcc_Cbx.Text Then
                         stracc = rs0.Fields("Acc_ID").Value 'sales acc

@@ -236,7 +236,7 @@ Partial Public Class SO_Frm
             While Not SaveRS.EOF
                 ' If the customer and sales account share the same name, this branch wins and
                 ' SalesAccID stays unset.
-                If SaveRS.Fields("Account").Value = Customer_Cbx.Text Then
+                If StrComp(CStr(SaveRS.Fields("Account").Value), Customer_Cbx.Text, CompareMethod.Text) = 0 Then
                     CustomerAccID = SaveRS.Fields("Acc_ID").Value
                 ElseIf SaveRS.Fields("Account").Value = SalesAcc_Cbx.Text Then
                     SalesAccID = SaveRS.Fields("Acc_ID").Value
