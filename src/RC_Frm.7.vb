@@ -4,9 +4,9 @@ Partial Public Class RC_Frm
     ''' <summary>
     ''' Reverses a saved receipt. It deletes the transaction, receipt header, ledger lines and
     ''' receipt details, lowers each invoice's amount paid, and backs the receipt amount out of the
-    ''' period movements of the cash and customer accounts. Each table uses its own connection and
-    ''' transaction. None is committed until every step has run, so an error before the commit block
-    ''' rolls all of them back.
+    ''' period movements of the cash and customer accounts. Every table is changed through DBConn and
+    ''' its one transaction. It is committed after every step has run, so an error before the commit
+    ''' block rolls every change back.
     ''' </summary>
     Public Sub Delete()
         On Error GoTo Err
@@ -93,7 +93,7 @@ Partial Public Class RC_Frm
                                    "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBConn_RC.Open()
         DBConn_RC.BeginTrans()
-        cmd_RC.ActiveConnection = DBConn_RC
+        cmd_RC.ActiveConnection = DBConn
         cmd_RC.CommandText = "Delete from RC where RC.Trans_Id=?"
         cmd_RC.Parameters.Append(cmd_RC.CreateParameter("Trans_Id", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, TransID_Txt.Text))
         cmd_RC.Execute()
@@ -103,7 +103,7 @@ Partial Public Class RC_Frm
                                     "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBConn_GL.Open()
         DBConn_GL.BeginTrans()
-        cmd_GL.ActiveConnection = DBConn_GL
+        cmd_GL.ActiveConnection = DBConn
         cmd_GL.CommandText = "Delete from GL where GL.Trans_Id=?"
         cmd_GL.Parameters.Append(cmd_GL.CreateParameter("Trans_Id", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, TransID_Txt.Text))
         cmd_GL.Execute()
@@ -113,7 +113,7 @@ Partial Public Class RC_Frm
                                     "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBConn_RCDet.Open()
         DBConn_RCDet.BeginTrans()
-        cmd_RCDet.ActiveConnection = DBConn_RCDet
+        cmd_RCDet.ActiveConnection = DBConn
         cmd_RCDet.CommandText = "Delete from RC_DeTails where RC_DeTails.Trans_Id=?"
         cmd_RCDet.Parameters.Append(cmd_RCDet.CreateParameter("Trans_Id", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, TransID_Txt.Text))
         cmd_RCDet.Execute()
@@ -126,7 +126,7 @@ Partial Public Class RC_Frm
         DBConn_SI.BeginTrans()
 
         SQLString_SI = "select * from SI where SI.Trans_ID = ?"
-        cmd_SI.ActiveConnection = DBConn_SI
+        cmd_SI.ActiveConnection = DBConn
         cmd_SI.CommandText = SQLString_SI
         cmd_SI.Parameters.Append(cmd_SI.CreateParameter("Trans_ID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, ""))
         ' Rows 0 to RowCount - 3 are visited, so the last two grid rows are never used. With 5
@@ -166,7 +166,7 @@ Partial Public Class RC_Frm
                                         "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBConn_Mvmts.Open()
         DBConn_Mvmts.BeginTrans()
-        cmd_Mvmts.ActiveConnection = DBConn_Mvmts
+        cmd_Mvmts.ActiveConnection = DBConn
         cmd_Mvmts.CommandText = SQLString_Mvmts
         cmd_Mvmts.Parameters.Append(cmd_Mvmts.CreateParameter("CreditAccID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, CreditAccID & ""))
         cmd_Mvmts.Parameters.Append(cmd_Mvmts.CreateParameter("DebitAccID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, DebitAccID & ""))
@@ -210,9 +210,8 @@ Partial Public Class RC_Frm
             End If
         Next
 20:
-        ' Each connection commits on its own. If an error is raised partway through, the
-        ' connections already committed are closed, so the error handler rolls back only the ones
-        ' still open.
+        ' Every change above went through DBConn, so its commit saves the delete as one unit. The
+        ' other connections commit empty transactions.
         If DBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBConn.CommitTrans()
             DBConn.Close()
@@ -235,7 +234,6 @@ Partial Public Class RC_Frm
         End If
         If DBConn_Mvmts.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBConn_Mvmts.CommitTrans()
-            rs_Mvmts.Close()
             DBConn_Mvmts.Close()
         End If
         If DBConn_RCRec.State = ADODB.ObjectStateEnum.adStateOpen Then
@@ -378,16 +376,20 @@ Err:
     Private Sub TransFront_Btm_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNext_Btm.GotFocus, TransLast_Btm.GotFocus, TransFirst_Btm.GotFocus, TransPrevious_Btm.GotFocus
         On Error Resume Next
         Dim LevelFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim OldFont As Font = TransNo_Lbl.Font
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = LevelFont
+        If OldFont IsNot TransNo_Lbl.Font AndAlso TransNo_Lbl.Parent IsNot Nothing AndAlso OldFont IsNot TransNo_Lbl.Parent.Font Then OldFont.Dispose()
         TransNo_Lbl.ForeColor = Color.White
     End Sub
 
     Private Sub TransBack_Btm_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNext_Btm.LostFocus, TransLast_Btm.LostFocus, TransFirst_Btm.LostFocus, TransPrevious_Btm.LostFocus
         On Error Resume Next
         Dim LevelFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim OldFont As Font = TransNo_Lbl.Font
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = LevelFont
+        If OldFont IsNot TransNo_Lbl.Font AndAlso TransNo_Lbl.Parent IsNot Nothing AndAlso OldFont IsNot TransNo_Lbl.Parent.Font Then OldFont.Dispose()
         TransNo_Lbl.ForeColor = Color.Black
     End Sub
 
