@@ -121,9 +121,8 @@ Partial Public Class RC_Frm
         Applied = 0
 
         SourceConn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + FolderPath + DBFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
-        SourceConn2.Open()
-
         If Customer_Cbx.Text <> "" Then
+            SourceConn2.Open()
             ' Without a customer the grid is not cleared or rebuilt.
             DG_Entry.Rows.Clear()
 
@@ -266,6 +265,7 @@ Partial Public Class RC_Frm
 
         TargetConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + FolderPath + DBFileName + ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         TargetConn.Open()
+        TargetConn.Close()
 
         If DG_Entry.CurrentCell IsNot Nothing Then
             DG_Entry.ClearSelection()
