@@ -6,8 +6,8 @@ Partial Public Class RC_Frm
 #End Region
 
     ''' <summary>
-    ''' Each table is changed on its own connection with its own transaction. Nothing is committed
-    ''' until every step has run, and any error jumps to endOnError, which rolls back whatever
+    ''' Every table is changed through DBCOn, in its one transaction. Nothing is committed until
+    ''' every step has run, and any error jumps to endOnError, which rolls back whatever
     ''' connection is still open.
     ''' </summary>
     Sub SaveChanges()
@@ -98,7 +98,7 @@ Partial Public Class RC_Frm
         DBCOn1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBCOn1.Open()
         DBCOn1.BeginTrans()
-        DBREAD1.Open(sqlREAD1, DBCOn1, 3, 3)
+        DBREAD1.Open(sqlREAD1, DBCOn, 3, 3)
         If DBREAD1.RecordCount > 0 Then
             DBREAD1.MoveFirst()
             DBREAD1("Trans_Desc").Value = TransDesc_Txt.Text
@@ -124,7 +124,7 @@ Partial Public Class RC_Frm
         DBCOn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBCOn2.Open()
         DBCOn2.BeginTrans()
-        DBREAD2.Open(sqlREAD2, DBCOn2, 3, 3)
+        DBREAD2.Open(sqlREAD2, DBCOn, 3, 3)
         If DBREAD2.RecordCount > 0 Then
             DBREAD2.MoveFirst()
             For Index = 0 To DBREAD2.RecordCount - 1
@@ -160,7 +160,7 @@ Partial Public Class RC_Frm
         DBCOn3.Open()
         DBCOn3.BeginTrans()
         sqlREAD3 = "select * from RC_Details where RC_Details.Trans_ID = '" & SqlText(TransID) & "'"
-        DBREAD3.Open(sqlREAD3, DBCOn3, 3, 3)
+        DBREAD3.Open(sqlREAD3, DBCOn, 3, 3)
         If DBREAD3.RecordCount > 0 Then
             DBREAD3.MoveFirst()
             For Index = 0 To DBREAD3.RecordCount - 1
@@ -182,8 +182,8 @@ Partial Public Class RC_Frm
 
             If DG_Entry.Item(7, Index).Value <> 0 Then
 
-                ' DBREAD3 is still open on DBCOn3 from the delete step, so new detail rows join
-                ' that transaction, while DBCOn4 carries only the invoice updates.
+                ' DBREAD3 is still open from the delete step, so new detail rows join DBCOn's
+                ' transaction, as the invoice updates do.
                 DBREAD3.AddNew()
                 DBREAD3.Fields("Trans_ID").Value = TransID
                 DBREAD3.Fields("Trans_Date").Value = Convert.ToDateTime(TransDate_Dtp.Text)
@@ -200,7 +200,7 @@ Partial Public Class RC_Frm
             ' above.
             sqlREAD4 = "select * from SI where SI.Trans_ID = '" & SqlText(DG_Entry.Item(1, Index).Value) & "'"
 
-            DBREAD4.Open(sqlREAD4, DBCOn4, 3, 3)
+            DBREAD4.Open(sqlREAD4, DBCOn, 3, 3)
             If DBREAD4.RecordCount > 0 Then
                 DBREAD4.MoveFirst()
 
@@ -256,7 +256,7 @@ Partial Public Class RC_Frm
             DBCOn5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             DBCOn5.Open()
             DBCOn5.BeginTrans()
-            DBREAD5.Open(sqlREAD5, DBCOn5, 3, 3)
+            DBREAD5.Open(sqlREAD5, DBCOn, 3, 3)
 
             If DBREAD5.RecordCount > 0 Then
                 DBREAD5.MoveFirst()
@@ -314,7 +314,7 @@ Partial Public Class RC_Frm
             DBCOn5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             DBCOn5.Open()
             DBCOn5.BeginTrans()
-            DBREAD5.Open(sqlREAD5, DBCOn5, 3, 3)
+            DBREAD5.Open(sqlREAD5, DBCOn, 3, 3)
 
             If DBREAD5.RecordCount > 0 Then
                 DBREAD5.MoveFirst()
@@ -385,7 +385,6 @@ Partial Public Class RC_Frm
         End If
         If DBCOn1.State = 1 Then
             DBCOn1.CommitTrans()
-            DBREAD1.Close()
             DBCOn1.Close()
         End If
         If DBCOn2.State = 1 Then
@@ -405,7 +404,6 @@ Partial Public Class RC_Frm
         End If
         If DBCOn5.State = 1 Then
             DBCOn5.CommitTrans()
-            DBREAD5.Close()
             DBCOn5.Close()
         End If
         If DBCOn6.State = 1 Then
@@ -426,6 +424,8 @@ Partial Public Class RC_Frm
         Exit Sub
 endOnError:
         MsgBox("One of your entries caused an error. Please check your inputs and try again!", , "Error on Invoice")
+        On Error GoTo -1
+        On Error Resume Next
         If DBCOn.State = 1 Then
             DBCOn.RollbackTrans()
 
@@ -461,6 +461,7 @@ endOnError:
 
             DBCOn6.Close()
         End If
+        On Error GoTo 0
         ' If the database cannot be reached, the form is disposed instead of staying open for
         ' another try.
         DBCheckCommunicated()
