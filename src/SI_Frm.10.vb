@@ -247,14 +247,14 @@ Partial Public Class SI_Frm
         CustomerID_Txt.BackColor = Color.White
         TaxOverride_Chx.Enabled = True
 
-        ' TaxOverride_Chx only changes the tax box colour here. It is ReadOnly = False in both
-        ' branches.
+        ' TaxOverride_Chx sets the tax box colour here. The box is editable only when the
+        ' override is checked.
         If TaxOverride_Chx.Checked = True Then
             Tax_Txt.BackColor = Color.White
             Tax_Txt.ReadOnly = False
         Else
             Tax_Txt.BackColor = Color.WhiteSmoke
-            Tax_Txt.ReadOnly = False
+            Tax_Txt.ReadOnly = True
         End If
         Job_Txt.ReadOnly = False
         Job_Txt.ReadOnly = False

@@ -95,7 +95,7 @@ Partial Public Class SO_Frm
             Tax_Txt.ReadOnly = False
         Else
             Tax_Txt.BackColor = Color.WhiteSmoke
-            Tax_Txt.ReadOnly = False
+            Tax_Txt.ReadOnly = True
         End If
 
         'PO
