@@ -94,8 +94,8 @@ Partial Public Class SI_Frm
         With DBConn
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             .Open()
-            ' Each connection opened below runs its own transaction. This one covers only the
-            ' Transactions update.
+            ' Every write below runs on this connection, in this one transaction; the other
+            ' connections commit empty transactions.
             .BeginTrans()
         End With
 
@@ -117,7 +117,7 @@ Partial Public Class SI_Frm
 
 
         With SICmd
-            .ActiveConnection = SIConn
+            .ActiveConnection = DBConn
             .CommandText = "Update SI set SI.Trans_Desc=' " & ReplaceApost(TransDesc_Txt.Text) & "', SI.Trans_Date='" & TransDate_Dtp.Value & "', SI.SI_No='" & Replace(InvoiceNo_Txt.Text, "'", "''") & "', SI.SI_Date='" & InvoiceDate_Dtp.Value & "', SI.Customer_ID='" & ReplaceApost(CustomerID_Txt.Text) & "', SI.Job='" & ReplaceApost(Job_Txt.Text) & "', SI.Salesperson='" & ReplaceApost(Salesperson_Txt.Text) & "', SI.Payment_Terms='" & ReplaceApost(PaymentTerms_Txt.Text) & "', SI.Due_Date='" & DueDate_Dtp.Value & "', SI.Subtotal=" & InvSubtotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", SI.Tax= " & InvTax.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", SI.Total= " & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & " where SI.Trans_ID='" & Replace(TransID_Txt.Text, "'", "''") & "'"
             .Execute()
         End With
@@ -133,7 +133,7 @@ Partial Public Class SI_Frm
                 .BeginTrans()
             End With
 
-            SORecSet.Open(SOSQL, SOConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+            SORecSet.Open(SOSQL, DBConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If SORecSet.RecordCount > 0 Then
                 SORecSet.MoveFirst()
@@ -152,7 +152,7 @@ Partial Public Class SI_Frm
             .BeginTrans()
         End With
 
-        GLRecSet.Open(GLSQL, GLConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        GLRecSet.Open(GLSQL, DBConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         If GLRecSet.RecordCount > 0 Then
             GLRecSet.MoveFirst()
@@ -192,7 +192,7 @@ Partial Public Class SI_Frm
 
         DetSQL = "select * from SI_Details where SI_Details.Trans_ID = '" & Replace(TransID_Txt.Text, "'", "''") & "'"
 
-        DetRecSet.Open(DetSQL, DetConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        DetRecSet.Open(DetSQL, DBConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         If DetRecSet.RecordCount > 0 Then
             DetRecSet.MoveFirst()
@@ -260,7 +260,7 @@ Partial Public Class SI_Frm
                 .BeginTrans()
             End With
 
-            MvtRecSet.Open(MvtSQL, MvtConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+            MvtRecSet.Open(MvtSQL, DBConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If MvtRecSet.RecordCount > 0 Then
                 MvtRecSet.MoveFirst()
@@ -410,7 +410,7 @@ Partial Public Class SI_Frm
                 .BeginTrans()
             End With
 
-            MvtRecSet.Open(MvtSQL, MvtConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+            MvtRecSet.Open(MvtSQL, DBConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If MvtRecSet.RecordCount > 0 Then
                 MvtRecSet.MoveFirst()
@@ -561,14 +561,11 @@ Partial Public Class SI_Frm
 
         If SOConn.State = 1 Then
             SOConn.CommitTrans()
-            ' The SO recordset is closed only after its connection's transaction is committed.
-            SORecSet.Close()
             SOConn.Close()
 
         End If
         If MvtConn.State = 1 Then
             MvtConn.CommitTrans()
-            MvtRecSet.Close()
             MvtConn.Close()
 
         End If

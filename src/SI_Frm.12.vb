@@ -98,6 +98,8 @@ Partial Public Class SI_Frm
             MsgBox("This Invoice can not be deleted because a receipt is already applied to it!" & vbCrLf & vbCrLf & "This invoice is linked to receipt " & oSIRec.Fields("Trans_ID").Value & ". Please edit this receipt or delete it and try again!")
             Call CancelDone()
             Call FindEntry()
+            oSIRec.Close()
+            oSIConn.Close()
             Exit Sub
         Else
             oSIRec.Close()
@@ -136,14 +138,14 @@ Partial Public Class SI_Frm
             Loop
         End If
 
-        oSIRec.Clone()
+        oSIRec.Close()
 
         oSIConn.Close()
 
         '////////////////////////////////////////
         With oSIConn
-            ' The Transactions delete runs inside its own transaction and is not committed until
-            ' the end of the method.
+            ' Every delete and update below runs inside this connection's transaction and is not
+            ' committed until the end of the method.
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             .Open()
             .BeginTrans()
@@ -160,7 +162,7 @@ Partial Public Class SI_Frm
             .BeginTrans()
         End With
         With oRCCom
-            .ActiveConnection = oRCConn
+            .ActiveConnection = oSIConn
             .CommandText = "Delete from SI where SI.Trans_Id='" & TransID_Txt.Text.Replace("'", "''") & "'"
             .Execute()
         End With
@@ -176,7 +178,7 @@ Partial Public Class SI_Frm
                 .Open()
                 .BeginTrans()
             End With
-            oSORecExe.Open(SQLSO, oSOConnExe, 3, 3)
+            oSORecExe.Open(SQLSO, oSIConn, 3, 3)
             If oSORecExe.RecordCount > 0 Then
                 oSORecExe.MoveFirst()
 
@@ -193,7 +195,7 @@ Partial Public Class SI_Frm
             .BeginTrans()
         End With
         With oComGL
-            .ActiveConnection = oConnGL
+            .ActiveConnection = oSIConn
             .CommandText = "Delete from GL where GL.Trans_Id='" & TransID_Txt.Text.Replace("'", "''") & "'"
             .Execute()
         End With
@@ -205,7 +207,7 @@ Partial Public Class SI_Frm
             .BeginTrans()
         End With
         With oComRCDeT
-            .ActiveConnection = oConnRCDeT
+            .ActiveConnection = oSIConn
             .CommandText = "Delete from SI_DeTails where SI_DeTails.Trans_Id='" & TransID_Txt.Text.Replace("'", "''") & "'"
             .Execute()
         End With
@@ -217,7 +219,7 @@ Partial Public Class SI_Frm
             .Open()
             .BeginTrans()
         End With
-        oRecExe.Open(sqlPrevMvts, oConnExe, 3, 3)
+        oRecExe.Open(sqlPrevMvts, oSIConn, 3, 3)
         If oRecExe.RecordCount > 0 Then
             oRecExe.MoveFirst()
         End If
@@ -241,8 +243,8 @@ Partial Public Class SI_Frm
 
         Next
 
-        ' Each step above holds its own connection and transaction, and they are committed one by
-        ' one here. An error before this point rolls back every transaction that is still open.
+        ' Every step above ran on oSIConn, so its commit saves the delete as one unit; the other
+        ' connections commit empty transactions. An error before this point rolls it all back.
         If oSIConn.State = 1 Then
             oSIConn.CommitTrans()
             oSIConn.Close()
@@ -261,12 +263,10 @@ Partial Public Class SI_Frm
         End If
         If oSOConnExe.State = 1 Then
             oSOConnExe.CommitTrans()
-            oSORecExe.Close()
             oSOConnExe.Close()
         End If
         If oConnExe.State = 1 Then
             oConnExe.CommitTrans()
-            oRecExe.Close()
             oConnExe.Close()
         End If
         If oConnJO.State = 1 Then
@@ -436,9 +436,9 @@ ErrLabel:
         If oTestRec.RecordCount > 0 Then
             oTestRec.MoveFirst()
             For i As Integer = 0 To oTestRec.RecordCount - 1
-                ' The bounds are exclusive, so a date equal to FirstDayinFY or LastDayinFY matches
-                ' no row. Such a date, or a date outside every fiscal year, lets the edit go on.
-                If Convert.ToDateTime(TransDate_Dtp.Value) > oTestRec.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) < oTestRec.Fields("LastDayinFY").Value Then
+                ' The bounds are inclusive, so a date equal to FirstDayinFY or LastDayinFY matches
+                ' its row. A date outside every fiscal year lets the edit go on.
+                If Convert.ToDateTime(TransDate_Dtp.Value) >= oTestRec.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) <= oTestRec.Fields("LastDayinFY").Value Then
                     ' Only the Locked status stops the edit. The first fiscal year that contains
                     ' the date decides the result.
                     If oTestRec.Fields("Status").Value <> "Locked" Then

@@ -87,7 +87,7 @@ Partial Public Class SI_Frm
             .Open()
             .BeginTrans()
             With comm1
-                .ActiveConnection = conn1
+                .ActiveConnection = conn0
 
                 .CommandText = "Insert into SI (Trans_ID, Fiscal_Year, Trans_No, Trans_Desc, Trans_Date, SO_ID, SI_No," _
                                     & "SI_Date, Customer_ID, CustomerAcc_ID, SalesAcc_ID, Salesperson, Job," _
@@ -106,7 +106,7 @@ Partial Public Class SI_Frm
                     .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD"
                     .Open()
                     .BeginTrans()
-                    rs4.Open(str4, conn4, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+                    rs4.Open(str4, conn0, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
                     If rs4.RecordCount > 0 Then
                         rs4.MoveFirst()
@@ -124,7 +124,7 @@ Partial Public Class SI_Frm
             .Open()
             .BeginTrans()
             With comm2
-                .ActiveConnection = conn2
+                .ActiveConnection = conn0
                 'Dr Customer Acc
                 .CommandText = "Insert into GL (Acc_ID, Trans_Type, Trans_ID, Trans_Date, Fiscal_Year, Line_Desc, TransMonth, Debit, Credit,  Line_Position, DrCr) values ('" _
                                 & stracc2 & "', '" & TransType & "' , '" & TransID & "', '" & Convert.ToDateTime(TransDate_Dtp.Text) & "','" & FiscalYear & "','Invoice # " & ReplaceApost(InvoiceNo_Txt.Text) & "'," & TransMonth & "," & InvTotal.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", 0 , 0,'Dr' )"
@@ -148,7 +148,7 @@ Partial Public Class SI_Frm
             .Open()
             .BeginTrans()
             With comm3
-                .ActiveConnection = conn3
+                .ActiveConnection = conn0
                 .Parameters.Append(.CreateParameter("Qty", DataTypeEnum.adDouble, ParameterDirectionEnum.adParamInput))
                 .Parameters.Append(.CreateParameter("Unit_Price", DataTypeEnum.adDouble, ParameterDirectionEnum.adParamInput))
                 .Parameters.Append(.CreateParameter("Item_Total", DataTypeEnum.adDouble, ParameterDirectionEnum.adParamInput))
@@ -180,7 +180,7 @@ Partial Public Class SI_Frm
             .Open()
             .BeginTrans()
 
-            rs5.Open(str5, conn5, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+            rs5.Open(str5, conn0, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rs5.RecordCount > 0 Then
                 rs5.MoveFirst()
@@ -325,13 +325,11 @@ Partial Public Class SI_Frm
 
         If conn4.State = 1 Then
             conn4.CommitTrans()
-            rs4.Close()
             conn4.Close()
         End If
 
         If conn5.State = 1 Then
             conn5.CommitTrans()
-            rs5.Close()
             conn5.Close()
         End If
 
