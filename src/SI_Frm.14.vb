@@ -9,8 +9,8 @@ Partial Public Class SI_Frm
     ''' </summary>
     Private Sub ExportToPdf_Btm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportToPdf_Btm.Click
         Dim RowNo As Integer
-        ' Any failure jumps to the generic message at the end, so the close and cleanup steps
-        ' below are skipped in that case.
+        ' Any failure jumps to the generic message at the end, which also closes the workbook
+        ' and shuts Excel down.
         On Error GoTo err_msg
         Dim EndTime As Date
         Dim StartTime As Date = Date.Now
@@ -187,6 +187,16 @@ Partial Public Class SI_Frm
 
         Exit Sub
 err_msg:
+        On Error GoTo -1
+        On Error Resume Next
+        If Not ExcelWorkbook Is Nothing Then
+            ExcelWorkbook.Close(False)
+            ExcelWorkbook = Nothing
+        End If
+        If Not ExcelApplication Is Nothing Then
+            EndTime = Date.Now
+            End_Excel_App(StartTime, EndTime)
+        End If
         MsgBox("An error has occurred. Please try again later!", , Me.Text)
     End Sub
 End Class
