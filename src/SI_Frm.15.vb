@@ -83,6 +83,8 @@ Partial Public Class SI_Frm
 
     Exit Sub
 ErrProc:
+    If _Result.State = ADODB.ObjectStateEnum.adStateOpen Then _Result.Close()
+    If _Conn.State = ADODB.ObjectStateEnum.adStateOpen Then _Conn.Close()
     ' If the database connection is gone, this form is disposed. Otherwise it stays open after the
     ' message.
     DBCheckCommunicated()
