@@ -111,11 +111,10 @@ Partial Public Class SI_Frm
                 Next i
 
 
-                ' These offsets assume the last grid row inserted nothing. With RowCount 25 and a
-                ' blank last row, items 22 to 24 insert 3 rows, so RowNo becomes 24 and the
-                ' subtotal moves from row 39 to row 42.
+                ' With RowCount 25 and a blank last row, items 22 to 24 insert 3 rows, so RowNo
+                ' becomes 24 and the subtotal moves from row 39 to row 42.
                 If RowNo > 21 Then
-                    RowNo = RowNo - 1
+                    If IsDBNull(DG_Entry.Item(0, DG_Entry.RowCount - 1).Value) Then RowNo = RowNo - 1
                     .Worksheets(1).cells(RowNo + 17 + 1, 6).value = Subtotal_Lbl.Text
                     .Worksheets(1).cells(RowNo + 17 + 2, 6).value = Tax_Txt.Text
                     .Worksheets(1).cells(RowNo + 17 + 3, 6).value = Total_Lbl.Text
@@ -152,6 +151,8 @@ Partial Public Class SI_Frm
                     End If
                 End If
             End With
+        Else
+            MsgBox("The invoice template could not be found: " & templateName, MsgBoxStyle.OkOnly, Me.Text)
         End If
 
         ' The export runs only when a workbook is open. If the template file is missing, nothing

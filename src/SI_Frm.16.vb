@@ -10,7 +10,7 @@ Partial Public Class SI_Frm
         Dim TodaysDate As Date = Date.Now
         Dim Template As String = GlobalSubs.LocalFolderPath & "\Sales Invoice Template.xls"
         Dim WriteTo As String = Settings.SIFolder & "\" & "Invoice - " & TransID_Txt.Text & ".xls"
-        ' If the template is missing, the method does nothing and shows no message.
+        ' If the template is missing, only a message is shown.
         If My.Computer.FileSystem.FileExists(Template) Then
             '*************************************************************************************************************
             'Add Data to the Excel Template
@@ -19,11 +19,11 @@ Partial Public Class SI_Frm
             ' Reuses the running Excel instance while its process is alive; otherwise a new
             ' Application is started.
             If ExcelProcess.HasExited = False Then
-                ' The third argument is ReadOnly = False, so the template file itself is open for
+                ' The third argument is ReadOnly = True, so the template file itself is not open for
                 ' writing.
                 ExcelWorkbook = ExcelApplication.Workbooks.Open(Template _
                 , System.Reflection.Missing.Value, _
-                False, _
+                True, _
                 System.Reflection.Missing.Value, _
                 System.Reflection.Missing.Value, _
                 System.Reflection.Missing.Value, _
@@ -40,7 +40,7 @@ Partial Public Class SI_Frm
                 ExcelApplication = New Excel.Application
                 ExcelWorkbook = ExcelApplication.Workbooks.Open(Template _
                 , System.Reflection.Missing.Value, _
-                False, _
+                True, _
                 System.Reflection.Missing.Value, _
                 System.Reflection.Missing.Value, _
                 System.Reflection.Missing.Value, _
@@ -124,10 +124,10 @@ Partial Public Class SI_Frm
                 End If
 
             Next
-            ' index holds the last grid row number, not the count written. With 25 grid rows it
-            ' becomes 24, so the subtotal goes to row 42 and the footer to row 49.
+            ' index holds the last grid row number, not the count written. With 25 grid rows, the last
+            ' one empty, it becomes 24, so the subtotal goes to row 42 and the footer to row 49.
             If index > 21 Then
-                index = index - 1
+                If IsDBNull(DG_Entry.Item(0, DG_Entry.RowCount - 1).Value) Then index = index - 1
                 ExcelWorkbook.Worksheets(1).cells(index + 17 + 1, 6).value = Subtotal_Lbl.Text
                 ExcelWorkbook.Worksheets(1).cells(index + 17 + 2, 6).value = Tax_Txt.Text
                 ExcelWorkbook.Worksheets(1).cells(index + 17 + 3, 6).value = Total_Lbl.Text
@@ -162,8 +162,8 @@ Partial Public Class SI_Frm
             ExcelApplication.UserControl = True
 
             ExcelApplication.WindowState = Excel.XlWindowState.xlMaximized
-            ' When this is off, the workbook is still the template file, so saving in Excel
-            ' overwrites the template.
+            ' When this is off, the workbook is still the template file, opened read-only, so
+            ' Excel asks for a new name when saving.
             If Settings.SaveInSIFolder = True Then
                 ' The file name comes from TransID_Txt. Any error while saving goes to Err_Handler
                 ' after Excel is already shown.
@@ -173,6 +173,8 @@ Partial Public Class SI_Frm
             ' Forces release of the COM wrappers left by the chained Excel calls above.
             System.GC.Collect()
             System.GC.WaitForPendingFinalizers()
+        Else
+            MsgBox("The invoice template could not be found: " & Template, MsgBoxStyle.OkOnly, Me.Text)
         End If
 
         Exit Sub

@@ -13,7 +13,7 @@ Partial Public Class SO_Frm
         Dim StartTime As DateTime = DateTime.Now
         Dim TemplateFullName As String = LocalFolderPath & "\Sales Order Template.xls"
         Dim SOSavePath As String = Settings.SOFolder & "\Order - " & TransID_Txt.Text & ".xls"
-        ' If the template file is missing, the button does nothing and shows no message.
+        ' If the template file is missing, only a message is shown.
         If My.Computer.FileSystem.FileExists(TemplateFullName) Then
             CheckExcelProccess()
             ' A running Excel instance is reused; a new application is started only when the
@@ -88,9 +88,9 @@ Partial Public Class SO_Frm
             Next
             ' After the loop, i equals the grid's RowCount.
             If i > 21 Then
-                ' With 25 grid rows, i becomes 24, so subtotal, tax and total go to rows 42, 43
-                ' and 44. The payable line goes to row 46 and the address to row 49.
-                i = i - 1
+                ' With 25 grid rows, the last one empty, i becomes 24, so subtotal, tax and total
+                ' go to rows 42, 43 and 44. The payable line goes to row 46 and the address to row 49.
+                If IsDBNull(DG_Entry.Item(0, DG_Entry.RowCount - 1).Value) Then i = i - 1
                 ExcelWorkbook.Worksheets(1).cells(i + 17 + 1, 6).value = Subtotal_Lbl.Text
                 ExcelWorkbook.Worksheets(1).cells(i + 17 + 2, 6).value = Tax_Txt.Text
                 ExcelWorkbook.Worksheets(1).cells(i + 17 + 3, 6).value = Total_Lbl.Text
@@ -125,6 +125,8 @@ Partial Public Class SO_Frm
             ' released.
             GC.Collect()
             GC.WaitForPendingFinalizers()
+        Else
+            MsgBox("The sales order template could not be found: " & TemplateFullName, MsgBoxStyle.OkOnly, Text)
         End If
         Exit Sub
 Finish:

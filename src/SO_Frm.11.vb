@@ -14,7 +14,7 @@ Partial Public Class SO_Frm
 
         FinalName = PdfPath
 
-        ' If the template file is missing, no cells are filled and no message is shown.
+        ' If the template file is missing, no cells are filled and only a message is shown.
         If My.Computer.FileSystem.FileExists(ExcelPath) = True Then
 
             Call CheckExcelProccess()
@@ -97,7 +97,7 @@ Partial Public Class SO_Frm
             ' layout below is used.
             If X > 21 Then
 
-                X = X - 1
+                If IsDBNull(DG_Entry.Item(0, DG_Entry.RowCount - 1).Value) Then X = X - 1
                 ExcelWorkbook.Worksheets(1).cells(X + 17 + 1, 6).value = Subtotal_Lbl.Text
                 ExcelWorkbook.Worksheets(1).cells(X + 17 + 2, 6).value = Tax_Txt.Text
                 ExcelWorkbook.Worksheets(1).cells(X + 17 + 3, 6).value = Total_Lbl.Text
@@ -126,6 +126,8 @@ Partial Public Class SO_Frm
                 End If
             End If
 
+        Else
+            MsgBox("The sales order template could not be found: " & ExcelPath, MsgBoxStyle.OkOnly, Me.Text)
         End If
 
         If Not ExcelWorkbook Is Nothing Then
