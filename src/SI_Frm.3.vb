@@ -46,6 +46,7 @@ Partial Public Class SI_Frm
         PopulateFiscalYear()
       End If
     Catch ex As Exception
+      Main_Frm.ToolStripStatusLabel.Text = "Error: " & ex.Message
     End Try
   End Sub
 End Class

@@ -4,8 +4,8 @@ Partial Class SO_Frm
 #Region " Main Form Events "
 
     Private Sub SO_FrmActivated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Any exception ends the handler silently, and the steps after the failing one are not
-        ' run.
+        ' Any exception ends the handler with its message in the status bar, and the steps after
+        ' the failing one are not run.
         Try
             ' Settings are reloaded on every activation, but only when the database is connected.
             If DBConnected = True Then
@@ -41,7 +41,7 @@ Partial Class SO_Frm
             ' filled here.
             If EditMode = False And FiscalYear_Cbx.Text = "...Setup..." Then PopulateFiscalYear()
         Catch ex As Exception
-
+            Main_Frm.ToolStripStatusLabel.Text = "Error: " & ex.Message
         End Try
     End Sub
     ''' <summary>
