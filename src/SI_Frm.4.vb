@@ -456,10 +456,10 @@ Partial Public Class SI_Frm
                 End If
 
             Else 'digit may be zero
-                ' A zero is rejected only while TransNo_Txt's text starts with "0". Otherwise the
+                ' A zero is rejected only while the cell text is just "0". Otherwise the
                 ' key passes through.
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then
+                    If DG_Entry.EditingControl.Text = "0" Then
                         e.Handled = True
                     End If
                 Else
@@ -472,10 +472,10 @@ Partial Public Class SI_Frm
     End Sub
 
     Public Sub Populate_Customers()
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
-            Dim cn As New ADODB.Connection
             Dim cn2 As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
             Dim rs2 As New ADODB.Recordset
             Dim Sql, Sql2, Sql3 As String
             Dim lineSplit As String
@@ -506,17 +506,20 @@ Partial Public Class SI_Frm
             rs.Close()
             cn.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+        Finally
+            If (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (cn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
         End Try
     End Sub
     Public Sub GetCustomersInfo()
+        Dim cn As New ADODB.Connection
+        Dim cn2 As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
+        Dim rs2 As New ADODB.Recordset
         Try
 
 
-            Dim cn As New ADODB.Connection
-            Dim cn2 As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
-            Dim rs2 As New ADODB.Recordset
             Dim Sql, Sql2, Sql3, Accid As String
             Dim lineSplit As String
             Dim i, j, k As Integer
@@ -604,6 +607,11 @@ Partial Public Class SI_Frm
             CustomerPhoneNo_Lbl.Text = ""
             CustomerID_Txt.Text = ""
 
+        Finally
+            If (rs2.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs2.Close()
+            If (cn2.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then cn2.Close()
+            If (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (cn.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
         End Try
 
     End Sub
@@ -645,8 +653,10 @@ Partial Public Class SI_Frm
             ' leaves the box unselected.
             SalesAcc_Cbx.SelectedIndex = 0
 
-        Catch ex As Exception
+        Catch ex As ArgumentOutOfRangeException
 
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
 
 

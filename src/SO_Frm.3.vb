@@ -357,7 +357,7 @@ Partial Public Class SO_Frm
                 End If
             Else
                 If e.KeyChar = "0" Then
-                    If TransNo_Txt.Text.StartsWith("0") Then
+                    If DG_Entry.EditingControl.Text = "0" Then
                         e.Handled = True
                     End If
                 Else
@@ -403,6 +403,10 @@ Partial Public Class SO_Frm
             dbconn01.Close()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
+        Finally
+            If RS01 IsNot Nothing AndAlso (RS01.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RS01.Close()
+            If dbconn01 IsNot Nothing AndAlso (dbconn01.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then dbconn01.Close()
         End Try
     End Sub
 
@@ -476,6 +480,11 @@ Partial Public Class SO_Frm
             CustomerZipCode_Lbl.Text = ""
             CustomerPhoneNo_Lbl.Text = ""
             CustomerID_Txt.Text = ""
+        Finally
+            If RS02 IsNot Nothing AndAlso (RS02.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RS02.Close()
+            If dbcust01 IsNot Nothing AndAlso (dbcust01.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then dbcust01.Close()
+            If RS01 IsNot Nothing AndAlso (RS01.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then RS01.Close()
+            If dbconn01 IsNot Nothing AndAlso (dbconn01.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then dbconn01.Close()
         End Try
     End Sub
 
@@ -511,7 +520,10 @@ Partial Public Class SO_Frm
             ' The first revenue account is preselected. If no accounts were found this throws, and
             ' the empty Catch ignores it.
             SalesAcc_Cbx.SelectedIndex = 0
+        Catch ex As ArgumentOutOfRangeException
+
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
         End Try
     End Sub
 
