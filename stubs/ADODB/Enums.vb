@@ -26,6 +26,12 @@ Namespace ADODB
         adStateOpen = 1
     End Enum
 
+    Public Enum EditModeEnum
+        adEditNone = 0
+        adEditInProgress = 1
+        adEditAdd = 2
+    End Enum
+
     Public Enum ParameterDirectionEnum
         adParamInput = 1
     End Enum

@@ -75,6 +75,19 @@ Namespace ADODB
             End Get
         End Property
 
+        Public ReadOnly Property State As Integer
+            Get
+                Return If(Rows Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
+
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                OpenRows()
+                Return If(Pending Is Nothing, EditModeEnum.adEditNone, If(PendingNew, EditModeEnum.adEditAdd, EditModeEnum.adEditInProgress))
+            End Get
+        End Property
+
         Private Function OpenRows() As List(Of Object())
             If Rows Is Nothing Then Throw New InvalidOperationException("Operation is not allowed when the object is closed.")
             Return Rows
@@ -226,6 +239,11 @@ Namespace ADODB
         Public Sub Update(Optional Fields As Object = Nothing, Optional Values As Object = Nothing)
             OpenRows()
             Save()
+        End Sub
+
+        Public Sub CancelUpdate()
+            OpenRows()
+            Pending = Nothing
         End Sub
 
         Public Sub Delete(Optional AffectRecords As Integer = 1)

@@ -95,6 +95,12 @@ Namespace Microsoft.Office.Interop.Excel
         Friend ReadOnly List As New List(Of Workbook)
         Private Shared BookCount As Integer
 
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
         ''' <summary>A new workbook: empty with one sheet, or a copy of the template file.</summary>
         Public Function Add(Optional Template As Object = Nothing) As Workbook
             Dim Book As Workbook
