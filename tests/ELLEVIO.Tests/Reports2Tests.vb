@@ -104,6 +104,18 @@ Public Class Reports2Tests
                    Assert.Equal("Printer Paper", catalogue)
                    f.Run_Btm.PerformClick()
                    Assert.Equal("     Beta|220,     Acme|165", ReportsTests.Grid(f.DG_Report).Replace(vbLf, ","))
+                   ' Moving a chosen account moves it in the filter too: Up, then rotate to the top.
+                   For Each up In {True, False}
+                       failed = WhenShown(Of AccountScr2_Frm)(Sub(a)
+                                                                  a.TV_S.SelectedNode = a.TV_S.Nodes(1)
+                                                                  If up Then a.Up_Btm.PerformClick() Else a.DUp_Btm.PerformClick()
+                                                                  a.OK_Btm.PerformClick()
+                                                              End Sub)
+                       f.AdvanceFilterToolStripMenuItem.PerformClick()
+                       Assert.Null(failed())
+                       f.Run_Btm.PerformClick()
+                       Assert.Equal(If(up, "     Acme|165,     Beta|220", "     Beta|220,     Acme|165"), ReportsTests.Grid(f.DG_Report).Replace(vbLf, ","))
+                   Next
                    ' Clear Filter brings back the whole statement.
                    f.ClearFilterToolStripMenuItem.PerformClick()
                    f.Run_Btm.PerformClick()
