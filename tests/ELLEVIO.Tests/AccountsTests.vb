@@ -198,6 +198,15 @@ Public Class AccountsTests
                    Assert.Equal("10100001", IdOf("Globex Corp"))
                    Assert.Equal(New Object() {"Globex Corporation"}, TestProgram.Query("select CustCompanyName from Customers_Details where Acc_ID='10100001'").ToArray())
                    Assert.Equal("Globex Corp", NodeOf(c.Cust_TV.Nodes, "10100001").Text)
+                   ' Move the second up and back down: the stored order and the tree follow.
+                   For Each move In {"CustUp_Btm_Click", "CustDown_Btm_Click"}
+                       c.Cust_TV.SelectedNode = NodeOf(c.Cust_TV.Nodes, "10100001")
+                       c.GetType().GetMethod(move, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {c, EventArgs.Empty})
+                       UI.Pump()
+                       Dim first = If(move = "CustUp_Btm_Click", "10100001", "10100000")
+                       Assert.Equal(New Object() {first}, TestProgram.Query("select Acc_ID from COA where Parent='10100' and Level3=0").ToArray())
+                       Assert.Equal(first, c.Cust_TV.Nodes(0).Nodes(0).Name)
+                   Next
                    ' Delete the first.
                    c.Cust_TV.SelectedNode = NodeOf(c.Cust_TV.Nodes, "10100000")
                    UI.Answer(DialogResult.Yes)
