@@ -97,6 +97,23 @@ Public Class ExcelTests
                    Assert.Equal({"Account ID", "Account Name", "Opening Balance"}, {Cell(1, 1), Cell(1, 2), Cell(1, 3)})
                    Dim bank = Enumerable.Range(2, c.OB_Dgv.RowCount).First(Function(r) Cell(r, 1) & "" = "1000001")
                    Assert.Equal({"Bank", "1,500.00"}, {Cell(bank, 2), Cell(bank, 3)})
+                   ' A balance under 100 and a negative one (accumulated depreciation) count in the group totals.
+                   c.OBEdit_Btm.PerformClick()
+                   Dim book = ExcelSubs.ExcelApplication.Workbooks.Open(file)
+                   ws = book.Worksheets(1)
+                   For n = 2 To c.OB_Dgv.RowCount
+                       Select Case ws.Cells(n, 1).Value & ""
+                           Case "1000000" : ws.Cells(n, 5).Value = 50
+                           Case "1020000" : ws.Cells(n, 5).Value = 1000
+                           Case "1020001" : ws.Cells(n, 5).Value = -200
+                           Case "3000000" : ws.Cells(n, 5).Value = 2350
+                       End Select
+                   Next
+                   book.SaveAs(folder & "/balances2.xls")
+                   c.OBUploadPath_Txt.Text = folder & "/balances2.xls"
+                   c.OBUpload_Btm.PerformClick()
+                   Dim total = Function(id As String) c.OB_Dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value & "" = id).Cells(2).Value
+                   Assert.Equal({"1,550.00", "800.00", "2,350.00", "0.00"}, {total("100"), total("102"), total("1"), c.BSCheck_Lbl.Text})
                End Sub)
     End Sub
 
