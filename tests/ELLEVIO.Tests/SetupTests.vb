@@ -118,6 +118,14 @@ Public Class SetupTests
                    Forms.Main_Frm.InitialSetup_Smn.PerformClick()
                    Dim c = Forms.Control_Frm
                    c.CompanyInfo_Btm.PerformClick()
+                   ' A rate below one is typed key by key.
+                   c.TaxRate_Txt.Text = ""
+                   For Each k In "0.05"
+                       Dim press As New KeyPressEventArgs(k)
+                       GetType(Control_Frm).GetMethod("TaxRate_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {c.TaxRate_Txt, press})
+                       If Not press.Handled Then c.TaxRate_Txt.AppendText(k)
+                   Next
+                   Assert.Equal("0.05", c.TaxRate_Txt.Text)
                    ' Without a name nothing is saved.
                    c.TaxRate_Txt.Text = "7.5"
                    c.CompanySave_Btm.PerformClick()
