@@ -274,6 +274,22 @@ Public Class AccountsTests
                    UI.Pump()
                    Assert.Empty(TestProgram.Query("select Acc_ID from COA where Acc_ID='1000002'"))
                    Assert.Equal(New Object() {"C-1"}, TestProgram.Query("select Customer_ID from Customers_Details").ToArray())
+                   ' Deleting account 1010001 keeps the details of the eleventh customer, 10100010,
+                   ' whose ID begins with it.
+                   c.Customer_Btm.PerformClick()
+                   For k = 2 To 11
+                       NewCustomer(c, "Customer " & k, "C-" & k, "Customers")
+                   Next
+                   Assert.Equal("10100010", IdOf("Customer 11"))
+                   c.COA_Btm.PerformClick()
+                   NewAccount(c, "Other Receivables", "Account", "Accounts Receivable")
+                   Assert.Equal("1010001", IdOf("Other Receivables"))
+                   c.Acc_TV.SelectedNode = NodeOf(c.Acc_TV.Nodes, "1010001")
+                   UI.Answer(DialogResult.Yes)
+                   c.Delete_Btm.PerformClick()
+                   UI.Pump()
+                   Assert.Empty(TestProgram.Query("select Acc_ID from Customers_Details where Acc_ID='1010001'"))
+                   Assert.Equal(New Object() {"C-11"}, TestProgram.Query("select Customer_ID from Customers_Details where Acc_ID='10100010'").ToArray())
                End Sub)
     End Sub
     <Fact>
