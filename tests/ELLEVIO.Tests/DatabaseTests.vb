@@ -16,6 +16,11 @@ Public Class DatabaseTests
                    TestProgram.Execute("UPDATE Movements SET Period1 = ? WHERE Acc_ID = ?", "30", "1000000")
                    GlobalSubs.CalculateBalance("2026", "1000000")
                    Assert.Equal(New Object() {130D}, TestProgram.Query("select Period1 from Balances where Acc_ID='1000000'").ToArray())
+
+                   ' A next year whose carry-forward flag is empty is not marked for a refresh.
+                   TestProgram.Execute("INSERT INTO FiscalYears (FY, Status, OB_Refresh) VALUES (?, ?, ?)", "2028", "Unlocked", "N")
+                   GlobalSubs.CalculateBalance("2027", "1000000")
+                   Assert.Equal("N", TestProgram.Query("select OB_Refresh from FiscalYears where FY='2028'")(0))
                End Sub)
     End Sub
 End Class

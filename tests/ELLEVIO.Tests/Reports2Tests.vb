@@ -187,6 +187,8 @@ Public Class Reports2Tests
                    ic.Status_Cbx.Text = "Partially Applied"
                    ic.Run_Btm.PerformClick()
                    Assert.StartsWith(y & "-RC-1|Acme|Partially Applied|200||,||||" & y & "-SI-1|110,||||" & y & "-SI-2|55,", ReportsTests.Cols(ic.DG_Report, 1, 3, 5, 6, 7, 10))
+                   ' Its unapplied balance and the totals count what it paid on both invoices.
+                   Assert.Equal(y & "-RC-1||35,|110|,|55|,|165|35", ReportsTests.Cols(ic.DG_Report, 1, 10, 11))
                    ic.Status_Cbx.Text = ""
                    ic.Run_Btm.PerformClick()
                    Assert.Equal(y & "-RC-1|Partially Applied,|,|," & y & "-RC-2|Unapplied,|", ReportsTests.Cols(ic.DG_Report, 1, 5))
