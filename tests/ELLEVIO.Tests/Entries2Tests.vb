@@ -294,6 +294,7 @@ Public Class Entries2Tests
                    ge.Validate_Btm.PerformClick()
                    ge.Save_Btm.PerformClick()
                    Assert.Contains("Transaction updated successfully!", UI.Messages)
+                   Assert.Equal("V-7", EntriesTests.Rows("select Invoice_No from GE"))
                    Assert.Equal("6000001 200 0,2030003 10 0,6000002 50 0,2030003 5 0,2000000 0 265", EntriesTests.Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL order by Credit, Line_Position, Tax_Position"))
                    Assert.Equal("2000000 265,3010001 -250,6000001 200,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('2030003', '3010000') order by Acc_ID"))
                    ge.Copy_Btm.PerformClick()
@@ -307,6 +308,18 @@ Public Class Entries2Tests
                    Assert.Contains("Transaction Deleled successfully!", UI.Messages)
                    Assert.Equal(Y & "-GE-1", EntriesTests.Rows("select Trans_ID from Transactions union select Trans_ID from GE union select Trans_ID from GL"))
                    Assert.Equal("2000000 265,3010001 -250", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID in ('2000000', '3010001') order by Acc_ID"))
+                   ' An entry dated on the first day of a locked year can be neither edited nor deleted.
+                   TestProgram.Execute("update Transactions set Trans_Date='" & Y & "-01-01'")
+                   TestProgram.Execute("update FiscalYears set Status='Locked'")
+                   ge.TransFirst_Btm.PerformClick()
+                   Assert.Equal(New Date(Y, 1, 1), ge.TransDate_Dtp.Value.Date)
+                   ge.Edit_Btm.PerformClick()
+                   Assert.StartsWith("This Transaction can not be edited", UI.Messages.Last())
+                   Assert.False(ge.EditMode)
+                   UI.Answer(DialogResult.Yes)
+                   ge.Delete_Btm.PerformClick()
+                   Assert.StartsWith("This Transaction can not be deleted", UI.Messages.Last())
+                   Assert.Equal(Y & "-GE-1", EntriesTests.Rows("select Trans_ID from Transactions union select Trans_ID from GE union select Trans_ID from GL"))
                End Sub)
     End Sub
 
