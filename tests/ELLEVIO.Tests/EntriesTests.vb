@@ -150,6 +150,20 @@ Public Class EntriesTests
                    Dim p = "Period" & Today.Month
                    Assert.Equal("1000001 -100,3010001 -100,6000001 100", Rows("select Acc_ID || ' ' || " & p & " from Movements order by Acc_ID"))
                    Assert.Equal("1000001 -100,3010001 -100,6000001 100", Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010000' order by Acc_ID"))
+                   ' Where the decimal separator is a comma, a fractional amount is saved as it is.
+                   Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       je.New_Btm.PerformClick()
+                       je.TransDesc_Txt.Text = "Stamps"
+                       Line(je.DG_Entry, 0, "Rent", "Dr", "12,5")
+                       Line(je.DG_Entry, 1, "Bank", "Cr", "12,5")
+                       je.Validate_Btm.PerformClick()
+                       je.Save_Btm.PerformClick()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+                   Assert.Equal("12.5,6000001 12.5 0,1000001 0 12.5", Rows("select Amount from Transactions where Trans_ID='" & y & "-JE-2' union all select * from (select Acc_ID || ' ' || Debit || ' ' || Credit from GL where Trans_ID='" & y & "-JE-2' order by Line_Position)"))
                End Sub)
     End Sub
 
@@ -160,6 +174,11 @@ Public Class EntriesTests
                    Forms.Main_Frm.JE_Btm.PerformClick()
                    Dim je = Forms.JE_Frm
                    je.New_Btm.PerformClick()
+                   ' A line with no account and a zero amount gives zero totals.
+                   TypeCell(je.DG_Entry, 3, 0, "0")
+                   je.Validate_Btm.PerformClick()
+                   Assert.StartsWith("Total Debit amounts has to be equal total credit amounts", UI.Messages.Last())
+                   Assert.False(je.Save_Btm.Enabled)
                    Line(je.DG_Entry, 0, "Rent", "Dr", "100")
                    Line(je.DG_Entry, 1, "Bank", "Cr", "60")
                    je.Validate_Btm.PerformClick()
@@ -174,6 +193,23 @@ Public Class EntriesTests
                    UI.Answer(DialogResult.Yes)
                    je.Cancel_Btm.PerformClick()
                    Assert.False(je.EditMode)
+                   ' An entry dated on the first day of a year locked later is neither edited nor deleted.
+                   TestProgram.Execute("update FiscalYears set Status='Unlocked'")
+                   je.New_Btm.PerformClick()
+                   je.TransDate_Dtp.Value = New Date(Today.Year, 1, 1)
+                   je.TransDesc_Txt.Text = "Rent"
+                   Line(je.DG_Entry, 0, "Rent", "Dr", "100")
+                   Line(je.DG_Entry, 1, "Bank", "Cr", "100")
+                   je.Validate_Btm.PerformClick()
+                   je.Save_Btm.PerformClick()
+                   TestProgram.Execute("update FiscalYears set Status='Locked'")
+                   je.Edit_Btm.PerformClick()
+                   Assert.StartsWith("This Transaction can not be edited", UI.Messages.Last())
+                   Assert.False(je.EditMode)
+                   UI.Answer(DialogResult.Yes)
+                   je.Delete_Btm.PerformClick()
+                   Assert.StartsWith("This Transaction can not be deleted", UI.Messages.Last())
+                   Assert.Equal(Today.Year & "-JE-1", Rows("select Trans_ID from Transactions"))
                End Sub)
     End Sub
 End Class

@@ -174,6 +174,27 @@ Public Class ExcelTests
                    Assert.Equal({"INVOICE", "Acme Ltd", "5001", "Widget", si.Total_Lbl.Text}, {SavedCell(xls, 1, 1), SavedCell(xls, 9, 2), SavedCell(xls, 4, 6), SavedCell(xls, 18, 2), SavedCell(xls, 41, 6)})
                    pdf = IO.File.ReadAllText(folder & "/invoices/Invoice - " & si.TransID_Txt.Text & ".pdf")
                    Assert.Contains("(Gadget)", pdf)
+
+                   ' With 22 lines, one more than the template holds, the totals follow the last line.
+                   si.Close()
+                   so.New_Btm.PerformClick()
+                   so.Customer_Cbx.SelectedItem = "Acme"
+                   For i = 1 To 22
+                       so.DG_Entry.Rows.Add(1, "Part " & i, CDec(i))
+                   Next
+                   so.Validate_Btm.PerformClick()
+                   so.Save_Btm.PerformClick()
+                   so.ExportToExcel_Btm.PerformClick()
+                   xls = folder & "/orders/Order - " & so.TransID_Txt.Text & ".xls"
+                   Assert.Equal({22.0, so.Subtotal_Lbl.Text, so.Total_Lbl.Text}, {SavedCell(xls, 39, 6), SavedCell(xls, 40, 6), SavedCell(xls, 42, 6)})
+                   so.CreateInv_Btm.PerformClick()
+                   si = Forms.SI_Frm
+                   si.InvoiceNo_Txt.Text = "5002"
+                   si.Validate_Btm.PerformClick()
+                   si.Save_Btm.PerformClick()
+                   si.ExportToExcel_Btm.PerformClick()
+                   xls = folder & "/invoices/Invoice - " & si.TransID_Txt.Text & ".xls"
+                   Assert.Equal({22.0, si.Subtotal_Lbl.Text, si.Total_Lbl.Text}, {SavedCell(xls, 39, 6), SavedCell(xls, 40, 6), SavedCell(xls, 42, 6)})
                End Sub)
     End Sub
 
