@@ -125,6 +125,25 @@ Public Class EntriesTests
                    Assert.Equal(y & "-SI-1 300 Paid," & y & "-SI-2 100 Partially Paid", Rows("select Trans_ID || ' ' || AmtPaid || ' ' || Status from SI order by Trans_ID"))
                    Assert.Equal("1000000 400 0,10100000 0 400", Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL where Trans_ID='" & y & "-RC-1' order by Debit desc"))
                    Assert.Equal("1000000 400,10100000 -400", Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('3010000', '3010001') order by Acc_ID"))
+                   ' A year starting in April: a January receipt, its customer typed in lower case, posts
+                   ' to Acme under that fiscal year.
+                   Dim fy = y - 1
+                   TestProgram.StartWithDatabase()
+                   TestSetup.SetUpFiscalYear("Apr", fy)
+                   CustomerWithInvoices()
+                   Forms.Main_Frm.Receipt_Btm.PerformClick()
+                   rc = Forms.RC_Frm
+                   rc.New_Btm.PerformClick()
+                   rc.TransDate_Dtp.Value = New Date(fy + 1, 1, 20)
+                   rc.Amount_Txt.Focus()
+                   rc.Amount_Txt.Text = "50"
+                   rc.Customer_Cbx.Focus()
+                   ' Typed into the box's edit part (Mono's), as a user types it; setting Text would pick Acme.
+                   CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(rc.Customer_Cbx), TextBox).Text = "acme"
+                   rc.Validate_Btm.PerformClick()
+                   rc.Save_Btm.PerformClick()
+                   UI.Pump()
+                   Assert.Equal("10100000 " & fy & " -50", Rows("select Acc_ID || ' ' || FiscalYear || ' ' || Period10 from Movements where Acc_ID = '10100000'"))
                End Sub)
     End Sub
 
