@@ -98,6 +98,24 @@ Public Class Entries2Tests
                    Assert.Equal("2", EntriesTests.Rows("select count(*) from Transactions"))
                    Assert.Empty(TestProgram.Query("select Trans_ID from RC union select Trans_ID from RC_Details union select Trans_ID from GL"))
                    Assert.Equal("1000000 0,10100000 0", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID not in ('3010000', '3010001') order by Acc_ID"))
+                   ' Typed above both the excess and the open balance of 200, with 200 or more of the
+                   ' receipt left, the second line is capped at 200.
+                   For Each amount In {"600", "500"}
+                       rc = NewReceipt(amount)
+                       EntriesTests.TypeCell(rc.DG_Entry, 7, 0, "300")
+                       EntriesTests.TypeCell(rc.DG_Entry, 7, 1, "350")
+                       Assert.Equal(200D, CDec(rc.DG_Entry(7, 1).Value))
+                       Assert.Equal(500D, CDec(rc.DG_Entry(7, 2).Value))
+                       UI.Answer(DialogResult.Yes)
+                       rc.Cancel_Btm.PerformClick()
+                   Next
+                   ' Amounts applied for Acme do not count once another customer is chosen.
+                   TestProgram.Execute("insert into COA (Acc_ID, Account, Type, Parent, ParentName, Status, Tag) values ('10100001', 'Beta', 'Account', '10100', 'Customers', 'Open', 'Customer')")
+                   rc = NewReceipt("250")
+                   EntriesTests.TypeCell(rc.DG_Entry, 7, 0, "100")
+                   rc.Customer_Cbx.SelectedItem = "Beta"
+                   ValidateAndSave(rc.Validate_Btm, rc.Save_Btm)
+                   Assert.Equal("Unapplied", EntriesTests.Rows("select Status from RC"))
                End Sub)
     End Sub
 
