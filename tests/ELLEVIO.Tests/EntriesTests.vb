@@ -144,6 +144,23 @@ Public Class EntriesTests
                    rc.Save_Btm.PerformClick()
                    UI.Pump()
                    Assert.Equal("10100000 " & fy & " -50", Rows("select Acc_ID || ' ' || FiscalYear || ' ' || Period10 from Movements where Acc_ID = '10100000'"))
+                   ' Where the decimal separator is a comma, a fractional receipt is saved as it is.
+                   Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       rc.New_Btm.PerformClick()
+                       rc.TransDate_Dtp.Value = New Date(fy + 1, 1, 21)
+                       rc.Amount_Txt.Focus()
+                       rc.Amount_Txt.Text = "12,5"
+                       rc.Customer_Cbx.Focus()
+                       rc.Customer_Cbx.SelectedItem = "Acme"
+                       rc.Validate_Btm.PerformClick()
+                       rc.Save_Btm.PerformClick()
+                       UI.Pump()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+                   Assert.Equal("12.5 12.5 12.5 12.5", Rows("select t.Amount || ' ' || r.Amount || ' ' || (select sum(Debit) from GL where Trans_ID = r.Trans_ID) || ' ' || (select sum(Credit) from GL where Trans_ID = r.Trans_ID) from RC r join Transactions t on t.Trans_ID = r.Trans_ID where r.Trans_ID = '" & fy & "-RC-2'"))
                End Sub)
     End Sub
 
