@@ -84,7 +84,8 @@ Partial Public Class SI_Frm
         TransConn.Close()
 
         ' The same connection object is reopened for the SI table. If an SI row exists, its values
-        ' overwrite the header fields loaded from Transactions.
+        ' overwrite the header fields loaded from Transactions; if not, the invoice fields are
+        ' cleared.
         SQL = "select * from SI where SI.Trans_ID ='" & Replace(TransID, "'", "''") & "'"
         TransConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         TransConn.Open()
@@ -118,6 +119,27 @@ Partial Public Class SI_Frm
             Else
                 TaxOverride_Chx.Checked = False
             End If
+        Else
+            Customer_Cbx.Text = ""
+            CustomerName_Lbl.Text = ""
+            CustomerStreetNo_Lbl.Text = ""
+            CustomerCity_Lbl.Text = ""
+            CustomerZipCode_Lbl.Text = ""
+            CustomerPhoneNo_Lbl.Text = ""
+            SalesAcc_Cbx.SelectedItem = Nothing
+            SalesOrder_Txt.Text = ""
+            InvoiceNo_Txt.Text = ""
+            InvoiceDate_Dtp.Value = Today
+            DueDate_Dtp.Value = Today
+            CustomerID_Txt.Text = ""
+            Job_Txt.Text = ""
+            Salesperson_Txt.Text = ""
+            PaymentTerms_Txt.Text = ""
+            Status_Lbl.Text = ""
+            InvSubtotal = 0
+            InvTotal = 0
+            InvTax = 0
+            TaxOverride_Chx.Checked = False
         End If
         TempTrans.Close()
         TransConn.Close()
@@ -160,6 +182,10 @@ Partial Public Class SI_Frm
         TransNo_Txt.SelectAll()
         Exit Sub
 ErrorHandler:
+        If TempTrans IsNot Nothing AndAlso TempTrans.State = ObjectStateEnum.adStateOpen Then TempTrans.Close()
+        If TempDetails IsNot Nothing AndAlso TempDetails.State = ObjectStateEnum.adStateOpen Then TempDetails.Close()
+        If TransConn IsNot Nothing AndAlso TransConn.State = ObjectStateEnum.adStateOpen Then TransConn.Close()
+        If DetailsConn IsNot Nothing AndAlso DetailsConn.State = ObjectStateEnum.adStateOpen Then DetailsConn.Close()
         ' If the database cannot be reached, the form disposes itself instead of showing the
         ' message.
         DBCheckCommunicated()
@@ -304,7 +330,7 @@ ErrorHandler:
                 TransDesc_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
                 TransDesc_Lbl.Font = Font
                 TransDesc_Lbl.ForeColor = System.Drawing.Color.White
-            ElseIf temp.Name = "OrderNo_Txt" Then
+            ElseIf temp.Name = "InvoiceNo_Txt" Then
                 InvoiceNo_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
                 InvoiceNo_Lbl.Font = Font
                 InvoiceNo_Lbl.ForeColor = System.Drawing.Color.White
@@ -423,7 +449,7 @@ ErrorHandler:
                 TransNo_Lbl.BackColor = System.Drawing.Color.Transparent
                 TransNo_Lbl.Font = Font
                 TransNo_Lbl.ForeColor = System.Drawing.Color.Black
-            ElseIf temp.Name = "OrderNo_Txt" Then
+            ElseIf temp.Name = "InvoiceNo_Txt" Then
                 InvoiceNo_Lbl.BackColor = System.Drawing.Color.Transparent
                 InvoiceNo_Lbl.Font = Font
                 InvoiceNo_Lbl.ForeColor = System.Drawing.Color.Black
@@ -477,7 +503,7 @@ ErrorHandler:
             TransDate_Lbl.BackColor = System.Drawing.Color.Transparent
             TransDate_Lbl.Font = Font
             TransDate_Lbl.ForeColor = System.Drawing.Color.Black
-        ElseIf temp.Name = "OrderDate_Dtp" Then
+        ElseIf temp.Name = "InvoiceDate_Dtp" Then
             InvoiceDate_Lbl.BackColor = System.Drawing.Color.Transparent
             InvoiceDate_Lbl.Font = Font
             InvoiceDate_Lbl.ForeColor = System.Drawing.Color.Black
