@@ -438,7 +438,7 @@ ErrLabel:
             For i As Integer = 0 To oTestRec.RecordCount - 1
                 ' The bounds are inclusive, so a date equal to FirstDayinFY or LastDayinFY matches
                 ' its row. A date outside every fiscal year lets the edit go on.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= oTestRec.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) <= oTestRec.Fields("LastDayinFY").Value Then
+                If Convert.ToDateTime(TransDate_Dtp.Value) >= oTestRec.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= oTestRec.Fields("LastDayinFY").Value Then
                     ' Only the Locked status stops the edit. The first fiscal year that contains
                     ' the date decides the result.
                     If oTestRec.Fields("Status").Value <> "Locked" Then

@@ -50,15 +50,13 @@ Partial Public Class SI_Frm
 
         If rstAccess.RecordCount > 0 Then
             rstAccess.MoveFirst()
-        Else
-            GoTo 100
         End If
         ' Leaves i at the matching row on Exit For, or at RecordCount when no fiscal year covers
         ' the date; the check below and the FY read both depend on this.
         For i = 0 To rstAccess.RecordCount - 1
             ' Both bounds are inclusive, so the first and last day of a fiscal year belong to it.
             If Convert.ToDateTime(TransDate_Dtp.Value) >= rstAccess("FirstDayinFY").Value _
-                And Convert.ToDateTime(TransDate_Dtp.Value) <= rstAccess("LastDayinFY").Value Then
+                And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rstAccess("LastDayinFY").Value Then
 
                 ' Any status other than "Locked" counts as open. The recordset stays on this row
                 ' so FY can be read from it.
@@ -67,6 +65,8 @@ Partial Public Class SI_Frm
                 MsgBox("The selected date falls in a close Fscal Year. No Entries can be made to a close Fiscal Year!" & vbCrLf & _
                 "Please select another date in an open Fiscal year", , "Journal Entry")
                 TransDate_Dtp.Focus()
+                rstAccess.Close()
+                cnnAccess.Close()
                 Exit Sub
 
             End If
@@ -77,6 +77,8 @@ Partial Public Class SI_Frm
         If i = rstAccess.RecordCount Then
             MsgBox("Please select a valid date that falls in an open Fiscal Year!", , "Journal Entry")
             TransDate_Dtp.Focus()
+            rstAccess.Close()
+            cnnAccess.Close()
             Exit Sub
         End If
 
@@ -169,7 +171,7 @@ Partial Public Class SI_Frm
                 Main_Frm.InfoTimer.Enabled = True
                 Main_Frm.ToolStripStatusLabel.Text = NewInfo
             Else
-                DG_Entry.Item(3, i).Value = DG_Entry.Item(0, i).Value * DG_Entry.Item(2, i).Value
+                If IsNumeric(DG_Entry.Item(2, i).Value) Then DG_Entry.Item(3, i).Value = DG_Entry.Item(0, i).Value * DG_Entry.Item(2, i).Value
                 DG_Entry.Item(0, i).Style.BackColor = Color.White
             End If
 
@@ -229,6 +231,8 @@ Partial Public Class SI_Frm
         Exit Sub
 ' Any runtime error in the checks ends here, so Save is not enabled.
 L1:     MsgBox("An error has occurred. Please try again later!", , Me.Text)
+        If Not rstAccess Is Nothing AndAlso rstAccess.State <> ObjectStateEnum.adStateClosed Then rstAccess.Close()
+        If Not cnnAccess Is Nothing AndAlso cnnAccess.State <> ObjectStateEnum.adStateClosed Then cnnAccess.Close()
 
     End Sub
 
