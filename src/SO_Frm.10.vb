@@ -6,10 +6,11 @@ Partial Public Class SO_Frm
     Inherits System.Windows.Forms.Form
 
     Private Sub ExportToExcel_Btm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportToExcel_Btm.Click
-        ' Any failure jumps to Finish, which only shows a generic message; a workbook opened
-        ' before the failure is left open.
+        ' Any failure jumps to Finish, which shows the error; a workbook opened before the
+        ' failure is then closed if Excel is still hidden.
         On Error GoTo Finish
         Dim i, RowNo As Integer
+        Dim OpenedBook As Object = Nothing
         Dim StartTime As DateTime = DateTime.Now
         Dim TemplateFullName As String = LocalFolderPath & "\Sales Order Template.xls"
         Dim SOSavePath As String = Settings.SOFolder & "\Order - " & TransID_Txt.Text & ".xls"
@@ -26,6 +27,7 @@ Partial Public Class SO_Frm
                 ExcelApplication = New Excel.ApplicationClass
                 ExcelWorkbook = ExcelApplication.Workbooks.Open(TemplateFullName, , True)
             End If
+            OpenedBook = ExcelWorkbook
             ExcelWorkbook.Worksheets(1).cells(3, 1).value = InitialSettings.CompanyName
             ExcelWorkbook.Worksheets(1).cells(4, 1).value = CompanyStreet_Lbl.Text
             ExcelWorkbook.Worksheets(1).cells(5, 1).value = CompanyCity_Lbl.Text & ", " & CompanyZipCode_Lbl.Text
@@ -130,7 +132,13 @@ Partial Public Class SO_Frm
         End If
         Exit Sub
 Finish:
-        MsgBox("An error has occurred. Please try again later!", Title:=Text)
+        MsgBox("An error has occurred. Please try again later!" & vbCrLf & Err.Description, Title:=Text)
+        On Error GoTo -1
+        On Error Resume Next
+        If ExcelApplication IsNot Nothing AndAlso ExcelApplication.Visible = False Then
+            If OpenedBook IsNot Nothing Then OpenedBook.Close(False)
+            If ExcelApplication.Workbooks.Count = 0 Then ExcelApplication.Quit()
+        End If
     End Sub
 
 End Class
