@@ -111,6 +111,26 @@ Partial Public Class SO_Frm
             Else
                 TaxOverride_Chx.Checked = False
             End If
+        Else
+            Customer_Cbx.Text = ""
+            CustomerName_Lbl.Text = ""
+            CustomerStreetNo_Lbl.Text = ""
+            CustomerCity_Lbl.Text = ""
+            CustomerZipCode_Lbl.Text = ""
+            CustomerPhoneNo_Lbl.Text = ""
+            SalesAcc_Cbx.SelectedItem = Nothing
+            OrderNo_Txt.Text = ""
+            OrderDate_Dtp.Value = Today
+            DueDate_Dtp.Value = Today
+            CustomerID_Txt.Text = ""
+            Job_Txt.Text = ""
+            Salesperson_Txt.Text = ""
+            PaymentTerms_Txt.Text = ""
+            Status_Lbl.Text = ""
+            InvSubtotal = 0
+            InvTotal = 0
+            InvTax = 0
+            TaxOverride_Chx.Checked = False
         End If
 
         rs.Close()
@@ -160,6 +180,10 @@ SetFocus:
 
 ' When DBConnected is False after the check, the form is disposed instead of showing the message.
 ErrorHandler:
+        If Not rs Is Nothing AndAlso (rs.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then rs.Close()
+        If Not rs2 Is Nothing AndAlso (rs2.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then rs2.Close()
+        If Not conn Is Nothing AndAlso (conn.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then conn.Close()
+        If Not conn1 Is Nothing AndAlso (conn1.State And ObjectStateEnum.adStateOpen) = ObjectStateEnum.adStateOpen Then conn1.Close()
         DBCheckCommunicated()
         If DBConnected = False Then
             MyBase.Dispose()
@@ -367,10 +391,10 @@ ErrorHandler:
                 e.Handled = True
             End If
         Else
-            ' A '0' is refused whenever the text starts with "0", anywhere in the box. For
-            ' example, "05" cannot become "050", and a selected "0" cannot be retyped as "0".
+            ' A '0' is refused whenever the text starts with "0" and holds no '.', anywhere in the
+            ' box. For example, "05" cannot become "050", and a selected "0" cannot be retyped as "0".
             If e.KeyChar = "0" Then
-                If Tax_Txt.Text.StartsWith("0") Then
+                If Tax_Txt.Text.StartsWith("0") AndAlso Not Tax_Txt.Text.Contains(".") Then
                     e.Handled = True
                 End If
             Else
