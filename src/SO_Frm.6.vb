@@ -308,12 +308,14 @@ Partial Public Class SO_Frm
             For i = 0 To rs1.RecordCount - 1
                 ' Both bounds are inclusive, so the first and last day of a fiscal year both count
                 ' as inside it.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= rs1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value) <= rs1.Fields("LastDayinFY").Value Then
+                If Convert.ToDateTime(TransDate_Dtp.Value) >= rs1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rs1.Fields("LastDayinFY").Value Then
                     ' A Locked year rejects the date even if a later row would also contain it.
                     If rs1.Fields("Status").Value = "Locked" Then
                         MsgBox("The selected date falls in a close Fscal Year. No Entries can be made to a close Fiscal Year!" & vbNewLine & _
                                "Please select another date in an open Fiscal year", MsgBoxStyle.OkOnly, "Journal Entry")
                         TransDate_Dtp.Focus()
+                        rs1.Close()
+                        ADOCn.Close()
                         Exit Sub
                     Else
                         ' Jumps with the recordset still on the matching row, so FY below is read
@@ -324,13 +326,13 @@ Partial Public Class SO_Frm
                 End If
                 rs1.MoveNext()
             Next
-            MsgBox("Please select a valid date that falls in an open Fiscal Year!", MsgBoxStyle.OkOnly, "Journal Entry")
-            TransDate_Dtp.Focus()
-            Exit Sub
         End If
+        MsgBox("Please select a valid date that falls in an open Fiscal Year!", MsgBoxStyle.OkOnly, "Journal Entry")
+        TransDate_Dtp.Focus()
+        rs1.Close()
+        ADOCn.Close()
+        Exit Sub
 100:
-        ' If FiscalYears has no rows, the loop is skipped and this read fails, which sends control
-        ' to L1.
         FiscalYear = rs1.Fields("FY").Value
         FiscalYear_Cbx.Text = FiscalYear
         rs1.Close()
@@ -417,9 +419,9 @@ Partial Public Class SO_Frm
                 Main_Frm.ToolStripStatusLabel.Text = NewInfo
 
             Else
-                ' This product uses the price before it is checked. The total is set again once
+                ' This product is taken only when the price is numeric. The total is set again once
                 ' the price is corrected.
-                DG_Entry.Rows(j).Cells(3).Value = DG_Entry.Rows(j).Cells(0).Value * DG_Entry.Rows(j).Cells(2).Value
+                If IsNumeric(DG_Entry.Rows(j).Cells(2).Value) Then DG_Entry.Rows(j).Cells(3).Value = DG_Entry.Rows(j).Cells(0).Value * DG_Entry.Rows(j).Cells(2).Value
                 DG_Entry.Rows(j).Cells(0).Style.BackColor = Color.White
             End If
 
@@ -496,6 +498,8 @@ Partial Public Class SO_Frm
 ' Any runtime error in the checks ends up here, with Save still disabled.
 L1:
         MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+        If rs1 IsNot Nothing AndAlso rs1.State <> ADODB.ObjectStateEnum.adStateClosed Then rs1.Close()
+        If ADOCn IsNot Nothing AndAlso ADOCn.State <> ADODB.ObjectStateEnum.adStateClosed Then ADOCn.Close()
 
     End Sub
 
