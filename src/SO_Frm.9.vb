@@ -53,6 +53,8 @@ Partial Public Class SO_Frm
 
             MsgBox("This order can not be deleted because it is already invoiced!" & vbNewLine & vbNewLine & "This order is linked to invoice " & DB_RS.Fields("Trans_ID").Value & ". Please edit this invoice or delete it and try again!")
 
+            DB_RS.Close()
+            DB_Conn.Close()
             CancelDone()
             FindEntry()
             Exit Sub
@@ -81,7 +83,7 @@ Partial Public Class SO_Frm
                 DB_RS.MoveNext()
             Loop
         End If
-        DB_RS.Clone()
+        DB_RS.Close()
 
         DB_Conn.Close()
         DB_Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
@@ -138,14 +140,14 @@ ErrorCatch:
             DB_Conn.Close()
         End If
 
-        If DB_Conn3.State = 1 Then
-            DB_Conn3.RollbackTrans()
-            DB_Conn3.Close()
+        If DB_Conn2.State = 1 Then
+            DB_Conn2.RollbackTrans()
+            DB_Conn2.Close()
         End If
 
-        If DB_Conn6.State = 1 Then
-            DB_Conn6.RollbackTrans()
-            DB_Conn6.Close()
+        If DB_Conn4.State = 1 Then
+            DB_Conn4.RollbackTrans()
+            DB_Conn4.Close()
         End If
 
         DBCheckCommunicated()
