@@ -149,8 +149,8 @@ Public Class SO_SI_List_Frm
     End Sub
 
     Sub PopulateCustomers()
+        Dim connection, connection_budget As New ADODB.Connection
         Try
-            Dim connection, connection_budget As New ADODB.Connection
             Dim RS As New ADODB.Recordset
             Dim RS_Budget As New ADODB.Recordset
             Dim SQL, CustomerStr, vendorstr As String
@@ -183,6 +183,10 @@ Public Class SO_SI_List_Frm
             connection.Close()
 
         Catch ex As Exception
+            If connection.State = 1 Then connection.Close()
+            ' Without a database the order list, loaded next, tells the user and closes the form.
+            DBCheck()
+            If DBConnected Then MsgBox("An error has occurred. Please try again later!", , Me.Text)
         End Try
     End Sub
 
@@ -507,17 +511,17 @@ ErrorHandler:
 
         ElseIf TransType = "RC" Then
 
+            If RC_Frm.EditMode = True Then
+                MsgBox("Currently a new Document is being proccessed. This function is not allowed while a new document is in progress!", , "Selection")
+                Exit Sub
+            End If
+
             RC_Frm.MdiParent = Main_Frm
             RC_Frm.Show()
             RC_Frm.Focus()
             RC_Frm.FiscalYear_Cbx.Text = SelectedFiscalYear
 
             If TransType = "RC" Then
-
-                If RC_Frm.EditMode = True Then
-                    MsgBox("Currently a new Document is being proccessed. This function is not allowed while a new document is in progress!", , "Selection")
-                    Exit Sub
-                End If
 
                 RC_Frm.MdiParent = Main_Frm
                 RC_Frm.Show()
@@ -568,7 +572,11 @@ ErrorHandler:
                 Else
                     ' Both values must implement IComparable and be comparable with each other.
                     ' Otherwise the Catch closes the form.
-                    e.SortResult = DirectCast(e.CellValue1, IComparable).CompareTo(DirectCast(e.CellValue2, IComparable))
+                    If (e.Column.Index = 1 OrElse e.Column.Index = 4 OrElse e.Column.Index = 7) AndAlso IsDate(e.CellValue1) AndAlso IsDate(e.CellValue2) Then
+                        e.SortResult = Date.Compare(CDate(e.CellValue1), CDate(e.CellValue2))
+                    Else
+                        e.SortResult = DirectCast(e.CellValue1, IComparable).CompareTo(DirectCast(e.CellValue2, IComparable))
+                    End If
                 End If
             End If
 
