@@ -607,9 +607,7 @@ Err_Handler:
                 FiscalYear = FiscalYear_Cbx.Text
             End If
         End If
-        ' This reads the saved setting, not the AutoRefresh toggle on this form, so the toolbar
-        ' button does not govern year changes.
-        If Settings.AutoRefresh = True And FormLoaded = True Then
+        If AutoRefresh = True And FormLoaded = True Then
             Run()
             If Chart_Pnl.Visible = True Then RunChart()
         End If

@@ -591,7 +591,7 @@ Public Class SalesAnalysis_Frm
 
                     ' A blank key shows as "Unassigned". Customer IDs are shown as account names
                     ' through GetAccount, while Job and Salesperson values are shown as stored.
-                    If rs1.Fields(0).Value = "" Then
+                    If IsDBNull(rs1.Fields(0).Value) OrElse rs1.Fields(0).Value = "" Then
                         DG_Report.Item(0, i).Value = "Unassigned"
                     Else
                         If CustomKey = "CustomerAcc_ID" Then
@@ -632,8 +632,13 @@ Public Class SalesAnalysis_Frm
                             SQL2 = "select  Sum(Subtotal) from SI where SI.Trans_Date Between ? and ? and instr(SI.SalesAcc_ID, ?) = 1 and SI." & CustomKey & " =?"
 
                             ' Same range and account prefix as the grouped query, plus equality on
-                            ' this row's key value, which is passed as text.
-                            OpenQuery(rs2, cn2, SQL2, StartDate, EndDate, SalesAccDic.Item(SalesAcc_Cbx.SelectedIndex), CStr(rs1.Fields(0).Value))
+                            ' this row's key value, which is passed as text. The row of sales without
+                            ' a key takes those whose key is Null.
+                            If IsDBNull(rs1.Fields(0).Value) Then
+                                OpenQuery(rs2, cn2, Replace(SQL2, " =?", " Is Null"), StartDate, EndDate, SalesAccDic.Item(SalesAcc_Cbx.SelectedIndex))
+                            Else
+                                OpenQuery(rs2, cn2, SQL2, StartDate, EndDate, SalesAccDic.Item(SalesAcc_Cbx.SelectedIndex), CStr(rs1.Fields(0).Value))
+                            End If
 
                             If rs2.RecordCount > 0 Then
 
@@ -689,6 +694,7 @@ Public Class SalesAnalysis_Frm
 100:
             rs1.Close()
             cn1.Close()
+            cn2.Close()
 
             ''if report is other than Account make a final row to hold the totals of all rows
             ''get the range of rows to be summed
@@ -779,8 +785,17 @@ Public Class SalesAnalysis_Frm
 
 MyError:
 
-        ' On any error the opened cn1 is closed. If DBConnected is False after the check, the form
-        ' is disposed instead of showing the message.
+        ' On any error the open recordsets and connections are closed. If DBConnected is False
+        ' after the check, the form is disposed instead of showing the message.
+        If rs2.State = 1 Then
+            rs2.Close()
+        End If
+        If rs1.State = 1 Then
+            rs1.Close()
+        End If
+        If cn2.State = 1 Then
+            cn2.Close()
+        End If
         If cn1.State = 1 Then
             cn1.Close()
         End If
@@ -1013,7 +1028,7 @@ MyError:
             End If
         End If
 
-        If Settings.AutoRefresh And FormLoaded Then
+        If AutoRefresh And FormLoaded Then
             Call Run()
             If Chart_Pnl.Visible Then Call RunChart()
         End If
@@ -1310,11 +1325,11 @@ MyError:
             If PercColIndex <> 0 Then  ' this column is there, just show the column
                 DG_Report.Columns.Item(PercColIndex).Visible = True
 
-                If Settings.AutoRefresh And FormLoaded Then
+                If AutoRefresh And FormLoaded Then
                     If Chart_Pnl.Visible Then Call RunChart()
                 End If
             Else
-                If Settings.AutoRefresh And FormLoaded Then
+                If AutoRefresh And FormLoaded Then
                     Call Run()
                     If Chart_Pnl.Visible Then Call RunChart()
                 End If
@@ -1322,11 +1337,11 @@ MyError:
         Else
             If PercColIndex <> 0 Then
                 DG_Report.Columns.Item(PercColIndex).Visible = False
-                If Settings.AutoRefresh And FormLoaded Then
+                If AutoRefresh And FormLoaded Then
                     If Chart_Pnl.Visible Then Call RunChart()
                 End If
             Else
-                If Settings.AutoRefresh And FormLoaded Then
+                If AutoRefresh And FormLoaded Then
                     Call Run()
                     If Chart_Pnl.Visible Then Call RunChart()
                 End If
@@ -1647,12 +1662,11 @@ MyError:
 
         Next
 
+        j = 0
         For col = 0 To DG_Report.Columns.Count - 1
 
-            j = col + 1
-
-
             If DG_Report.Columns.Item(col).Visible Then  ''Display visible columns only
+                j = j + 1
                 xlSheet.Columns(j).AutoFit()
             End If
         Next
