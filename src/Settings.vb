@@ -171,10 +171,20 @@ Err:
             End If
             mySettings.Update()
         Else
-            ' No row exists for this user and Name, so a new one is added with both keys set.
+            ' No row exists for this user and Name, so a new one is added with both keys set and
+            ' the Type of the 'Default' row with the same Name.
+            Dim myDefault As New Recordset
+            myCommand.ActiveConnection = myConnection
+            myCommand.CommandText = "select Type from Settings where Settings.Name = ? and Settings.UserName = 'Default'"
+            myCommand.Parameters.Append(myCommand.CreateParameter("Name", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Len(Name) + 1, Name))
+            myDefault.Open(myCommand, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly)
             mySettings.AddNew()
             mySettings.Fields("Username").Value = UserName
             mySettings.Fields("Name").Value = Name
+            If myDefault.RecordCount > 0 Then
+                mySettings.Fields("Type").Value = myDefault.Fields("Type").Value
+            End If
+            myDefault.Close()
             If mySettings.Fields("Type").Value = "Boolean" Then
                 mySettings.Fields("TBoolean").Value = BooleanVal
                 mySettings.Fields("Type").Value = "Boolean"
