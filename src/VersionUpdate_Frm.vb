@@ -9,6 +9,7 @@ Public Class VersionUpdate_Frm
         Dim response As System.Net.HttpWebResponse = req.GetResponse()
         Dim sr As System.IO.StreamReader = New System.IO.StreamReader(response.GetResponseStream())
         Dim newestversion As String = sr.ReadToEnd()
+        sr.Close()
         ' An open response keeps its connection, and with two kept the next check waits out its timeout.
         response.Close()
         Dim AppVersion As String = Application.ProductVersion
