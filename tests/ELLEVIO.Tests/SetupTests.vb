@@ -269,6 +269,8 @@ Public Class SetupTests
                    c.OptionsReports_Btm.PerformClick()
                    c.ExcludeZeros_Chx.Checked = True
                    c.Decimals_Cbx.Text = "3"
+                   ' A preference with no row of its own is saved with the type of the Default row.
+                   TestProgram.Execute("DELETE FROM Settings WHERE UserName = ? AND Name = 'ExpandLevel'", GlobalSubs.Username)
                    c.ExpandLevel_Cbx.Text = "2"
                    c.OptionsOther_Btm.PerformClick()
                    c.Statusbar_Chx.Checked = False
@@ -290,6 +292,7 @@ Public Class SetupTests
                    Assert.Equal("2", Forms.Control_Frm.ExpandLevel_Cbx.Text)
                    ' The Default user's rows stay as they were.
                    Assert.Equal(Of Object)({2}, TestProgram.Query("select TInteger from Settings where UserName='Default' and Name='Decimals'").Select(Function(v) CObj(CInt(v))).ToArray())
+                   Assert.Equal(Of Object)({"2"}, TestProgram.Query("select TInteger from Settings where UserName='" & GlobalSubs.Username & "' and Name='ExpandLevel'").Select(Function(v) CObj(CStr(v))).ToArray())
                End Sub)
     End Sub
 
