@@ -439,6 +439,8 @@ Partial Public Class SI_Frm
             NextTrans = 0
             PreviousTrans = 0
         End If
+        RS.Close()
+        CN.Close()
     End Sub
     Private Sub Date_Dtp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus, DueDate_Dtp.GotFocus, InvoiceDate_Dtp.GotFocus
         On Error Resume Next
@@ -451,7 +453,7 @@ Partial Public Class SI_Frm
             TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             TransDate_Lbl.Font = FontBold
             TransDate_Lbl.ForeColor = Color.White
-        ElseIf Cont.Name = "OrderDate_Dtp" Then
+        ElseIf Cont.Name = "InvoiceDate_Dtp" Then
             InvoiceDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             InvoiceDate_Lbl.Font = FontBold
             InvoiceDate_Lbl.ForeColor = Color.White
@@ -506,15 +508,17 @@ Partial Public Class SI_Frm
                 SumCr += DG_Entry.Item(2, i).Value
             End If
         Next
-        ' Every row with a zero amount receives the whole difference. With Dr 100, Cr 60 and Cr 0,
+        ' The first row with a zero amount receives the whole difference. With Dr 100, Cr 60 and Cr 0,
         ' the zero credit row becomes 100 - 60 = 40. When the lines already balance, nothing
         ' changes.
         If BalAmt <> 0 Then
             For i As Integer = 0 To DG_Entry.RowCount - 1
                 If DG_Entry.Item(0, i).Value = "Dr" And DG_Entry.Item(2, i).Value = 0 Then
                     DG_Entry.Item(2, i).Value = SumCr - SumDr
+                    Exit For
                 ElseIf DG_Entry.Item(0, i).Value = "Cr" And DG_Entry.Item(2, i).Value = 0 Then
                     DG_Entry.Item(2, i).Value = SumDr - SumCr
+                    Exit For
                 End If
             Next
         End If
