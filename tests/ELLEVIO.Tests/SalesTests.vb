@@ -84,7 +84,10 @@ Public Class SalesTests
                    Assert.Equal(so.TransID_Txt.Text, si.SalesOrder_Txt.Text)
                    Assert.Equal("Acme", si.Customer_Cbx.Text)
                    si.InvoiceNo_Txt.Text = "5001"
+                   ' A line whose price is left blank gets a zero price, and is not saved.
+                   si.DG_Entry.Rows.Add(1, "Extra", DBNull.Value)
                    si.Validate_Btm.PerformClick()
+                   Assert.Equal(Of Object)(0D, si.DG_Entry.Item(2, 2).Value)
                    si.Save_Btm.PerformClick()
                    Dim fy = CStr(Today.Year)
                    Assert.Equal(fy & "-SI-1 5001 " & fy & "-SO-1 38.5 Open 0", Rows("select Trans_ID || ' ' || SI_No || ' ' || SO_ID || ' ' || Total || ' ' || Status || ' ' || AmtPaid from SI"))
