@@ -2,6 +2,9 @@ Imports System.Text
 Partial Public Class SO_Frm
     Inherits System.Windows.Forms.Form
 
+    Private ReadOnly HeaderRegularFont As Font = New Font("Level0f", 8.25, FontStyle.Regular)
+    Private ReadOnly HeaderBoldFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+
     'Closing event of the form
     Private Sub SO_FrmFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         On Error Resume Next
@@ -183,7 +186,7 @@ Partial Public Class SO_Frm
             ' The header of the column being edited is highlighted and bolded. CellEndEdit resets
             ' the fonts of all headers to regular.
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
-            Dim theFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim theFont As Font = HeaderBoldFont
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = theFont
             ' After any edit, Save stays disabled until Validate is used.
             Save_Btm.Enabled = False
@@ -232,7 +235,7 @@ Partial Public Class SO_Frm
                 End If
             End If
         End If
-        Dim theFont As Font = New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim theFont As Font = HeaderRegularFont
         Item.HeaderCell.Style.Font = theFont
         Qty.HeaderCell.Style.Font = theFont
         UnitPrice.HeaderCell.Style.Font = theFont
