@@ -463,6 +463,8 @@ Partial Public Class SO_Frm
                 LastTrans = 0
                 NextTrans = 0
                 PreviousTrans = 0
+                .Close()
+                cnADODB.Close()
                 Exit Sub
             Else
                 .MoveLast()
@@ -535,6 +537,8 @@ Partial Public Class SO_Frm
 200:
             End If
         End With
+        rsADODB.Close()
+        cnADODB.Close()
 
     End Sub
 
@@ -589,8 +593,8 @@ Partial Public Class SO_Frm
         On Error Resume Next
 
         Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Bold)
-        Customer_Lbl.Font = LblFont
-        Customer_Lbl.BackColor = Color.FromArgb(242, 180, 9)
+        TransDesc_Lbl.Font = LblFont
+        TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
 
     End Sub
 
@@ -600,8 +604,8 @@ Partial Public Class SO_Frm
 
         Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
 
-        Customer_Lbl.Font = LblFont
-        Customer_Lbl.BackColor = Color.Transparent
+        TransDesc_Lbl.Font = LblFont
+        TransDesc_Lbl.BackColor = Color.Transparent
 
     End Sub
 
