@@ -60,6 +60,14 @@ Public Class SalesTests
                    ' Copy: a new order with the next automatic order number and the same lines.
                    so.Copy_Btm.PerformClick()
                    Assert.Equal("1002", so.OrderNo_Txt.Text)
+                   ' A tax below one is typed key by key.
+                   so.Tax_Txt.Text = ""
+                   For Each k In "0.05"
+                       Dim press As New KeyPressEventArgs(k)
+                       GetType(SO_Frm).GetMethod("Tax_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(so, {so.Tax_Txt, press})
+                       If Not press.Handled Then so.Tax_Txt.AppendText(k)
+                   Next
+                   Assert.Equal("0.05", so.Tax_Txt.Text)
                    so.Validate_Btm.PerformClick()
                    so.Save_Btm.PerformClick()
                    Assert.Equal(fy & "-SO-2", so.TransID_Txt.Text)
