@@ -179,6 +179,11 @@ Public Class SalesTests
                    so.Customer_Cbx.Text = "Nobody"
                    so.Validate_Btm.PerformClick()
                    Assert.Equal("Please enter a valid Customer Name!", UI.Messages.Last())
+                   ' A price of a lone "." is replaced by zero.
+                   so.DG_Entry.Item(2, 0).Value = "."
+                   so.Customer_Cbx.SelectedItem = "Acme"
+                   so.Validate_Btm.PerformClick()
+                   Assert.StartsWith("The Order total is equal to zero!", UI.Messages.Last())
 
                    TestProgram.Execute("UPDATE FiscalYears SET Status = ?", "Locked")
                    so.Customer_Cbx.SelectedItem = "Acme"
