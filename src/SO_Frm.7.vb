@@ -162,7 +162,7 @@ Partial Public Class SO_Frm
         ' below shows. A row is checked only when it has text or a nonzero qty or price. The
         ' missing-value checks then apply only to rows that have a description.
         For i As Integer = 0 To DG_Entry.RowCount - 1
-            If DG_Entry.Item(1, i).Value <> "" Or DG_Entry.Item(0, i).Value <> 0 Or DG_Entry.Item(2, i).Value <> 0 Then
+            If DG_Entry.Item(1, i).Value <> "" OrElse DG_Entry.Item(0, i).Value <> 0 OrElse DG_Entry.Item(2, i).Value <> 0 Then
                 If DG_Entry.Item(1, i).Value <> "" Then
                     If Not IsDBNull(DG_Entry.Item(2, i).Value) And IsDBNull(DG_Entry.Item(0, i).Value) Then
                         MsgBox("Please enter the Qty for all items in the grid!")
@@ -175,7 +175,7 @@ Partial Public Class SO_Frm
                     If Not IsDBNull(DG_Entry.Item(0, i).Value) And IsDBNull(DG_Entry.Item(2, i).Value) Then
                         MsgBox("Please enter the Price for all items in the grid!")
                         DG_Entry.Focus()
-                        DG_Entry.Item(3, i).Selected = True
+                        DG_Entry.Item(2, i).Selected = True
                         DG_Entry.BeginEdit(True)
                         Exit Sub
                     End If
@@ -246,7 +246,7 @@ Partial Public Class SO_Frm
                 SaveRS.MoveNext()
             End While
         End If
-        SaveRS.Clone(LockTypeEnum.adLockUnspecified)
+        SaveRS.Close()
         SaveCnn.Close()
 
         'Populating the TransNo
@@ -264,7 +264,7 @@ Partial Public Class SO_Frm
         ' The ID joins year, type and number with dashes, e.g. "<FiscalYear>-<TransType>-42". The
         ' same value is written to Transactions, SO and every SO_Details row.
         TransID = FiscalYear & "-" & TransType & "-" & CStr(TransNo)
-        SaveRS.Clone(LockTypeEnum.adLockUnspecified)
+        SaveRS.Close()
         'End of Populating the TransNo
 
         SaveCmd.ActiveConnection = SaveCnn
@@ -295,7 +295,7 @@ Partial Public Class SO_Frm
         For i As Integer = 0 To DG_Entry.RowCount - 1
             ' Only rows with nonzero qty, price and total are saved. Line_Index is the grid row
             ' number, so skipped rows leave gaps in the index.
-            If DG_Entry.Item(0, i).Value <> 0 And DG_Entry.Item(2, i).Value <> 0 And DG_Entry.Item(3, i).Value <> 0 Then
+            If If(IsDBNull(DG_Entry.Item(0, i).Value), 0, DG_Entry.Item(0, i).Value) <> 0 And If(IsDBNull(DG_Entry.Item(2, i).Value), 0, DG_Entry.Item(2, i).Value) <> 0 And If(IsDBNull(DG_Entry.Item(3, i).Value), 0, DG_Entry.Item(3, i).Value) <> 0 Then
                 ' SCmd is reused for every line and the Add*Param helpers append, so the previous
                 ' row's parameters must be removed first.
                 While SCmd.Parameters.Count > 0
@@ -313,22 +313,9 @@ Partial Public Class SO_Frm
             End If
         Next
 
-        SavedDone()
-
-        TransNo_Txt.Text = TransNo
-        FiscalYear_Cbx.Text = FiscalYear
-        TransID_Txt.Text = TransID
-
-        MsgBox("Order saved successfully!", , "Sales Order")
-        NewInfo = "Sales Order saved!"
-        Main_Frm.ToolStripStatusLabel.Text = NewInfo
-        Main_Frm.InfoTimer.Enabled = True
-        InfoAll = Main_Frm.ToolStripStatusLabel.Text
-
-
-        ' Every insert ran on SaveCnn, in its one transaction, so nothing is committed until all
-        ' three inserts, SavedDone and the success message have run; the other connections commit
-        ' empty transactions.
+        ' Every insert ran on SaveCnn, in its one transaction, so all three are committed together
+        ' before SavedDone and the success message run; the other connections commit empty
+        ' transactions.
         If SaveCnn.State = ObjectStateEnum.adStateOpen Then
             SaveCnn.CommitTrans()
             SaveCnn.Close()
@@ -343,19 +330,31 @@ Partial Public Class SO_Frm
             SCnn.Close()
         End If
 
+        SavedDone()
+
+        TransNo_Txt.Text = TransNo
+        FiscalYear_Cbx.Text = FiscalYear
+        TransID_Txt.Text = TransID
+
+        MsgBox("Order saved successfully!", , "Sales Order")
+        NewInfo = "Sales Order saved!"
+        Main_Frm.ToolStripStatusLabel.Text = NewInfo
+        Main_Frm.InfoTimer.Enabled = True
+        InfoAll = Main_Frm.ToolStripStatusLabel.Text
+
         Exit Sub
-' Any error raised after the connections open lands here. Every connection still open is rolled
-' back and closed before the connection check.
+' Any error lands here, also one raised before the connections are created. Every connection
+' still open is rolled back and closed before the connection check.
 L0:
-        If SaveCnn.State = ObjectStateEnum.adStateOpen Then
+        If SaveCnn IsNot Nothing AndAlso SaveCnn.State = ObjectStateEnum.adStateOpen Then
             SaveCnn.RollbackTrans()
             SaveCnn.Close()
         End If
-        If Cnn.State = ObjectStateEnum.adStateOpen Then
+        If Cnn IsNot Nothing AndAlso Cnn.State = ObjectStateEnum.adStateOpen Then
             Cnn.RollbackTrans()
             Cnn.Close()
         End If
-        If SCnn.State = ObjectStateEnum.adStateOpen Then
+        If SCnn IsNot Nothing AndAlso SCnn.State = ObjectStateEnum.adStateOpen Then
             SCnn.RollbackTrans()
             SCnn.Close()
         End If
