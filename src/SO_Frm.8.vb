@@ -274,9 +274,9 @@ Partial Public Class SO_Frm
         For c = 0 To DG_Entry.RowCount - 1
             ' A blank or empty cell compares as zero here, so the new-row placeholder and any line
             ' with a zero quantity, unit price or total is not written back.
-            If DG_Entry.Item(0, c).Value <> 0 And
-                    DG_Entry.Item(2, c).Value <> 0 And
-                    DG_Entry.Item(3, c).Value <> 0 Then
+            If If(IsDBNull(DG_Entry.Item(0, c).Value), 0, DG_Entry.Item(0, c).Value) <> 0 And
+                    If(IsDBNull(DG_Entry.Item(2, c).Value), 0, DG_Entry.Item(2, c).Value) <> 0 And
+                    If(IsDBNull(DG_Entry.Item(3, c).Value), 0, DG_Entry.Item(3, c).Value) <> 0 Then
                 Rs3.AddNew()
                 Rs3.Fields("Trans_ID").Value = TransID_Txt.Text
                 Rs3.Fields("Fiscal_Year").Value = FiscalYear
