@@ -5,8 +5,8 @@ Partial Public Class SO_Frm
 
     Private Sub ExportToPdf_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToPdf_Btm.Click
 
-        ' Any error jumps to the message below, which also closes the workbook and shuts Excel
-        ' down.
+        ' Any error jumps to the message below, which shows the error and then closes the
+        ' workbook and shuts Excel down.
         On Error GoTo ErrorHandler
         ' FormatType and Quality keep their default of 0, which is xlTypePDF and
         ' xlQualityStandard, so the export is a standard-quality PDF.
@@ -156,6 +156,7 @@ Partial Public Class SO_Frm
         Exit Sub
 
 ErrorHandler:
+        MsgBox("An error has occurred. Please try " & "again later!" & vbCrLf & Err.Description, MsgBoxStyle.OkOnly, Me.Text)
         On Error GoTo -1
         On Error Resume Next
         If Not ExcelWorkbook Is Nothing Then
@@ -163,7 +164,6 @@ ErrorHandler:
             ExcelWorkbook = Nothing
         End If
         If Not ExcelApplication Is Nothing Then Call End_Excel_App(StartExcel, DateTime.Now)
-        MsgBox("An error has occurred. Please try " & "again later!", MsgBoxStyle.OkOnly, Me.Text)
         Exit Sub
 
     End Sub
