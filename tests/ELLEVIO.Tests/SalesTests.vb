@@ -60,6 +60,13 @@ Public Class SalesTests
                    ' Copy: a new order with the next automatic order number and the same lines.
                    so.Copy_Btm.PerformClick()
                    Assert.Equal("1002", so.OrderNo_Txt.Text)
+                   ' The copy's last line with its price cleared asks for the price, in the Unit Price cell.
+                   so.DG_Entry.Item(2, 1).Value = DBNull.Value
+                   so.Validate_Btm.PerformClick()
+                   so.Save_Btm.PerformClick()
+                   Assert.Equal("Please enter the Price for all items in the grid!", UI.Messages.Last())
+                   Assert.True(so.DG_Entry.Item(2, 1).Selected)
+                   so.DG_Entry.Item(2, 1).Value = 5D
                    ' A tax below one is typed key by key.
                    so.Tax_Txt.Text = ""
                    For Each k In "0.05"
