@@ -403,9 +403,9 @@ ErrorHandler:
             End If
         Else
             ' This check looks at the whole text, not the caret position. Once the text begins
-            ' with '0', no further '0' can be typed anywhere in it.
+            ' with '0' and holds no '.', no further '0' can be typed anywhere in it.
             If e.KeyChar = "0" Then
-                If Tax_Txt.Text.StartsWith("0") Then
+                If Tax_Txt.Text.StartsWith("0") AndAlso Not Tax_Txt.Text.Contains(".") Then
                     e.Handled = True
                 End If
             Else
