@@ -4,6 +4,9 @@ Imports ADODB
 Partial Public Class SI_Frm
     Inherits System.Windows.Forms.Form
 
+    Private ReadOnly HeaderRegularFont As Font = New Font("Level0f", 8.25, FontStyle.Regular)
+    Private ReadOnly HeaderBoldFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+
 #Region "Activate/Desactivate MenuStrip"
     ''' <summary>
     ''' Mirrors each toolbar button's Enabled state onto the main menu, so it must run again after
@@ -262,7 +265,7 @@ Partial Public Class SI_Frm
         ' Any grid edit in edit mode turns Save off and Validate on.
         If EditMode = True Then
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
-            Dim MyFont As New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim MyFont As Font = HeaderBoldFont
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = MyFont
             Save_Btm.Enabled = False
 
@@ -314,7 +317,7 @@ Partial Public Class SI_Frm
 
         ' Puts every header font back to regular, undoing the bold that CellBeginEdit set on the
         ' header of the edited column.
-        Dim MyFontRegular As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim MyFontRegular As Font = HeaderRegularFont
         Item.HeaderCell.Style.Font = MyFontRegular
         Qty.HeaderCell.Style.Font = MyFontRegular
         UnitPrice.HeaderCell.Style.Font = MyFontRegular
