@@ -59,6 +59,8 @@ Partial Public Class SI_Frm
             MsgBox("This Invoice can not be edited because a receipt is already applied to it!" + vbNewLine + vbNewLine + "This invoice is linked to receipt " & RecSet("Trans_ID").Value & ". Please edit this receipt or delete it and try again!")
             ' The form is reset and the entry reloaded before leaving, so no change from this
             ' method reaches the database.
+            RecSet.Close()
+            DBConn.Close()
             Call CancelDone()
             Call FindEntry()
             Exit Sub
@@ -88,7 +90,7 @@ Partial Public Class SI_Frm
                 RecSet.MoveNext()
             Loop
         End If
-        RecSet.Clone(LockTypeEnum.adLockUnspecified)
+        RecSet.Close()
         DBConn.Close()
 
         With DBConn
