@@ -53,7 +53,7 @@ Partial Public Class SI_Frm
                     rs0.MoveNext()
                 End While
             End If
-            rs0.Clone(LockTypeEnum.adLockUnspecified)
+            rs0.Close()
             .Close()
         End With
 
@@ -71,7 +71,7 @@ Partial Public Class SI_Frm
             End If
             TransID = FiscalYear & "-" & TransType & "-" & TransNo
 
-            rs0.Clone(LockTypeEnum.adLockUnspecified)
+            rs0.Close()
             With comm0
                 .ActiveConnection = conn0
 
