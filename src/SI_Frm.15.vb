@@ -64,7 +64,7 @@ Partial Public Class SI_Frm
           Fy = _Result.Fields("Fiscal_Year").Value
         End If
 
-        _Result.Clone(-1)
+        _Result.Close()
         _Conn.Close()
 
       End If
