@@ -3,10 +3,11 @@ Partial Public Class SI_Frm
     Inherits System.Windows.Forms.Form
 
     Private Sub ExportToExcel_Btm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportToExcel_Btm.Click
-        ' Any failure from here on, including in Excel, only shows this generic message. A
-        ' workbook already opened stays open.
+        ' Any failure from here on, including in Excel, jumps to Err_Handler, which shows the
+        ' error; a workbook opened before the failure is then closed if Excel is still hidden.
         On Error GoTo Err_Handler
         Dim index As Integer
+        Dim OpenedBook As Object = Nothing
         Dim TodaysDate As Date = Date.Now
         Dim Template As String = GlobalSubs.LocalFolderPath & "\Sales Invoice Template.xls"
         Dim WriteTo As String = Settings.SIFolder & "\" & "Invoice - " & TransID_Txt.Text & ".xls"
@@ -54,6 +55,7 @@ Partial Public Class SI_Frm
                 System.Reflection.Missing.Value, _
                 System.Reflection.Missing.Value)
             End If
+            OpenedBook = ExcelWorkbook
 
             ExcelWorkbook.Worksheets(1).cells(3, 1).value = InitialSettings.CompanyName
             ExcelWorkbook.Worksheets(1).cells(4, 1).value = CompanyStreet_Lbl.Text
@@ -179,6 +181,12 @@ Partial Public Class SI_Frm
 
         Exit Sub
 Err_Handler:
-        MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
+        MsgBox("An error has occurred. Please try again later!" & vbCrLf & Err.Description, MsgBoxStyle.OkOnly, Me.Text)
+        On Error GoTo -1
+        On Error Resume Next
+        If ExcelApplication IsNot Nothing AndAlso ExcelApplication.Visible = False Then
+            If OpenedBook IsNot Nothing Then OpenedBook.Close(False)
+            If ExcelApplication.Workbooks.Count = 0 Then ExcelApplication.Quit()
+        End If
     End Sub
 End Class
