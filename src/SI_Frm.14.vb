@@ -9,8 +9,8 @@ Partial Public Class SI_Frm
     ''' </summary>
     Private Sub ExportToPdf_Btm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportToPdf_Btm.Click
         Dim RowNo As Integer
-        ' Any failure jumps to the generic message at the end, which also closes the workbook
-        ' and shuts Excel down.
+        ' Any failure jumps to err_msg, which shows the error and then closes the workbook and
+        ' shuts Excel down.
         On Error GoTo err_msg
         Dim EndTime As Date
         Dim StartTime As Date = Date.Now
@@ -188,6 +188,7 @@ Partial Public Class SI_Frm
 
         Exit Sub
 err_msg:
+        MsgBox("An error has occurred. Please try again later!" & vbCrLf & Err.Description, , Me.Text)
         On Error GoTo -1
         On Error Resume Next
         If Not ExcelWorkbook Is Nothing Then
@@ -198,6 +199,5 @@ err_msg:
             EndTime = Date.Now
             End_Excel_App(StartTime, EndTime)
         End If
-        MsgBox("An error has occurred. Please try again later!", , Me.Text)
     End Sub
 End Class
