@@ -124,6 +124,14 @@ Public Class SalesTests
                    ' Edit the invoice: the ledger, movements and balances follow.
                    si.Edit_Btm.PerformClick()
                    si.DG_Entry.Item(0, 0).Value = 3
+                   ' A tax below one is typed key by key.
+                   si.Tax_Txt.Text = ""
+                   For Each k In "0.05"
+                       Dim press As New KeyPressEventArgs(k)
+                       GetType(SI_Frm).GetMethod("Tax_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(si, {si.Tax_Txt, press})
+                       If Not press.Handled Then si.Tax_Txt.AppendText(k)
+                   Next
+                   Assert.Equal("0.05", si.Tax_Txt.Text)
                    si.Validate_Btm.PerformClick()
                    si.Save_Btm.PerformClick()
                    Assert.Equal("101000000 49.5 0,5000000 0 45,2030003 0 4.5", Rows("select Acc_ID || ' ' || Debit || ' ' || Credit from GL order by Line_Position"))
