@@ -68,12 +68,7 @@ Public Class SalesTests
                    Assert.True(so.DG_Entry.Item(2, 1).Selected)
                    so.DG_Entry.Item(2, 1).Value = 5D
                    ' A tax below one is typed key by key.
-                   so.Tax_Txt.Text = ""
-                   For Each k In "0.05"
-                       Dim press As New KeyPressEventArgs(k)
-                       GetType(SO_Frm).GetMethod("Tax_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(so, {so.Tax_Txt, press})
-                       If Not press.Handled Then so.Tax_Txt.AppendText(k)
-                   Next
+                   UI.TypeKeys(so, so.Tax_Txt, "Tax_Txt_KeyPress", "0.05")
                    Assert.Equal("0.05", so.Tax_Txt.Text)
                    so.Validate_Btm.PerformClick()
                    so.Save_Btm.PerformClick()
@@ -125,12 +120,7 @@ Public Class SalesTests
                    si.Edit_Btm.PerformClick()
                    si.DG_Entry.Item(0, 0).Value = 3
                    ' A tax below one is typed key by key.
-                   si.Tax_Txt.Text = ""
-                   For Each k In "0.05"
-                       Dim press As New KeyPressEventArgs(k)
-                       GetType(SI_Frm).GetMethod("Tax_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(si, {si.Tax_Txt, press})
-                       If Not press.Handled Then si.Tax_Txt.AppendText(k)
-                   Next
+                   UI.TypeKeys(si, si.Tax_Txt, "Tax_Txt_KeyPress", "0.05")
                    Assert.Equal("0.05", si.Tax_Txt.Text)
                    si.Validate_Btm.PerformClick()
                    si.Save_Btm.PerformClick()

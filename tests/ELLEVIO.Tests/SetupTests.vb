@@ -119,12 +119,7 @@ Public Class SetupTests
                    Dim c = Forms.Control_Frm
                    c.CompanyInfo_Btm.PerformClick()
                    ' A rate below one is typed key by key.
-                   c.TaxRate_Txt.Text = ""
-                   For Each k In "0.05"
-                       Dim press As New KeyPressEventArgs(k)
-                       GetType(Control_Frm).GetMethod("TaxRate_Txt_KeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {c.TaxRate_Txt, press})
-                       If Not press.Handled Then c.TaxRate_Txt.AppendText(k)
-                   Next
+                   UI.TypeKeys(c, c.TaxRate_Txt, "TaxRate_Txt_KeyPress", "0.05")
                    Assert.Equal("0.05", c.TaxRate_Txt.Text)
                    ' Without a name nothing is saved.
                    c.TaxRate_Txt.Text = "7.5"

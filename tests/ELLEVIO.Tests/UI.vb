@@ -48,6 +48,16 @@ Public Module UI
         Next
     End Sub
 
+    ''' <summary>Empties the box and types the keys one by one through the form's KeyPress handler.</summary>
+    Public Sub TypeKeys(ByVal form As Form, ByVal box As TextBox, ByVal handler As String, ByVal keys As String)
+        box.Text = ""
+        For Each k In keys
+            Dim press As New KeyPressEventArgs(k)
+            form.GetType().GetMethod(handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {box, press})
+            If Not press.Handled Then box.AppendText(k)
+        Next
+    End Sub
+
     Private Sub Loop_()
         Host = New Form With {.ShowInTaskbar = False}
         Dim h = Host.Handle
