@@ -554,7 +554,7 @@ ErrorHandle:
         CustCompanyName_Txt.BackColor = Color.White
     End Sub
 
-    Private Sub TV_M_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Acc_TV.AfterSelect
+    Private Sub Acc_TV_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles Acc_TV.AfterSelect
         Try
             ' Details reload only in view mode, so a click cannot overwrite fields being edited or
             ' created.

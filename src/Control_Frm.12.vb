@@ -235,30 +235,30 @@ Partial Public Class Control_Frm
 
         End If
 
-        If ChildDBConn.State = 1 Then
+        If ChildDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             ChildDBConn.CommitTrans()
 
             ChildRS.Close()
             ChildDBConn.Close()
         End If
 
-        ' State 1 means the connection is open. The group connections are opened only for Group
-        ' accounts, so only those are committed here.
-        If OtherDBConn.State = 1 Then
+        ' The group connections are opened only for Group accounts, so only those are committed
+        ' here.
+        If OtherDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             OtherDBConn.CommitTrans()
 
             OtherRS.Close()
             OtherDBConn.Close()
         End If
 
-        If OtherOtherDBConn.State = 1 Then
+        If OtherOtherDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             OtherOtherDBConn.CommitTrans()
 
             OtherOtherRS.Close()
             OtherOtherDBConn.Close()
         End If
 
-        If AccDBConn.State = 1 Then
+        If AccDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             RS.Close()
             AccDBConn.Close()
         End If
@@ -267,22 +267,22 @@ Partial Public Class Control_Frm
 
 ErrorHandler:
         ' Only connections that were opened are rolled back and closed.
-        If ChildDBConn.State = 1 Then
+        If ChildDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             ChildDBConn.RollbackTrans()
             ChildDBConn.Close()
         End If
 
-        If OtherDBConn.State = 1 Then
+        If OtherDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             OtherDBConn.RollbackTrans()
             OtherDBConn.Close()
         End If
 
-        If OtherOtherDBConn.State = 1 Then
+        If OtherOtherDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             OtherOtherDBConn.RollbackTrans()
             OtherOtherDBConn.Close()
         End If
 
-        If AccDBConn.State = 1 Then
+        If AccDBConn.State = ADODB.ObjectStateEnum.adStateOpen Then
             AccDBConn.Close()
         End If
 
@@ -352,7 +352,7 @@ ErrorHandler:
     ''' When the tree panel loses focus, the move, delete and expand buttons are turned off and any
     ''' edit in progress is cancelled.
     ''' </summary>
-    Private Sub COA_Pnl5_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub COA_TV_Pnl_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles COA_TV_Pnl.LostFocus
         On Error Resume Next
 

@@ -117,7 +117,7 @@ Partial Public Class Control_Frm
 
     End Sub
 
-    Private Sub COA_Pnl_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Accounts_Pnl.MouseHover
+    Private Sub Accounts_Pnl_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles Accounts_Pnl.MouseHover
 
         On Error Resume Next
 
@@ -203,7 +203,7 @@ Partial Public Class Control_Frm
     End Sub
 
 
-    Private Sub Browse_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustImportBrowse_Btm.Click
+    Private Sub CustImportBrowse_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustImportBrowse_Btm.Click
 
         On Error GoTo ErrorEncountered
 

@@ -382,25 +382,25 @@ Partial Public Class Control_Frm
 
         CustUploadInfo_Txt.Text = CustUploadInfo_Txt.Text.Insert(0, vbNewLine & CompleteMsg)
 
-        ' State 1 is adStateOpen. A commit is attempted only on an open connection.
-        If Gen_Conn.State = 1 Then
+        ' A commit is attempted only on an open connection.
+        If Gen_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Gen_Conn.CommitTrans()
             Gen_Conn.Close()
         End If
 
-        If NewAcc_Conn.State = 1 Then
+        If NewAcc_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             NewAcc_Conn.CommitTrans()
             NewAcc_Conn.Close()
         End If
         Exit Sub
 Err_:
-        If Gen_Conn.State = 1 Then
+        If Gen_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Gen_Conn.RollbackTrans()
             Gen_Rec.Close()
             Gen_Conn.Close()
         End If
 
-        If NewAcc_Conn.State = 1 Then
+        If NewAcc_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             NewAcc_Conn.RollbackTrans()
         End If
 

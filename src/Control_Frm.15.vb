@@ -76,17 +76,17 @@ Partial Public Class Control_Frm
             Rs.Close()
             Db.Close()
         Catch ex As Exception
-            If Rs1.State = 1 Then Rs1.Close()
-            If Db1.State = 1 Then Db1.Close()
-            If Rs.State = 1 Then Rs.Close()
-            If Db.State = 1 Then Db.Close()
+            If Rs1.State = ADODB.ObjectStateEnum.adStateOpen Then Rs1.Close()
+            If Db1.State = ADODB.ObjectStateEnum.adStateOpen Then Db1.Close()
+            If Rs.State = ADODB.ObjectStateEnum.adStateOpen Then Rs.Close()
+            If Db.State = ADODB.ObjectStateEnum.adStateOpen Then Db.Close()
         End Try
     End Sub
 
     ''' <summary>
     ''' The whole tree is rebuilt, because the label format is set only when a node is created.
     ''' </summary>
-    Private Sub Show_ID_Init_Cbx_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Show_CustImportID_Cbx.CheckedChanged
+    Private Sub Show_CustImportID_Cbx_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Show_CustImportID_Cbx.CheckedChanged
         On Error Resume Next
         Populate_CustImport_TV()
     End Sub
@@ -423,49 +423,48 @@ Partial Public Class Control_Frm
         Acc_TV.SelectedNode.EnsureVisible()
         Acc_TV.Select()
 
-        ' State 1 means the connection is open. A connection opened above only for a transaction
-        ' is committed and closed here.
-        If Db.State = 1 Then
+        ' A connection opened above only for a transaction is committed and closed here.
+        If Db.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db.CommitTrans()
             Rs.Close()
             Db.Close()
         End If
 
-        If Db1.State = 1 Then
+        If Db1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db1.CommitTrans()
             Rs1.Close()
             Db1.Close()
         End If
 
-        If Db2.State = 1 Then
+        If Db2.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db2.CommitTrans()
             Rs2.Close()
             Db2.Close()
         End If
 
-        If Rs3.State = 1 Then Rs3.Close()
-        If Db3.State = 1 Then Db3.Close()
+        If Rs3.State = ADODB.ObjectStateEnum.adStateOpen Then Rs3.Close()
+        If Db3.State = ADODB.ObjectStateEnum.adStateOpen Then Db3.Close()
 
         Exit Sub
 
 Err1:
-        If Db.State = 1 Then
+        If Db.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db.RollbackTrans()
             Db.Close()
         End If
 
-        If Db1.State = 1 Then
+        If Db1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db1.RollbackTrans()
             Db1.Close()
         End If
 
-        If Db2.State = 1 Then
+        If Db2.State = ADODB.ObjectStateEnum.adStateOpen Then
             Db2.RollbackTrans()
             Db2.Close()
         End If
 
-        If Rs3.State = 1 Then Rs3.Close()
-        If Db3.State = 1 Then Db3.Close()
+        If Rs3.State = ADODB.ObjectStateEnum.adStateOpen Then Rs3.Close()
+        If Db3.State = ADODB.ObjectStateEnum.adStateOpen Then Db3.Close()
 
         ' The error message is shown only if the database can still be reached.
         DBCheckCommunicated()

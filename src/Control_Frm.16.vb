@@ -13,7 +13,7 @@ Partial Public Class Control_Frm
         ' Any failure in the export jumps to the single message at the end of this method.
         On Error GoTo Err_ExportToExcel_Btm_Click
         Dim i, j, Col, Row, aRS As Integer
-        Dim Dblcnnstr, strsql, temp As String
+        Dim Dblcnnstr, strsql As String
         Dim Dblcnn As New ADODB.Connection
         Dim aRSs As New ADODB.Recordset
         Dim COAWorksheet As Excel.Worksheet
@@ -46,12 +46,11 @@ Partial Public Class Control_Frm
         ' Single quotes in the statement type are doubled so a name with an apostrophe stays
         ' inside the SQL string literal. Sorting by Level0 to Level3 and then Level puts each
         ' account directly under its parent in the sheet.
-        temp = "select * from COA where COA.Stat_Type ='" & Replace(Stat_Type_Lst.Text, "'", "''") & "' Order by COA.Level0, COA.Level1, COA.Level2, COA.Level3,COA.Level"
+        strsql = "select * from COA where COA.Stat_Type ='" & Replace(Stat_Type_Lst.Text, "'", "''") & "' Order by COA.Level0, COA.Level1, COA.Level2, COA.Level3,COA.Level"
         Dblcnnstr = "Provider=Microsoft.Jet.OLEDB.4.0;" & "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
-        ' Cursor type 3 is a static cursor and lock type 3 is optimistic locking. A static cursor
-        ' gives a real RecordCount, which the loop below depends on; a forward-only cursor reports
-        ' -1, and the loop would write no rows.
-        strsql = temp : Dblcnn.ConnectionString = Dblcnnstr : Dblcnn.Open() : aRSs.Open(strsql, Dblcnn, 3, 3)
+        ' A static cursor gives a real RecordCount, which the loop below depends on; a
+        ' forward-only cursor reports -1, and the loop would write no rows.
+        Dblcnn.ConnectionString = Dblcnnstr : Dblcnn.Open() : aRSs.Open(strsql, Dblcnn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If (aRSs.RecordCount > 0) Then
             aRSs.MoveFirst()
             For aRS = 0 To aRSs.RecordCount - 1

@@ -18,7 +18,7 @@ Partial Public Class Control_Frm
         Dim AccountType As String
 
         Dim l As Integer
-        Dim Accounttype4 As Integer
+        Dim NeighbourAccID As Integer
 
         Dim MaxLevel As Integer
         Dim EndLevel As Integer
@@ -96,7 +96,7 @@ Partial Public Class Control_Frm
                                 ' This keeps the Acc_ID of the neighbour that took the old
                                 ' position. It is stored as an Integer, so it goes into the later
                                 ' query as a number without quotes.
-                                Accounttype4 = ChildrenRecordset.Fields.Item("Acc_ID").Value
+                                NeighbourAccID = ChildrenRecordset.Fields.Item("Acc_ID").Value
                             End If
                             ' Update runs on every sibling, including rows the swap left
                             ' unchanged.
@@ -131,7 +131,7 @@ Partial Public Class Control_Frm
                     End If
 
                     'edit parent and grand parent accounts selected node and sub nodes of selected node and grand parent node and sub nodes of selected node
-                    ChildrenSQLStringCount3 = "select * from COA where instr(COA.Parent,'" & Accounttype4 & "')=1"
+                    ChildrenSQLStringCount3 = "select * from COA where instr(COA.Parent,'" & NeighbourAccID & "')=1"
                     ' The query above matches accounts whose Parent begins with the neighbour's
                     ' ID. Their Level column gets EndLevel, the position the neighbour now holds.
                     ChildrenConnCount3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
@@ -276,7 +276,7 @@ Partial Public Class Control_Frm
         Dim AccountType As String
 
         Dim l As Integer
-        Dim Accounttype4 As Integer
+        Dim NeighbourAccID As Integer
 
         Dim MaxLevel As Integer
         Dim EndLevel As Integer
@@ -347,7 +347,7 @@ Partial Public Class Control_Frm
                                 ' This keeps the Acc_ID of the neighbour that took the old
                                 ' position. It is stored as an Integer, so it goes into the later
                                 ' query as a number without quotes.
-                                Accounttype4 = ChildrenRecordset.Fields.Item("Acc_ID").Value
+                                NeighbourAccID = ChildrenRecordset.Fields.Item("Acc_ID").Value
                             End If
                             ChildrenRecordset.Update()
                             ChildrenRecordset.MoveNext()
@@ -377,7 +377,7 @@ Partial Public Class Control_Frm
 
 
                     'edit parent and grand parent accounts selected node and sub nodes of selected node and grand parent node and sub nodes of selected node
-                    ChildrenSQLStringCount3 = "select * from COA where instr(COA.Parent,'" & Accounttype4 & "')=1"
+                    ChildrenSQLStringCount3 = "select * from COA where instr(COA.Parent,'" & NeighbourAccID & "')=1"
                     ' The query above matches accounts whose Parent begins with the neighbour's
                     ' ID. Their Level column gets EndLevel, the position the neighbour now holds.
                     ChildrenConnCount3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"

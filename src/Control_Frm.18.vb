@@ -179,10 +179,9 @@ Partial Public Class Control_Frm
             SQLQuery = "select * from COA where COA.Tag='Customer' and COA.Type='Account' Order by COA.Level, COA.Level1, COA.Level2, COA.Level3 "
             ADOConnect.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
             ADOConnect.Open()
-            ' Cursor type 3 is a static cursor and lock type 3 is optimistic. A static cursor
-            ' gives a real RecordCount, which the loop below depends on; a forward-only cursor
-            ' would report -1 and write no rows.
-            AcctsRS.Open(SQLQuery, ADOConnect, 3, 3)
+            ' A static cursor gives a real RecordCount, which the loop below depends on; a
+            ' forward-only cursor would report -1 and write no rows.
+            AcctsRS.Open(SQLQuery, ADOConnect, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If AcctsRS.RecordCount > 0 Then
                 AcctsRS.MoveFirst()
                 For i = 0 To AcctsRS.RecordCount - 1
@@ -204,7 +203,7 @@ Partial Public Class Control_Frm
                     ' Appending an empty string turns a null Acc_ID into an empty string, so the
                     ' parameter always gets a string of up to 255 wide characters.
                     CustDetCmd.Parameters.Append(CustDetCmd.CreateParameter("Acc_ID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, AcctsRS.Fields("Acc_ID").Value & ""))
-                    CustDetRS.Open(CustDetCmd, , 3, 3)
+                    CustDetRS.Open(CustDetCmd, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     ' Only the first matching detail row is exported. An account with no details
                     ' keeps columns 6 to 11 empty but still gets its row.
                     If CustDetRS.RecordCount > 0 Then

@@ -39,14 +39,12 @@ Partial Public Class Control_Frm
         Dim SQL As String
         Dim x As Integer
         Dim rCount As Integer
-        Dim Today As String
         Dim ThisYear As Integer
         Dim LastYear As Integer
         Dim NextYear As Integer
 
         FirstYear_Cbx.Items.Clear()
-        Today = Year(Date.Today.Date)
-        ThisYear = CInt(Today)
+        ThisYear = Year(Date.Today.Date)
         NextYear = ThisYear + 1
         LastYear = ThisYear - 1
         ' Once an opening year is stored, it is the only choice. Otherwise, with today in year Y,
@@ -322,7 +320,6 @@ err_handler:
         Dim accSet_Rs As New ADODB.Recordset
         Dim SQL As String
         Dim MaxYear, i As Integer
-        Dim Today As String
         Dim ThisYear As Integer
         '***Check the database connection***
         DBCheckCommunicated()
@@ -395,8 +392,7 @@ err_handler:
             MaxYear = Rs.Fields("FY").Value + 1
         End If
 
-        Today = Year(Date.Today.Date)
-        ThisYear = CInt(Today)
+        ThisYear = Year(Date.Today.Date)
         FYActivation_Cbx.Items.Clear()
         FYActivation_Cbx.Items.Add("")
         FYActivation_Btm.Enabled = False
@@ -440,7 +436,7 @@ err_handler:
             Exit Sub
         End If
 
-        MsgBox("This might take few minutes. Please wait...", 0, Me.Text)
+        MsgBox("This might take few minutes. Please wait...", MsgBoxStyle.OkOnly, Me.Text)
 
         'First check the financial year Status
         FYActivation(PYear)
@@ -565,19 +561,18 @@ err_handler:
 
 err_handler:
 
-        ' A State of 1 is adStateOpen, so only connections that were actually opened are rolled
-        ' back.
-        If DBCon1.State = 1 Then
+        ' Only connections that were actually opened are rolled back.
+        If DBCon1.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCon1.RollbackTrans()
             DBCon1.Close()
         End If
 
-        If InitSettings_con.State = 1 Then
+        If InitSettings_con.State = ADODB.ObjectStateEnum.adStateOpen Then
             InitSettings_con.RollbackTrans()
             InitSettings_con.Close()
         End If
 
-        If DBCon.State = 1 Then
+        If DBCon.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCon.Close()
         End If
         '***Check the database connection***

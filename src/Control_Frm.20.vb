@@ -16,7 +16,7 @@ Partial Public Class Control_Frm
 
         On Error GoTo err_Renamed
 
-        '2) Create new fiscal year activate it by creating two records in the database
+        'Create new fiscal year activate it by creating two records in the database
         Dim myConnection1 As New ADODB.Connection
         Dim myConnection2 As New ADODB.Connection
         Dim myConnection3 As New ADODB.Connection
@@ -495,11 +495,8 @@ err_Renamed:
         On Error Resume Next
 
         Dim cy, pcy, ncy, i As Integer
-        Dim current_date As String
 
-        current_date = DateAndTime.Year(Today.Date)
-        current_date = DateAndTime.Year(Today.Date)
-        cy = current_date
+        cy = DateAndTime.Year(Today.Date)
 
         ncy = cy + 1 'next year
         pcy = cy - 1

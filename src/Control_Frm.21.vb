@@ -219,7 +219,7 @@ ERR1:
     End Sub
     Sub OBUpload()
         On Error GoTo ROLLBACK
-        Dim ver As Integer
+        Dim LastRow As Integer
 
         Dim UploadPath As String
         Dim n As Integer
@@ -292,7 +292,7 @@ ERR1:
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "ELLEVIO is validating the upload file. Please wait...")
 
         ' Column A is scanned from row 2 down to a fixed limit of 10000 rows. If no blank ID is
-        ' found in that range, ver keeps its default of 0 and the account check below does
+        ' found in that range, LastRow keeps its default of 0 and the account check below does
         ' nothing.
         For n = 2 To 10000
             ' A row with no numeric ID but a nonzero amount means an ID was edited or removed. The
@@ -305,10 +305,11 @@ ERR1:
                 Exit Sub
             End If
             If Not IsNumeric(ExcelWorkbook.Worksheets(1).cells(n, 1).value) Then
-                ' The first blank ID marks the end of the data, so ver is the last data row. For
-                ' example, a blank in row 152 gives ver = 151, and any rows after it are ignored.
+                ' The first blank ID marks the end of the data, so LastRow is the last data row.
+                ' For example, a blank in row 152 gives LastRow = 151, and any rows after it are
+                ' ignored.
                 If ExcelWorkbook.Worksheets(1).cells(n, 1).value = "" Then
-                    ver = n - 1
+                    LastRow = n - 1
                     Exit For
                 End If
             End If
@@ -323,7 +324,7 @@ ERR1:
         OBRecordsPerc_Lbl.Left = OBUploadInfo_Txt.Width - OBRecordsPerc_Lbl.Width - 5
         '_______________CHECKING ACCOUNTS__________________________________________
 
-        For n = 2 To ver
+        For n = 2 To LastRow
             For i As Integer = 0 To OB_Dgv.RowCount - 1
                 ' Only the first grid row whose Acc_ID matches the sheet's column A gets the
                 ' amount. The GoTo then skips the invalid-account message for this row.
@@ -341,9 +342,9 @@ ERR1:
             OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbNewLine & "Row" & n & " has an invalid account and will not be included!")
 75:
 
-            ' Progress counts sheet rows, so it reaches 100% when n = ver. For example, with ver =
-            ' 201 and n = 101, it shows 50%.
-            OBRecordsPerc_Lbl.Text = FormatPercent(n / ver, 0, TriState.True, TriState.True, TriState.True)
+            ' Progress counts sheet rows, so it reaches 100% when n = LastRow. For example, with
+            ' LastRow = 201 and n = 101, it shows 50%.
+            OBRecordsPerc_Lbl.Text = FormatPercent(n / LastRow, 0, TriState.True, TriState.True, TriState.True)
             OBRecordsPerc_Lbl.Left = OBUploadInfo_Txt.Width - OBRecordsPerc_Lbl.Width - 5
         Next
 

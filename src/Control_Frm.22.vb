@@ -115,14 +115,14 @@ Partial Public Class Control_Frm
             Exit Sub
         End If
 ' Reached only on error, because every normal path exits before this label. A rollback happens
-' only when the connection state is 1 (open).
+' only when the connection is open.
 ErrorTrap:
-        If dbconn.State = 1 Then
+        If dbconn.State = ObjectStateEnum.adStateOpen Then
             dbconn.RollbackTrans()
             dbrs.Close()
             dbconn.Close()
         End If
-        If dbconn5.State = 1 Then dbconn5.RollbackTrans()
+        If dbconn5.State = ObjectStateEnum.adStateOpen Then dbconn5.RollbackTrans()
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & Err.Description)
         OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & "Operation Failed. Please try again!")
         Console.Beep()

@@ -241,20 +241,20 @@ Err_:
       OBExportToExcel_Btm.Enabled = True
       EditMode = False
 
-      ' State 1 means the connection is open. Each connection runs its own transaction, committed
-      ' here in the order movements, settings, fiscal year. A connection that is already closed is
-      ' skipped, both here and in Err_.
-      If DebitCn.State = 1 Then
+      ' Each connection runs its own transaction, committed here in the order movements,
+      ' settings, fiscal year. A connection that is already closed is skipped, both here and in
+      ' Err_.
+      If DebitCn.State = ObjectStateEnum.adStateOpen Then
          DebitCn.CommitTrans()
          DebitCn.Close()
       End If
 
-      If CreditCn.State = 1 Then
+      If CreditCn.State = ObjectStateEnum.adStateOpen Then
          CreditCn.CommitTrans()
          CreditCn.Close()
       End If
 
-      If FYCn.State = 1 Then
+      If FYCn.State = ObjectStateEnum.adStateOpen Then
          FYCn.CommitTrans()
          FYCn.Close()
       End If
@@ -289,25 +289,25 @@ Err_:
 ' Rolls back and closes whichever transactional connection is still open. The message box appears
 ' only if DBCheckCommunicated leaves DBConnected True.
 Err_:
-      If BalanceRs.State = 1 Then
+      If BalanceRs.State = ObjectStateEnum.adStateOpen Then
          BalanceRs.Close()
       End If
 
-      If GLCn.State = 1 Then
+      If GLCn.State = ObjectStateEnum.adStateOpen Then
          GLCn.Close()
       End If
 
-      If DebitCn.State = 1 Then
+      If DebitCn.State = ObjectStateEnum.adStateOpen Then
          DebitCn.RollbackTrans()
          DebitCn.Close()
       End If
 
-      If CreditCn.State = 1 Then
+      If CreditCn.State = ObjectStateEnum.adStateOpen Then
          CreditCn.RollbackTrans()
          CreditCn.Close()
       End If
 
-      If FYCn.State = 1 Then
+      If FYCn.State = ObjectStateEnum.adStateOpen Then
          FYCn.RollbackTrans()
          FYCn.Close()
       End If
@@ -390,12 +390,10 @@ NextRecord:
          ' The month and year boxes are filled only when an opening month has been saved.
          If IsDBNull(FYRs("OBMth").Value) = False Then
             OBMth_Cbx.Text = FYRs("OBMth").Value
-            Dim CurrFY As String
             Dim CurrFYInt As Integer
             Dim NextFY As Integer
             Dim PrevFY As Integer
-            CurrFY = Year(Today.Date)
-            CurrFYInt = CurrFY
+            CurrFYInt = Year(Today.Date)
             NextFY = CurrFYInt + 1
             PrevFY = CurrFYInt - 1
             ' A saved opening year is the only choice. Otherwise, if the current year is Y, the
@@ -419,16 +417,16 @@ NextRecord:
 
       Exit Sub
 Err_:
-      If GLRs IsNot Nothing AndAlso GLRs.State = 1 Then
+      If GLRs IsNot Nothing AndAlso GLRs.State = ObjectStateEnum.adStateOpen Then
          GLRs.Close()
       End If
-      If GLCn IsNot Nothing AndAlso GLCn.State = 1 Then
+      If GLCn IsNot Nothing AndAlso GLCn.State = ObjectStateEnum.adStateOpen Then
          GLCn.Close()
       End If
-      If FYRs IsNot Nothing AndAlso FYRs.State = 1 Then
+      If FYRs IsNot Nothing AndAlso FYRs.State = ObjectStateEnum.adStateOpen Then
          FYRs.Close()
       End If
-      If FYCn IsNot Nothing AndAlso FYCn.State = 1 Then
+      If FYCn IsNot Nothing AndAlso FYCn.State = ObjectStateEnum.adStateOpen Then
          FYCn.Close()
       End If
       MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)
@@ -485,7 +483,7 @@ Err_:
       End If
    End Sub
 
-    Private Sub COAInit_Pnl_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Imports_Pnl.VisibleChanged
+    Private Sub Imports_Pnl_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Imports_Pnl.VisibleChanged
         On Error Resume Next
         If Imports_Pnl.Visible = True Then
             Main_Frm.FormTxt.Text = "Control\Initial Setup\Imports"

@@ -73,9 +73,8 @@ Partial Public Class Control_Frm
 
                 FYStatus_Dgv.ClearSelection()
 
-                ' State 1 is adStateOpen. A commit is attempted only while the connection is still
-                ' open.
-                If CN.State = 1 Then
+                ' A commit is attempted only while the connection is still open.
+                If CN.State = ObjectStateEnum.adStateOpen Then
                     CN.CommitTrans()
                     CN.Close()
                 End If
@@ -84,7 +83,7 @@ Partial Public Class Control_Frm
         Exit Sub
 ' The rollback runs only when the connection is open. An error raised before CN.Open only reaches
 ' the connectivity check below.
-err_:   If CN.State = 1 Then
+err_:   If CN.State = ObjectStateEnum.adStateOpen Then
             CN.RollbackTrans()
             CN.Close()
         End If

@@ -331,7 +331,6 @@ DBNetwork_Rbt_CheckedChanged_Error:
 
 
         DBCheck()
-        Dim wrString As String
         Dim TempFolderPath As String
         ' The connection-string file is opened for writing only after the new folder has been
         ' prepared, so a failed copy or move leaves the earlier file as it was.
@@ -388,9 +387,8 @@ DBNetwork_Rbt_CheckedChanged_Error:
 
         ' Only SubFolderPath is written, as a single line. FolderPath is always rebuilt by
         ' appending "/ETARDB" to it.
-        wrString = SubFolderPath
         ConnStr = New StreamWriter(LocalFolderPath + ConnStringFileName)
-        ConnStr.WriteLine(wrString)
+        ConnStr.WriteLine(SubFolderPath)
         ConnStr.Close()
 
         ' Lock the panel again after saving.

@@ -49,7 +49,7 @@ Partial Public Class Control_Frm
                         MsgBox("A Group with the same name already exists. Please choose another name!")
                     End If
                     Account_Txt.Focus()
-                    If Conn1.State = 1 Then
+                    If Conn1.State = ObjectStateEnum.adStateOpen Then
                         Conn1.RollbackTrans()
                         Conn1.Close()
                     End If
@@ -290,40 +290,27 @@ Partial Public Class Control_Frm
         ' Each tree index below is the position computed from the sibling count. Level0_New is
         ' used directly as the root node index.
         If Level_New = 3 Then
-            Dim LevelR As Integer
-            Dim Level1R As Integer
-            Dim Level3R As Integer
-            LevelR = Level2_New
-            Level1R = Level1_New
-            Level3R = Level3_New
-
             ' Image 5 marks accounts, 2 level-2 groups and 1 level-1 groups.
-            Acc_TV.Nodes(Level0_New).Nodes(Level1R).Nodes(LevelR).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 5, 5)
-            ' Level3R is the sibling count before the add, which is the index of the node just
+            Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes(Level2_New).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 5, 5)
+            ' Level3_New is the sibling count before the add, which is the index of the node just
             ' appended.
-            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(Level1R).Nodes(LevelR).Nodes(Level3R)
+            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes(Level2_New).Nodes(Level3_New)
             ' The node name is set to the new Acc_ID, the same value used as its key.
-            Acc_TV.Nodes(Level0_New).Nodes(Level1R).Nodes(LevelR).Nodes(Level3R).Name = Acc_ID_New
+            Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes(Level2_New).Nodes(Level3_New).Name = Acc_ID_New
         ElseIf Level_New = 2 Then
-            Dim LevelR As Integer
-            Dim Level2R As Integer
-            LevelR = Level1_New
-            Level2R = Level2_New
             If Type_Cbx.Text = "Account" Then
-                Acc_TV.Nodes(Level0_New).Nodes(LevelR).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 5, 5)
+                Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 5, 5)
             ElseIf Type_Cbx.Text = "Group" Then
-                Acc_TV.Nodes(Level0_New).Nodes(LevelR).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 2, 2)
+                Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 2, 2)
             End If
-            Acc_TV.Nodes(Level0_New).Nodes(LevelR).Nodes(Level2R).Name = Acc_ID_New
-            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(LevelR).Nodes(Level2R)
+            Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes(Level2_New).Name = Acc_ID_New
+            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Nodes(Level2_New)
         ElseIf Level_New = 1 Then
-            Dim Level1R As Integer
-            Level1R = Level1_New
             ' Level 1 entries are always Groups, because creating an Account under a level-0
             ' parent returns earlier.
             Acc_TV.Nodes(Level0_New).Nodes.Add(CStr(Acc_ID_New), ShowInfo & Account_Txt.Text, 1, 1)
-            Acc_TV.Nodes(Level0_New).Nodes(Level1R).Name = Acc_ID_New
-            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(Level1R)
+            Acc_TV.Nodes(Level0_New).Nodes(Level1_New).Name = Acc_ID_New
+            Acc_TV.SelectedNode = Acc_TV.Nodes(Level0_New).Nodes(Level1_New)
         End If
         Acc_TV.SelectedNode.EnsureVisible()
         Acc_TV.Select()
@@ -337,14 +324,14 @@ Partial Public Class Control_Frm
         Main_Frm.ToolStripStatusLabel.Text = NewInfo
         Main_Frm.InfoTimer.Enabled = True
 
-        ' State 1 is adStateOpen. The commits come last, so a failure in the tree or form updates
-        ' still rolls back the new rows.
-        If Conn1.State = 1 Then
+        ' The commits come last, so a failure in the tree or form updates still rolls back the
+        ' new rows.
+        If Conn1.State = ObjectStateEnum.adStateOpen Then
             Rs1.Close()
             Conn1.CommitTrans()
             Conn1.Close()
         End If
-        If Conn_Det.State = 1 Then
+        If Conn_Det.State = ObjectStateEnum.adStateOpen Then
             Conn_Det.CommitTrans()
             Conn_Det.Close()
         End If
@@ -353,17 +340,17 @@ Partial Public Class Control_Frm
 ' open, and shows the generic message only when DBCheckCommunicated leaves DBConnected True.
 err_control_frm:
         Cancel()
-        If Conn1.State = 1 Then
+        If Conn1.State = ObjectStateEnum.adStateOpen Then
             Conn1.RollbackTrans()
             Conn1.Close()
         End If
-        If Conn_Det.State = 1 Then
+        If Conn_Det.State = ObjectStateEnum.adStateOpen Then
             Conn_Det.RollbackTrans()
             Conn_Det.Close()
         End If
-        If Conn2.State = 1 Then Conn2.Close()
-        If Conn3.State = 1 Then Conn3.Close()
-        If Conn_Index.State = 1 Then Conn_Index.Close()
+        If Conn2.State = ObjectStateEnum.adStateOpen Then Conn2.Close()
+        If Conn3.State = ObjectStateEnum.adStateOpen Then Conn3.Close()
+        If Conn_Index.State = ObjectStateEnum.adStateOpen Then Conn_Index.Close()
         GlobalSubs.DBCheckCommunicated()
         If DBConnected = True Then
             MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Me.Text)

@@ -101,8 +101,8 @@ Partial Public Class Control_Frm
             My.Forms.Main_Frm.InfoTimer.Enabled = True
             SaveDone()
         End If
-        If rs.State = 1 Then rs.Close()
-        If conn.State = 1 Then
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+        If conn.State = ObjectStateEnum.adStateOpen Then
             conn.RollbackTrans()
             conn.Close()
         End If
@@ -113,15 +113,14 @@ Partial Public Class Control_Frm
 exit_:
 
         Cancel()
-        ' State 1 is adStateOpen. The rollback is attempted only on a connection that is still
-        ' open.
-        If conn.State = 1 Then
+        ' The rollback is attempted only on a connection that is still open.
+        If conn.State = ObjectStateEnum.adStateOpen Then
             conn.RollbackTrans()
             conn.Close()
         End If
-        If rs1.State = 1 Then rs1.Close()
-        If conn1.State = 1 Then conn1.Close()
-        If mAccConnection.State = 1 Then
+        If rs1.State = ObjectStateEnum.adStateOpen Then rs1.Close()
+        If conn1.State = ObjectStateEnum.adStateOpen Then conn1.Close()
+        If mAccConnection.State = ObjectStateEnum.adStateOpen Then
             mAccConnection.RollbackTrans()
             mAccConnection.Close()
         End If
@@ -257,8 +256,8 @@ exit_:
             CustSaveDone()
 
         End If
-        If rs.State = 1 Then rs.Close()
-        If conn.State = 1 Then
+        If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+        If conn.State = ObjectStateEnum.adStateOpen Then
             conn.RollbackTrans()
             conn.Close()
         End If
@@ -269,18 +268,18 @@ exit_:
 exit_:
 
         CancelCust()
-        If conn.State = 1 Then
+        If conn.State = ObjectStateEnum.adStateOpen Then
             conn.RollbackTrans()
             conn.Close()
         End If
         ' The details are written on their own connection and transaction, so each open connection
         ' is rolled back separately.
-        If conn2.State = 1 Then
+        If conn2.State = ObjectStateEnum.adStateOpen Then
             conn2.RollbackTrans()
             conn2.Close()
         End If
-        If conn1.State = 1 Then conn1.Close()
-        If mAccConnection.State = 1 Then
+        If conn1.State = ObjectStateEnum.adStateOpen Then conn1.Close()
+        If mAccConnection.State = ObjectStateEnum.adStateOpen Then
             mAccConnection.RollbackTrans()
             mAccConnection.Close()
         End If

@@ -40,9 +40,7 @@ Partial Public Class Control_Frm
                 ' System accounts are refused before the node is highlighted, so nothing on screen
                 ' or in the database changes.
                 If RS1.Fields("Profile").Value = "System" Then
-                    Dim val As String
-                    val = "Account: " & Acc_Name & " is a system Account/Group. System accounts can't be deleted!"
-                    MsgBox(val, MsgBoxStyle.OkOnly)
+                    MsgBox("Account: " & Acc_Name & " is a system Account/Group. System accounts can't be deleted!", MsgBoxStyle.OkOnly)
                     RS1.Close()
                     Cn1.Close()
                     Exit Sub
