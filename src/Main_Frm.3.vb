@@ -244,7 +244,7 @@ Partial Public Class Main_Frm
             PrintForm1.DocumentName = Me.ActiveMdiChild.Text
             PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = True
             PrintForm1.PrintAction = PrintAction.PrintToPrinter
-            PrintForm1.Print(Me.ActiveMdiChild, CType(4, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption))
+            PrintForm1.Print(Me.ActiveMdiChild, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.Scrollable)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -264,7 +264,7 @@ Partial Public Class Main_Frm
             PrintForm1.DocumentName = Me.ActiveMdiChild.Text
             PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = True
             PrintForm1.PrintAction = PrintAction.PrintToPreview
-            PrintForm1.Print(Me.ActiveMdiChild, CType(4, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption))
+            PrintForm1.Print(Me.ActiveMdiChild, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.Scrollable)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -312,7 +312,7 @@ Partial Public Class Main_Frm
 
     End Sub
 
-    Private Sub HoMain_FrmBtm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Home_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         MainC_Frm.Focus()
     End Sub
@@ -330,7 +330,7 @@ Partial Public Class Main_Frm
             PrintForm1.DocumentName = Me.ActiveMdiChild.Text
             PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = True
             PrintForm1.PrintAction = PrintAction.PrintToPreview
-            PrintForm1.Print(Me.ActiveMdiChild, CType(4, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption))
+            PrintForm1.Print(Me.ActiveMdiChild, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.Scrollable)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -409,7 +409,7 @@ Partial Public Class Main_Frm
         CustStatement_Frm.Focus()
     End Sub
 
-    Private Sub Main_FrmSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub Main_Frm_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         On Error Resume Next
         ' Keeps the navigation strip as wide as the main window.
         Navigation_Tsp.Width = Me.Width
@@ -430,7 +430,7 @@ Partial Public Class Main_Frm
             PrintForm1.DocumentName = Me.ActiveMdiChild.Text
             PrintForm1.PrinterSettings.DefaultPageSettings.Landscape = True
             PrintForm1.PrintAction = PrintAction.PrintToPreview
-            PrintForm1.Print(Me.ActiveMdiChild, CType(4, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption))
+            PrintForm1.Print(Me.ActiveMdiChild, Microsoft.VisualBasic.PowerPacks.Printing.PrintForm.PrintOption.Scrollable)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

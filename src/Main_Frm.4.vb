@@ -180,7 +180,7 @@ Partial Public Class Main_Frm
                     ' Cursor type 3 is a static cursor and lock type 3 is optimistic locking. A
                     ' static cursor reports a real RecordCount, which the check below needs; a
                     ' forward-only cursor would report -1.
-                    rs.Open(strSQL, cn, 3, 3)
+                    rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     ' Exactly one match opens the statement directly. Zero or several matches open
                     ' the list dialog with SearchTxt preset to the typed text.
                     If rs.RecordCount = 1 Then
@@ -209,7 +209,7 @@ Partial Public Class Main_Frm
                     strSQL = "select * from COA where COA.Account ='" & Replace(Search_Txt.Text, "'", "''") & "' or COA.Acc_ID ='" & Replace(Search_Txt.Text, "'", "''") & "'"
                     cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cn.Open()
-                    rs.Open(strSQL, cn, 3, 3)
+                    rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.RecordCount = 1 Then
                         CustStatement_Frm.MdiParent = Me
                         CustStatement_Frm.Show()
@@ -236,7 +236,7 @@ Partial Public Class Main_Frm
                     strSQL = "select * from SO where SO.SO_NO ='" & Replace(Search_Txt.Text, "'", "''") & "' or SO.Trans_ID ='" & Replace(Search_Txt.Text, "'", "''") & "'"
                     cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cn.Open()
-                    rs.Open(strSQL, cn, 3, 3)
+                    rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.RecordCount = 1 Then
                         SO_Frm.MdiParent = Me
                         SO_Frm.Show()
@@ -266,7 +266,7 @@ Partial Public Class Main_Frm
                     strSQL = "select * from SI where SI.SI_NO ='" & Replace(Search_Txt.Text, "'", "''") & "' or SI.Trans_ID ='" & Replace(Search_Txt.Text, "'", "''") & "'"
                     cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cn.Open()
-                    rs.Open(strSQL, cn, 3, 3)
+                    rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     If rs.RecordCount = 1 Then
                         SI_Frm.MdiParent = Me
                         SI_Frm.Show()
@@ -294,7 +294,7 @@ Partial Public Class Main_Frm
                     strSQL = "select * from Transactions where Transactions.Trans_ID ='" & ReplaceApost(Search_Txt.Text) & "'"
                     cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cn.Open()
-                    rs.Open(strSQL, cn, 3, 3)
+                    rs.Open(strSQL, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                     ' Several rows can share one Trans_ID. Only the first row's Type chooses the
                     ' form, and a Type other than JE, GE, SI, SO or RC opens nothing.
                     If rs.RecordCount > 0 Then

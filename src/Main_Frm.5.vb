@@ -121,7 +121,7 @@ Partial Public Class Main_Frm
   End Sub
 
 
-  Private Sub HoMain_FrmBtm_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Home_Btm.Click
+  Private Sub Home_Btm_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Home_Btm.Click
 
     On Error Resume Next
 
@@ -269,7 +269,7 @@ Partial Public Class Main_Frm
   End Sub
 
 
-  Private Sub HoMain_FrmTsm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Home_Tsm.Click
+  Private Sub Home_Tsm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Home_Tsm.Click
 
     On Error Resume Next
 

@@ -12,14 +12,14 @@ Partial Public Class NewAccount_Frm
     Private WithEvents ShapeContainer3 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Private WithEvents LightIndicator_Osp2 As Microsoft.VisualBasic.PowerPacks.OvalShape
 
-    Private Sub Control_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub NewAccount_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
 
         Catch
 
         End Try
     End Sub
-    Private Sub Control_Frm_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub NewAccount_Frm_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
         Try
 
         Catch
@@ -27,7 +27,7 @@ Partial Public Class NewAccount_Frm
         End Try
     End Sub
 
-    Private Sub Control_Frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub NewAccount_Frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         Try
 
@@ -37,14 +37,14 @@ Partial Public Class NewAccount_Frm
     End Sub
 
 
-    Private Sub Control_Frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub NewAccount_Frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
         Catch ex As Exception
 
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
-    Private Sub Control_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub NewAccount_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Errors while loading are skipped so the dialog still opens.
         On Error Resume Next
 
@@ -354,13 +354,13 @@ Partial Public Class NewAccount_Frm
 
 
         ' State 1 is adStateOpen; the recordset is closed before the commit.
-        If ConCust.State = 1 Then
+        If ConCust.State = ADODB.ObjectStateEnum.adStateOpen Then
             RecordCust.Close()
             ConCust.CommitTrans()
             ConCust.Close()
         End If
 
-        If ConCustD.State = 1 Then
+        If ConCustD.State = ADODB.ObjectStateEnum.adStateOpen Then
 
             ConCustD.CommitTrans()
             ConCustD.Close()
@@ -375,12 +375,12 @@ CPUStartF_Error:
 
         ' Only connections that are still open are rolled back, since either one may not have been
         ' opened yet.
-        If ConCust.State = 1 Then
+        If ConCust.State = ADODB.ObjectStateEnum.adStateOpen Then
             ConCust.RollbackTrans()
             ConCust.Close()
         End If
 
-        If ConCustD.State = 1 Then
+        If ConCustD.State = ADODB.ObjectStateEnum.adStateOpen Then
             ConCustD.RollbackTrans()
             ConCustD.Close()
         End If

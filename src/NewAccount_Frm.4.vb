@@ -430,7 +430,7 @@ Partial Public Class NewAccount_Frm
     ''' 100, 300, 500, 700 and 900 and black at 200, 400, 600 and 800. The pattern runs eleven ticks
     ''' from zero, so IntervalCount must be 0 when Timer1 starts for the blink to begin on green.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error Resume Next
         ' At 1000 or more both lights go black, the counter returns to 0 and the timer switches
         ' itself off, so the next enable replays the whole pattern. A counter already at 1000 or

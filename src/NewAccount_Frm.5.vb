@@ -26,7 +26,7 @@ CustFaxNo_Mdt.GotFocus
         ' A new Font is built on every focus change. Bold marks the active field, and the
         ' LostFocus handlers put back the same family and size in Regular.
         Dim newFont As New System.Drawing.Font("Level0f", _
-CSng(10), FontStyle.Bold)
+10, FontStyle.Bold)
 
         Select Case innerControl.Name
 
@@ -145,7 +145,7 @@ CustFaxNo_Mdt.LostFocus
 
         Dim innerControl As Control = CType(sender, Control)
         Dim newFont As New System.Drawing.Font("Level0f", _
-CSng(10), FontStyle.Regular)
+10, FontStyle.Regular)
 
         Select Case innerControl.Name
 
@@ -247,7 +247,7 @@ CustType_Cbx.LostFocus
 
         Dim innerControl As Control = CType(sender, Control)
         Dim newFont As New System.Drawing.Font("Level0f", _
-CSng(10), FontStyle.Regular)
+10, FontStyle.Regular)
 
         Select Case innerControl.Name
 
