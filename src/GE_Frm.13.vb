@@ -60,7 +60,7 @@ Partial Public Class GE_Frm
 
             ' Both bounds are inclusive. A date equal to FirstDayinFY or LastDayinFY belongs to
             ' that year.
-            If (Convert.ToDateTime(TransDate_Dtp.Value).Date >= Profityr_RS.Fields("FirstDayinFY").Value) And (Convert.ToDateTime(TransDate_Dtp.Value).Date <= Profityr_RS.Fields("LastDayinFY").Value) Then
+            If (TransDate_Dtp.Value.Date >= Profityr_RS.Fields("FirstDayinFY").Value) And (TransDate_Dtp.Value.Date <= Profityr_RS.Fields("LastDayinFY").Value) Then
 
                 ' The first matching year that is not "Locked" ends the search. A locked match
                 ' refuses the delete.
@@ -340,17 +340,17 @@ Partial Public Class GE_Frm
         Mov_Newprofityr_RS.Close()
 
         ' State 1 is adStateOpen. Each connection commits its own transaction separately.
-        If Profityr_Cn.State = 1 Then
+        If Profityr_Cn.State = ObjectStateEnum.adStateOpen Then
             Profityr_Cn.CommitTrans()
             Profityr_Cn.Close()
         End If
 
-        If Mov_Newprofityr_Cn.State = 1 Then
+        If Mov_Newprofityr_Cn.State = ObjectStateEnum.adStateOpen Then
             Mov_Newprofityr_Cn.CommitTrans()
             Mov_Newprofityr_Cn.Close()
         End If
 
-        If Mov_Profityr_Cn.State = 1 Then
+        If Mov_Profityr_Cn.State = ObjectStateEnum.adStateOpen Then
             Mov_Profityr_Cn.CommitTrans()
             Mov_Profityr_Cn.Close()
         End If
@@ -380,20 +380,20 @@ Partial Public Class GE_Frm
         Exit Sub
 
 RollBackTrans:
-        If Profityr_Cn.State = 1 Then
+        If Profityr_Cn.State = ObjectStateEnum.adStateOpen Then
             If TransBegun Then Profityr_Cn.RollbackTrans()
             Profityr_Cn.Close()
         End If
-        If Mov_Newprofityr_Cn.State = 1 Then
+        If Mov_Newprofityr_Cn.State = ObjectStateEnum.adStateOpen Then
             Mov_Newprofityr_Cn.RollbackTrans()
             Mov_Newprofityr_Cn.Close()
         End If
-        If Mov_Profityr_Cn.State = 1 Then
+        If Mov_Profityr_Cn.State = ObjectStateEnum.adStateOpen Then
             Mov_Profityr_Cn.RollbackTrans()
             Mov_Profityr_Cn.Close()
         End If
-        If CatRS.State = 1 Then CatRS.Close()
-        If CatCn.State = 1 Then CatCn.Close()
+        If CatRS.State = ObjectStateEnum.adStateOpen Then CatRS.Close()
+        If CatCn.State = ObjectStateEnum.adStateOpen Then CatCn.Close()
         ' If the database cannot be reached, the form disposes itself instead of showing the retry
         ' message.
         Call DBCheckCommunicated()

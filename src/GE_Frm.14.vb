@@ -541,7 +541,7 @@ Partial Public Class GE_Frm
 
         ' A nonzero TotalAmounts marks the entry as out of balance in red, and zero marks it as
         ' balanced in green. This runs only when the label text actually changes.
-        If Convert.ToDouble(Me.TotalAmounts) <> 0 Then
+        If Me.TotalAmounts <> 0 Then
             TotalCheck_Lbl.ForeColor = Color.Red
         Else
             TotalCheck_Lbl.ForeColor = Color.Green

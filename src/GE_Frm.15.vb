@@ -31,7 +31,7 @@ Partial Public Class GE_Frm
                         ' Putting the old type back may raise this event again. The selection then
                         ' equals CurrentTransType, so there is no second prompt. Exit Sub leaves
                         ' CurrentTransType unchanged.
-                        TransactionType_Cbx.Text = CStr(CurrentTransType)
+                        TransactionType_Cbx.Text = CurrentTransType
                         Exit Sub
                     End If
                 End If
@@ -313,7 +313,7 @@ Partial Public Class GE_Frm
 
                 ' NewInfo is shown on the main status bar with its timer started, and InfoAll
                 ' keeps a copy of the text.
-                NewInfo = "Row Deleted" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = CStr(Main_Frm.ToolStripStatusLabel.Text)
+                NewInfo = "Row Deleted" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = Main_Frm.ToolStripStatusLabel.Text
             End If
         Else
             Cr_Entry(0, Cr_Entry.RowCount - 1).Value = Nothing
@@ -335,7 +335,7 @@ Partial Public Class GE_Frm
         DeleteCrRow_Btm.Enabled = False
         PLugCrDiff_Btm.Enabled = False
         SelectCrAcc_Btm.Enabled = False
-        NewInfo = "Grid Cleared" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = CStr(Main_Frm.ToolStripStatusLabel.Text)
+        NewInfo = "Grid Cleared" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = Main_Frm.ToolStripStatusLabel.Text
         Calculate()
         ' Focus moves off the emptied grid.
         Focus_Txt.Focus()
@@ -381,7 +381,7 @@ Partial Public Class GE_Frm
                 If AbsAmtsDff > TotalDr Then
                     NewInfo = "Invalid request. Total Debit amounts is bigger than Total Credit amounts!" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo
                 ElseIf AbsAmtsDff <> 0 Then
-                    Cr_Entry(3, LineNo).Value = CDec(AbsAmtsDff)
+                    Cr_Entry(3, LineNo).Value = AbsAmtsDff
                     Cr_Entry(3, LineNo).Selected = True
                     ' The value is marked dirty and committed so the grid treats it as a finished
                     ' edit rather than a pending one.
@@ -405,7 +405,7 @@ Partial Public Class GE_Frm
         DeleteDrRow_Btm.Enabled = False
         PLugDrDiff_Btm.Enabled = False
         SelectDrAcc_Btm.Enabled = False
-        NewInfo = "Grid Cleared" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = CStr(Main_Frm.ToolStripStatusLabel.Text)
+        NewInfo = "Grid Cleared" : Main_Frm.InfoTimer.Enabled = True : Main_Frm.ToolStripStatusLabel.Text = NewInfo : InfoAll = Main_Frm.ToolStripStatusLabel.Text
         Calculate()
         Focus_Txt.Focus()
     End Sub
@@ -474,7 +474,7 @@ Partial Public Class GE_Frm
 
                 ' Both date bounds are inclusive, so a transaction dated exactly on FirstDayinFY or
                 ' LastDayinFY belongs to that fiscal year.
-                If CDate(TransDate_Dtp.Value) >= RecordSet.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= RecordSet.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= RecordSet.Fields("FirstDayinFY").Value And TransDate_Dtp.Value <= RecordSet.Fields("LastDayinFY").Value Then
                     If RecordSet.Fields("Status").Value = "Locked" Then
                         MsgBox("This Transaction can not be edited because Fiscal Year: " + FiscalYear + " is already closed!", MsgBoxStyle.Critical, Me.Text)
                         TransDate_Dtp.Focus() : RecordSet.Close() : Connection.Close()
@@ -517,7 +517,7 @@ FiscalYearCheckFailed:
         If Dr_Entry(0, Dr_Entry.CurrentCell.RowIndex).Value <> "" And Dr_Entry(1, Dr_Entry.CurrentCell.RowIndex).Value <> "" Then
 
             Dim AbsAmtsDff As Decimal
-            AbsAmtsDff = Math.Abs(CDec(TotalAmounts))
+            AbsAmtsDff = Math.Abs(TotalAmounts)
 
             ' This mirrors the credit plug, with the difference checked against total credits.
             If AbsAmtsDff > TotalCr Then
@@ -526,8 +526,8 @@ FiscalYearCheckFailed:
             ElseIf AbsAmtsDff <> 0 Then
                 ' The same value goes into both the amount and the total. The selection then
                 ' follows whichever of the two columns is visible.
-                Dr_Entry(6, Dr_Entry.CurrentCell.RowIndex).Value = CDec(AbsAmtsDff)
-                Dr_Entry(3, Dr_Entry.CurrentCell.RowIndex).Value = CDec(AbsAmtsDff)
+                Dr_Entry(6, Dr_Entry.CurrentCell.RowIndex).Value = AbsAmtsDff
+                Dr_Entry(3, Dr_Entry.CurrentCell.RowIndex).Value = AbsAmtsDff
                 If Total.Visible = True Then
                     Dr_Entry(6, Dr_Entry.CurrentCell.RowIndex).Selected = True
                 Else

@@ -1,7 +1,7 @@
 Partial Public Class GE_Frm
     Inherits System.Windows.Forms.Form
 
-    Private Sub EX_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub GE_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' An exception in any step skips the remaining steps without notice.
         Try
             Main_Frm.FormTxt.Text = Me.Text
@@ -82,14 +82,14 @@ Partial Public Class GE_Frm
         Main_Frm.Entry_Mnu.Visible = False
 
     End Sub
-    Private Sub EX_Frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub GE_Frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This runs only when closing was not cancelled, so the shared menu does not keep offering
         ' Save or Copy for a closed form.
         Main_Frm.Save_Tsm.Enabled = False
         Main_Frm.Copy_Tsm.Enabled = False
         Main_Frm.FormTxt.Text = ""
     End Sub
-    Private Sub EX_Frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub GE_Frm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' EditMode being True is taken to mean the entry is unsaved, so any close while editing
         ' asks first.
         If Me.EditMode = True Then
@@ -106,7 +106,7 @@ Partial Public Class GE_Frm
     ''' <summary>
     ''' This repeats part of Activated but does not reload settings or refresh the menu items.
     ''' </summary>
-    Private Sub EX_Frm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub GE_Frm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
         Try
             Main_Frm.FormTxt.Text = Me.Text
             CreateNewfromAccSelect = False

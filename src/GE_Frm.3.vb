@@ -4,7 +4,7 @@ Imports ADODB
 Partial Public Class GE_Frm
     Inherits System.Windows.Forms.Form
 
-    Private Sub EX_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GE_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             'setup the window
             Me.Dock = DockStyle.Fill

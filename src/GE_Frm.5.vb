@@ -51,7 +51,7 @@ Partial Public Class GE_Frm
         Conn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         Conn4.Open()
 
-        RS4.Open(QStr4, Conn, 3, 3)
+        RS4.Open(QStr4, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If RS4.Fields(0).Value Is DBNull.Value Then
             TransNo = 1
@@ -140,7 +140,7 @@ Partial Public Class GE_Frm
         QStr3 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
         Conn3.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         Conn3.Open()
-        RS3.Open(QStr3, Conn, 3, 3)
+        RS3.Open(QStr3, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If RS3.RecordCount > 0 Then
             RS3.MoveFirst()
             If RS3.Fields(Period).Value Is DBNull.Value Then
@@ -171,7 +171,7 @@ Partial Public Class GE_Frm
                 QStr1 = "select * from Movements where Movements.Acc_ID = ? and Movements.FiscalYear ='" & FiscalYear & "'"
                 Command5.CommandText = QStr1
                 SetTextParameters(Command5, Dr_Entry.Item(1, i).Value)
-                RS5.Open(Command5, , 3, 3)
+                RS5.Open(Command5, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 Conn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
                 QStr4 = "select COA.Cat from COA where COA.Acc_ID= ?"
                 Conn4.Open()
@@ -179,7 +179,7 @@ Partial Public Class GE_Frm
                 Command4.CommandText = QStr4
                 SetTextParameters(Command4, Dr_Entry.Item(1, i).Value)
 
-                RS4.Open(Command4, , 3, 3)
+                RS4.Open(Command4, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 RS4.MoveFirst()
                 If RS5.RecordCount > 0 Then
                     RS5.MoveFirst()
@@ -353,7 +353,7 @@ Partial Public Class GE_Frm
         If TotalTax > 0 Then
             QStr1 = "select * from Movements where Movements.Acc_ID = '2030003' and Movements.FiscalYear ='" & FiscalYear & "'"
 
-            RS5.Open(QStr1, Conn, 3, 3)
+            RS5.Open(QStr1, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If RS5.RecordCount > 0 Then
                 RS5.MoveFirst()
                 If RS5.Fields(Period).Value Is DBNull.Value Then
@@ -385,7 +385,7 @@ Partial Public Class GE_Frm
                 Command5.CommandText = QStr1
                 SetTextParameters(Command5, Cr_Entry.Item(1, i).Value)
 
-                RS5.Open(Command5, , 3, 3)
+                RS5.Open(Command5, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 Conn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
                 QStr4 = "select COA.Cat from COA where COA.Acc_ID= ?"
                 Conn4.Open()
@@ -393,7 +393,7 @@ Partial Public Class GE_Frm
                 Command4.CommandText = QStr4
                 SetTextParameters(Command4, Cr_Entry.Item(1, i).Value)
 
-                RS4.Open(Command4, , 3, 3)
+                RS4.Open(Command4, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 RS4.MoveFirst()
 
                 If RS5.RecordCount > 0 Then
@@ -562,7 +562,7 @@ Partial Public Class GE_Frm
 
         'Advance
         QStr1 = "select * from Movements where Movements.Acc_ID = '3010001' and Movements.FiscalYear ='" & FiscalYear & "'"
-        RS5.Open(QStr1, Conn, 3, 3)
+        RS5.Open(QStr1, Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
 
         If RS5.RecordCount > 0 Then
@@ -573,23 +573,23 @@ Partial Public Class GE_Frm
         End If
         RS5.Close()
 
-        If Conn.State = 1 Then
+        If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn.CommitTrans()
             Conn.Close()
         End If
 
-        If Conn1.State = 1 Then
+        If Conn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn1.CommitTrans()
             Conn1.Close()
 
         End If
 
-        If Conn2.State = 1 Then
+        If Conn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn2.CommitTrans()
             Conn2.Close()
         End If
 
-        If Conn5.State = 1 Then
+        If Conn5.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn5.CommitTrans()
             Conn5.Close()
         End If
@@ -625,30 +625,30 @@ Partial Public Class GE_Frm
         Exit Sub
 errorHandler:
 
-        If RS5.State = 1 Then
+        If RS5.State = ADODB.ObjectStateEnum.adStateOpen Then
             If RS5.EditMode <> ADODB.EditModeEnum.adEditNone Then RS5.CancelUpdate()
             RS5.Close()
         End If
-        If RS4.State = 1 Then RS4.Close()
-        If Conn4.State = 1 Then Conn4.Close()
-        If Conn3.State = 1 Then Conn3.Close()
+        If RS4.State = ADODB.ObjectStateEnum.adStateOpen Then RS4.Close()
+        If Conn4.State = ADODB.ObjectStateEnum.adStateOpen Then Conn4.Close()
+        If Conn3.State = ADODB.ObjectStateEnum.adStateOpen Then Conn3.Close()
 
-        If Conn.State = 1 Then
+        If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn.RollbackTrans()
             Conn.Close()
         End If
 
-        If Conn1.State = 1 Then
+        If Conn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn1.RollbackTrans()
             Conn1.Close()
         End If
 
-        If Conn2.State = 1 Then
+        If Conn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn2.RollbackTrans()
             Conn2.Close()
         End If
 
-        If Conn5.State = 1 Then
+        If Conn5.State = ADODB.ObjectStateEnum.adStateOpen Then
             Conn5.RollbackTrans()
             Conn5.Close()
         End If

@@ -282,7 +282,7 @@ Partial Public Class GE_Frm
     ''' <summary>
     ''' While editing, entering the date field turns Validate on and Save off.
     ''' </summary>
-    Private Sub DateTimePicker1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus
+    Private Sub TransDate_Dtp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus
 
         On Error Resume Next
 
@@ -291,13 +291,11 @@ Partial Public Class GE_Frm
             Save_Btm.Enabled = False
         End If
 
-        Dim GridFont As Font = LabelBoldFont
-
         ' The label stays highlighted while the picker has focus. LostFocus restores the
         ' transparent, black, regular style.
         TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransDate_Lbl.ForeColor = Color.White
-        TransDate_Lbl.Font = GridFont
+        TransDate_Lbl.Font = LabelBoldFont
 
         ' During account selection, focus arriving here is passed straight on to the debit grid.
         If Settings.FromAccSelection = True Then
@@ -306,14 +304,13 @@ Partial Public Class GE_Frm
 
     End Sub
 
-    Private Sub DateTimePicker1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.LostFocus
+    Private Sub TransDate_Dtp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.LostFocus
 
         On Error Resume Next
 
-        Dim GridFont As Font = LabelRegularFont
         TransDate_Lbl.BackColor = Color.Transparent
         TransDate_Lbl.ForeColor = Color.Black
-        TransDate_Lbl.Font = GridFont
+        TransDate_Lbl.Font = LabelRegularFont
 
     End Sub
 
@@ -325,13 +322,11 @@ Partial Public Class GE_Frm
 
         On Error Resume Next
 
-        Dim GridFont As Font = LabelBoldFont
-
         Dr_Entry.ClearSelection()
         Cr_Entry.ClearSelection()
 
         If EditMode = True Then
-            TransDesc_Lbl.Font = GridFont
+            TransDesc_Lbl.Font = LabelBoldFont
             TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             TransDesc_Lbl.ForeColor = Color.White
             Validate_Btm.Enabled = True
@@ -344,9 +339,7 @@ Partial Public Class GE_Frm
 
         On Error Resume Next
 
-        Dim GridFont As Font = LabelRegularFont
-
-        TransDesc_Lbl.Font = GridFont
+        TransDesc_Lbl.Font = LabelRegularFont
         TransDesc_Lbl.BackColor = Color.Transparent
         TransDesc_Lbl.ForeColor = Color.Black
 

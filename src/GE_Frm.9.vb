@@ -37,7 +37,7 @@ Partial Public Class GE_Frm
 29:     rst1.Open(SQLT1, cnn1, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 30:     If rst1.RecordCount > 0 Then : rst1.MoveFirst()
 31:         For i = 0 To rst1.RecordCount - 1
-32:             If Convert.ToDateTime(TransDate_Dtp.Value.Date) >= rst1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value.Date) <= rst1.Fields("LastDayinFY").Value Then
+32:             If TransDate_Dtp.Value.Date >= rst1.Fields("FirstDayinFY").Value And TransDate_Dtp.Value.Date <= rst1.Fields("LastDayinFY").Value Then
 33:                 If rst1.Fields("Status").Value <> "Locked" Then GoTo 100
 34:                 MsgBox("No Transactions can be made to a locked Fiscal Year!" & vbCrLf & "Fiscal Year: " & rst1.Fields("FY").Value & " is closed.", vbOKOnly, "Journal Entry") : rst1.Close() : cnn1.Close() : TransDate_Dtp.Focus() : Exit Sub
 35:             End If

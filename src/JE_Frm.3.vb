@@ -90,9 +90,9 @@ Partial Public Class JE_Frm
                         e.Handled = False
                     End If
                 Else
-                    If e.KeyChar = Chr(8) Or e.KeyChar = Chr(13) Then
+                    If e.KeyChar = Chr(Keys.Back) Or e.KeyChar = Chr(Keys.Enter) Then
                         e.Handled = False
-                    ElseIf e.KeyChar = Chr(27) Then
+                    ElseIf e.KeyChar = Chr(Keys.Escape) Then
                         e.Handled = False
                     Else
                         e.Handled = True
@@ -110,9 +110,9 @@ Partial Public Class JE_Frm
             End If
         ElseIf DG_Entry.CurrentCell.ColumnIndex = 1 Then
             If Char.IsDigit(e.KeyChar) = False Then
-                If e.KeyChar = Chr(8) Or e.KeyChar = Chr(13) Then
+                If e.KeyChar = Chr(Keys.Back) Or e.KeyChar = Chr(Keys.Enter) Then
                     e.Handled = False
-                ElseIf e.KeyChar = Chr(27) Then
+                ElseIf e.KeyChar = Chr(Keys.Escape) Then
                     e.Handled = False
                 Else
                     e.Handled = True

@@ -254,17 +254,17 @@ Partial Public Class JE_Frm
             rs.Update()
         End If
 
-        If cnn.State = 1 Then
+        If cnn.State = ObjectStateEnum.adStateOpen Then
             cnn.CommitTrans()
             cnn.Close()
         End If
 
-        If cnn2.State = 1 Then
+        If cnn2.State = ObjectStateEnum.adStateOpen Then
             cnn2.CommitTrans()
             cnn2.Close()
         End If
 
-        If cnn4.State = 1 Then
+        If cnn4.State = ObjectStateEnum.adStateOpen Then
             cnn4.CommitTrans()
             cnn4.Close()
         End If
@@ -289,20 +289,20 @@ Partial Public Class JE_Frm
         Exit Sub
 
 ErrorMsg:
-        If cnn.State = 1 Then
+        If cnn.State = ObjectStateEnum.adStateOpen Then
             cnn.RollbackTrans()
             cnn.Close()
         End If
-        If cnn2.State = 1 Then
+        If cnn2.State = ObjectStateEnum.adStateOpen Then
             cnn2.RollbackTrans()
             cnn2.Close()
         End If
 
-        If cnn3.State = 1 Then
+        If cnn3.State = ObjectStateEnum.adStateOpen Then
             cnn3.Close()
         End If
 
-        If cnn4.State = 1 Then
+        If cnn4.State = ObjectStateEnum.adStateOpen Then
             cnn4.RollbackTrans()
             cnn4.Close()
         End If

@@ -314,15 +314,15 @@ Partial Public Class JE_Frm
         End If
         ' A State of 1 means the connection is open. Only connections that were opened and are
         ' still open get committed, in this order.
-        If CN.State = 1 Then
+        If CN.State = ObjectStateEnum.adStateOpen Then
             CN.CommitTrans()
             CN.Close()
         End If
-        If CN_GL.State = 1 Then
+        If CN_GL.State = ObjectStateEnum.adStateOpen Then
             CN_GL.CommitTrans()
             CN_GL.Close()
         End If
-        If CN_MovChild.State = 1 Then
+        If CN_MovChild.State = ObjectStateEnum.adStateOpen Then
             CN_MovChild.CommitTrans()
             CN_MovChild.Close()
         End If
@@ -347,22 +347,22 @@ Partial Public Class JE_Frm
         InfoAll = Main_Frm.ToolStripStatusLabel.Text
         Exit Sub
 Err:
-        If CN.State = 1 Then
+        If CN.State = ObjectStateEnum.adStateOpen Then
             CN.RollbackTrans()
             CN.Close()
         End If
-        If CN_GL.State = 1 Then
+        If CN_GL.State = ObjectStateEnum.adStateOpen Then
             CN_GL.RollbackTrans()
             CN_GL.Close()
         End If
-        If CN_MovChild.State = 1 Then
+        If CN_MovChild.State = ObjectStateEnum.adStateOpen Then
             CN_MovChild.RollbackTrans()
             CN_MovChild.Close()
         End If
-        If COA_RS.State = 1 Then COA_RS.Close()
-        If CN_COA.State = 1 Then CN_COA.Close()
-        If Mov_RS.State = 1 Then Mov_RS.Close()
-        If CN_Mov.State = 1 Then CN_Mov.Close()
+        If COA_RS.State = ObjectStateEnum.adStateOpen Then COA_RS.Close()
+        If CN_COA.State = ObjectStateEnum.adStateOpen Then CN_COA.Close()
+        If Mov_RS.State = ObjectStateEnum.adStateOpen Then Mov_RS.Close()
+        If CN_Mov.State = ObjectStateEnum.adStateOpen Then CN_Mov.Close()
 
         DBCheckCommunicated()
 

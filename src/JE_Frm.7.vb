@@ -188,7 +188,7 @@ Partial Public Class JE_Frm
 
     End Sub
 
-    Private Sub DateTimePicker1_GotFocus(sender As Object, e As System.EventArgs) Handles TransDate_Dtp.GotFocus
+    Private Sub TransDate_Dtp_GotFocus(sender As Object, e As System.EventArgs) Handles TransDate_Dtp.GotFocus
 
         On Error Resume Next
 
@@ -199,12 +199,10 @@ Partial Public Class JE_Frm
             Save_Btm.Enabled = False
         End If
 
-        Dim FontB6 As Font = FocusLblFontBold
-
         TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransDate_Lbl.ForeColor = Color.White
 
-        TransDate_Lbl.Font = FontB6
+        TransDate_Lbl.Font = FocusLblFontBold
 
         ' When returning from account selection, focus is passed straight back to the grid instead
         ' of staying on the date.
@@ -214,15 +212,13 @@ Partial Public Class JE_Frm
 
     End Sub
 
-    Private Sub DateTimePicker1_LostFocus(sender As Object, e As System.EventArgs) Handles TransDate_Dtp.LostFocus
+    Private Sub TransDate_Dtp_LostFocus(sender As Object, e As System.EventArgs) Handles TransDate_Dtp.LostFocus
 
         On Error Resume Next
 
-        Dim FontR6 As Font = FocusLblFontRegular
-
         TransDate_Lbl.BackColor = Color.Transparent
         TransDate_Lbl.ForeColor = Color.Black
-        TransDate_Lbl.Font = FontR6
+        TransDate_Lbl.Font = FocusLblFontRegular
 
     End Sub
 
@@ -230,13 +226,11 @@ Partial Public Class JE_Frm
 
         On Error Resume Next
 
-        Dim FontB6 As Font = FocusLblFontBold
-
         DG_Entry.ClearSelection()
 
         If EditMode = True Then
 
-            TransDesc_Lbl.Font = FontB6
+            TransDesc_Lbl.Font = FocusLblFontBold
             TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             TransDesc_Lbl.ForeColor = Color.White
             Validate_Btm.Enabled = True
@@ -250,9 +244,7 @@ Partial Public Class JE_Frm
 
         On Error Resume Next
 
-        Dim FontR6 As Font = FocusLblFontRegular
-
-        TransDesc_Lbl.Font = FontR6
+        TransDesc_Lbl.Font = FocusLblFontRegular
         TransDesc_Lbl.BackColor = Color.Transparent
         TransDesc_Lbl.ForeColor = Color.Black
 
@@ -262,14 +254,12 @@ Partial Public Class JE_Frm
 
         On Error GoTo VaErr
 
-        Dim _4Connection As New ADODB.Connection
-        Dim _4Connection2 As New ADODB.Connection
-        Dim _4Recordset As New ADODB.Recordset
-        Dim _4Recordset2 As New ADODB.Recordset
-        Dim FY As String
+        Dim FYConnection As New ADODB.Connection
+        Dim FYConnection2 As New ADODB.Connection
+        Dim FYRecordset As New ADODB.Recordset
+        Dim FYRecordset2 As New ADODB.Recordset
         Dim Command As String
         Dim Count As Integer
-        Dim STMLeft As Integer
 
         Focus_Txt.Focus()
 
@@ -296,44 +286,42 @@ Partial Public Class JE_Frm
         ' depend on the rows being in fiscal-year order.
         Command = "select * " & "from FiscalYears order by FiscalYears.FY"
 
-        _4Connection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" &
+        FYConnection.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" &
             GlobalSubs.FolderPath & GlobalSubs.DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
 
-        _4Connection.Open()
+        FYConnection.Open()
 
-        _4Recordset.Open(Command, _4Connection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        FYRecordset.Open(Command, FYConnection, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         'msg for fiscal year with no records (opening balance or closing entry have not been entered)
-        If _4Recordset.RecordCount > 0 Then
+        If FYRecordset.RecordCount > 0 Then
 
-            _4Recordset.MoveFirst()
+            FYRecordset.MoveFirst()
 
-            STMLeft = _4Recordset.RecordCount - 1
-
-            For Count = 0 To STMLeft
+            For Count = 0 To FYRecordset.RecordCount - 1
 
                 ' The range is inclusive at both ends, so the first and last day of a fiscal year
                 ' both match.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= _4Recordset.Fields("FirstDayinFY").Value And
-                    Convert.ToDateTime(TransDate_Dtp.Value) <= _4Recordset.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= FYRecordset.Fields("FirstDayinFY").Value And
+                    TransDate_Dtp.Value <= FYRecordset.Fields("LastDayinFY").Value Then
 
-                    If _4Recordset.Fields("Status").Value <> "Locked" Then
+                    If FYRecordset.Fields("Status").Value <> "Locked" Then
                         ' Any status other than "Locked" jumps out of the loop with the recordset
                         ' still on the matching row. Label 100 reads FY from that row.
                         GoTo 100
                     End If
 
                     MsgBox("No Transactions can be made to a locked Fiscal Year! Fiscal Year: " _
-                        & _4Recordset.Fields("FY").Value & " is locked." & vbNewLine _
+                        & FYRecordset.Fields("FY").Value & " is locked." & vbNewLine _
                         & "To unlock a fiscal year go to control/tools/fiscal years ", vbOKOnly, Text)
                     TransDate_Dtp.Focus()
-                    _4Recordset.Close()
-                    _4Connection.Close()
+                    FYRecordset.Close()
+                    FYConnection.Close()
                     Exit Sub
 
                 End If
 
-                _4Recordset.MoveNext()
+                FYRecordset.MoveNext()
 
             Next
 
@@ -341,17 +329,15 @@ Partial Public Class JE_Frm
             ' treated as belonging to a year that has not been activated.
             MsgBox("Activation is required for any new fiscal year! After activating the fiscal year, you will be able to post entries to it.", vbOKOnly, Text)
             TransDate_Dtp.Focus()
-            _4Recordset.Close()
-            _4Connection.Close()
+            FYRecordset.Close()
+            FYConnection.Close()
             Exit Sub
 
         End If
 100:
         ' If the recordset is empty, execution arrives here with no current record. The field read
         ' then raises an error and VaErr shows the generic message.
-        FY = _4Recordset.Fields("FY").Value
-
-        FiscalYear = FY
+        FiscalYear = FYRecordset.Fields("FY").Value
 
         ' This is the calendar month (1 to 12) of the date, not its position within the fiscal
         ' year.
@@ -362,20 +348,20 @@ Partial Public Class JE_Frm
         ' Count still holds the matched row's index here. If a later fiscal year exists, MoveNext
         ' reaches it only because the query sorts by FY. Example: with three years and a match at
         ' Count 0, the test is 0 <> 2, so the second year's OB_CF flag is read.
-        If Count <> _4Recordset.RecordCount - 1 Then
+        If Count <> FYRecordset.RecordCount - 1 Then
 
-            _4Recordset.MoveNext()
+            FYRecordset.MoveNext()
 
-            If _4Recordset.Fields("OB_CF").Value = "Y" Then
+            If FYRecordset.Fields("OB_CF").Value = "Y" Then
 
-                MsgBox("Opening Balances were previously carried forward to fiscal year " & _4Recordset.Fields("FY").Value & "." & vbNewLine & "Please note that you will need to re-run the balances carry forward function (in control/tools/fiscal years) so ELLEVIO can calculate the correct opening balances for " & _4Recordset.Fields("FY").Value & ".", MsgBoxStyle.OkOnly, Text)
+                MsgBox("Opening Balances were previously carried forward to fiscal year " & FYRecordset.Fields("FY").Value & "." & vbNewLine & "Please note that you will need to re-run the balances carry forward function (in control/tools/fiscal years) so ELLEVIO can calculate the correct opening balances for " & FYRecordset.Fields("FY").Value & ".", MsgBoxStyle.OkOnly, Text)
 
             End If
 
         End If
 
-        _4Recordset.Close()
-        _4Connection.Close()
+        FYRecordset.Close()
+        FYConnection.Close()
 
         'msg for missing line
         If DG_Entry.RowCount < 2 Then
@@ -403,7 +389,7 @@ Partial Public Class JE_Frm
         End If
 
         'msg for net total amounts not equal zero
-        If CDbl(TotalAmounts) <> 0 Then
+        If TotalAmounts <> 0 Then
 
             NewInfo = "Total Debits have to be equal total Credits. Please check the amounts enterred!"
             Main_Frm.ToolStripStatusLabel.Text = NewInfo
@@ -484,8 +470,8 @@ Partial Public Class JE_Frm
         Exit Sub
 
 VaErr:
-        If _4Recordset.State <> ADODB.ObjectStateEnum.adStateClosed Then _4Recordset.Close()
-        If _4Connection.State <> ADODB.ObjectStateEnum.adStateClosed Then _4Connection.Close()
+        If FYRecordset.State <> ADODB.ObjectStateEnum.adStateClosed Then FYRecordset.Close()
+        If FYConnection.State <> ADODB.ObjectStateEnum.adStateClosed Then FYConnection.Close()
         MsgBox("An error has occurred. Please try again later!", vbOKOnly,
                    Text)
     End Sub

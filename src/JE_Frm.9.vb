@@ -206,7 +206,7 @@ ErrorMsg:
             ' The loop stops at the first fiscal year containing the date that is not Locked. A
             ' Locked match aborts before any change. If no year matches, deletion goes ahead.
             For FiscalYearSelection = 0 To FiscalYearRst.RecordCount - 1
-                If CDate(TransDate_Dtp.Value) >= FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= FiscalYearRst.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= FiscalYearRst.Fields("FirstDayinFY").Value And TransDate_Dtp.Value <= FiscalYearRst.Fields("LastDayinFY").Value Then
                     If FiscalYearRst.Fields("Status").Value <> "Locked" Then
                         Exit For
                     Else
@@ -398,12 +398,12 @@ ErrorMsg:
 
         ' Each connection commits its own transaction. State 1 is adStateOpen, so only connections
         ' still open are committed.
-        If FiscalYearCn.State = 1 Then
+        If FiscalYearCn.State = ObjectStateEnum.adStateOpen Then
             FiscalYearCn.CommitTrans()
             FiscalYearCn.Close()
         End If
 
-        If AccCn.State = 1 Then
+        If AccCn.State = ObjectStateEnum.adStateOpen Then
             AccCn.CommitTrans()
             AccCn.Close()
         End If
@@ -429,18 +429,18 @@ ErrorMsg:
 
         ' Rolls back whichever connection is still open. Then the database link is checked; if it
         ' is gone, the form disposes itself instead of showing the message.
-        If FiscalYearCn.State = 1 Then
+        If FiscalYearCn.State = ObjectStateEnum.adStateOpen Then
             If InTrans Then FiscalYearCn.RollbackTrans()
             FiscalYearCn.Close()
         End If
 
-        If AccCn.State = 1 Then
+        If AccCn.State = ObjectStateEnum.adStateOpen Then
             AccCn.RollbackTrans()
             AccCn.Close()
         End If
 
-        If COARst1.State = 1 Then COARst1.Close()
-        If COACn1.State = 1 Then COACn1.Close()
+        If COARst1.State = ObjectStateEnum.adStateOpen Then COARst1.Close()
+        If COACn1.State = ObjectStateEnum.adStateOpen Then COACn1.Close()
 
         DBCheckCommunicated()
         If DBConnected = False Then
@@ -474,7 +474,7 @@ ErrorMsg:
             ' The same lock check as in Delete, so an entry dated in a Locked fiscal year cannot
             ' be opened for editing.
             For FiscalYearSelection = 0 To FiscalYearRst.RecordCount - 1
-                If CDate(TransDate_Dtp.Value) >= FiscalYearRst.Fields("FirstDayinFY").Value And CDate(TransDate_Dtp.Value) <= FiscalYearRst.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= FiscalYearRst.Fields("FirstDayinFY").Value And TransDate_Dtp.Value <= FiscalYearRst.Fields("LastDayinFY").Value Then
                     If FiscalYearRst.Fields("Status").Value <> "Locked" Then
                         Exit For
                     Else
@@ -499,7 +499,7 @@ ErrorMsg:
 
         Exit Sub
 ErrorMsg:
-        If FiscalYearCn.State = 1 Then FiscalYearCn.Close()
+        If FiscalYearCn.State = ObjectStateEnum.adStateOpen Then FiscalYearCn.Close()
         MsgBox("An error has occurred. Please try again later!", MsgBoxStyle.OkOnly, Text)
 
     End Sub

@@ -26,7 +26,7 @@ Partial Public Class RC_Frm
 
                 ' Both comparisons are inclusive, so each row's own FirstDayinFY and LastDayinFY
                 ' dates count as inside that row's range.
-                If Convert.ToDateTime(TransDate_Dtp.Value).Date >= rst.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rst.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value.Date >= rst.Fields("FirstDayinFY").Value And TransDate_Dtp.Value.Date <= rst.Fields("LastDayinFY").Value Then
 
                     If rst.Fields("Status").Value <> "Locked" Then
                         ' The first unlocked year that contains the date ends the scan and goes

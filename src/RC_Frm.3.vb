@@ -170,7 +170,7 @@ Partial Public Class RC_Frm
             End If
 
             ' Highlight the applied column header while one of its cells is being edited.
-            AmtRec.HeaderCell.Style.BackColor = Color.FromArgb(CType(242, Byte), CType(180, Byte), CType(9, Byte))
+            AmtRec.HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
             AmtRec.HeaderCell.Style.ForeColor = Color.White
             Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             AmtRec.HeaderCell.Style.Font = boldFont
@@ -223,7 +223,7 @@ Partial Public Class RC_Frm
         If EditMode = True Then
             Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Amount_Lbl.Font = boldFont
-            Amount_Lbl.BackColor = Color.FromArgb(CType(242, Byte), CType(180, Byte), CType(9, Byte))
+            Amount_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Amount_Lbl.ForeColor = Color.White
             If Amount_Txt.Text <> "" Then
                 Amount_Txt.Text = FormatNumber(TransAmount, , TriState.True, TriState.True, TriState.True)
@@ -258,7 +258,7 @@ Partial Public Class RC_Frm
                 'If we type any character except 0 through 9, "." or
                 'a control character like backspace, escape, or enter,
                 'we do not accept it
-                If e.KeyChar <> ControlChars.Back And e.KeyChar <> ControlChars.Cr And e.KeyChar <> Chr(27) Then
+                If e.KeyChar <> ControlChars.Back And e.KeyChar <> ControlChars.Cr And e.KeyChar <> Chr(Keys.Escape) Then
                     e.Handled = True
                 End If
 
@@ -288,7 +288,7 @@ Partial Public Class RC_Frm
 
         'If we did not refuse the entry (by setting e.Handled to True),
         'we check for control characters
-        If e.KeyChar = ControlChars.Back Or e.KeyChar = Chr(27) Then
+        If e.KeyChar = ControlChars.Back Or e.KeyChar = Chr(Keys.Escape) Then
             e.Handled = False
         End If
         ' Enter is always let through.
@@ -326,7 +326,7 @@ Partial Public Class RC_Frm
                 ' Clearing the amount zeroes the receipt and resets every applied amount.
                 TransAmount = 0
                 UnappliedAmount = TransAmount
-                Reset_Btm_Click(Reset_Btm, DirectCast(AcceptButton, EventArgs))
+                Reset_Btm_Click(Reset_Btm, AcceptButton)
                 AutoApply_Btm.Enabled = False
             End If
 
@@ -621,7 +621,7 @@ Partial Public Class RC_Frm
                         'If we type any character except 0 through 9, "." or
                         'a control character like backspace, escape, or enter,
                         'we do not accept it
-                        If e.KeyChar <> ControlChars.Back And e.KeyChar <> ControlChars.Cr And e.KeyChar <> Chr(27) Then
+                        If e.KeyChar <> ControlChars.Back And e.KeyChar <> ControlChars.Cr And e.KeyChar <> Chr(Keys.Escape) Then
                             e.Handled = True
                         End If
 
@@ -651,7 +651,7 @@ Partial Public Class RC_Frm
 
                 'If we did not refuse the entry (by setting e.Handled to True),
                 'we check for control characters
-                If e.KeyChar = ControlChars.Back Or e.KeyChar = Chr(27) Then
+                If e.KeyChar = ControlChars.Back Or e.KeyChar = Chr(Keys.Escape) Then
                     e.Handled = False
                 End If
                 If e.KeyChar = ControlChars.Cr Then

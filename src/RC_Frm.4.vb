@@ -69,7 +69,7 @@ Partial Public Class RC_Frm
             Dim oldFont As System.Drawing.Font = Me.ReceiptType_Lbl.Font
             Me.ReceiptType_Lbl.Font = newFont
             If oldFont IsNot Me.ReceiptType_Lbl.Font AndAlso Me.ReceiptType_Lbl.Parent IsNot Nothing AndAlso oldFont IsNot Me.ReceiptType_Lbl.Parent.Font Then oldFont.Dispose()
-            Me.ReceiptType_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.ReceiptType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.ReceiptType_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -200,7 +200,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CheckNo_Lbl.Font = newFont
-            Me.CheckNo_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.CheckNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CheckNo_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -210,7 +210,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CustomerBank_Lbl.Font = newFont
-            Me.CustomerBank_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.CustomerBank_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CustomerBank_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -221,7 +221,7 @@ error_handler:
         ' stays enabled while browsing.
         Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
         Me.TransNo_Lbl.Font = newFont
-        Me.TransNo_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+        Me.TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         Me.TransNo_Lbl.ForeColor = Color.White
     End Sub
 
@@ -230,7 +230,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.TransDate_Lbl.Font = newFont
-            Me.TransDate_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.TransDate_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -248,7 +248,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CashAcc_Lbl.Font = newFont
-            Me.CashAcc_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.CashAcc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CashAcc_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -270,7 +270,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.TransDesc_Lbl.Font = newFont
-            Me.TransDesc_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.TransDesc_Lbl.ForeColor = Color.White
         End If
     End Sub
@@ -306,9 +306,9 @@ error_handler:
         ' Only digits, backspace, enter and escape reach the box. Every other key is marked
         ' handled and dropped.
         If Char.IsDigit(e.KeyChar) = False Then ' If Not Digit
-            If e.KeyChar = Chr(8) Or e.KeyChar = Chr(13) Then ' Allow backpace and enter
+            If e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then ' Allow backpace and enter
                 e.Handled = False
-            ElseIf e.KeyChar = Chr(27) Then ' Allow escape
+            ElseIf e.KeyChar = Chr(Keys.Escape) Then ' Allow escape
                 e.Handled = False
             Else
                 e.Handled = True ' Ignore other characters
@@ -344,7 +344,7 @@ error_handler:
         ' cancel or delete.
         Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
         FiscalYear_Lbl.Font = newFont
-        FiscalYear_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+        FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         FiscalYear_Lbl.ForeColor = Color.White
     End Sub
 
@@ -383,7 +383,7 @@ error_handler:
         If EditMode = True Then
             Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
             Me.DueDate_Lbl.Font = newFont
-            Me.DueDate_Lbl.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(180, Byte), Integer), CType(CType(9, Byte), Integer))
+            Me.DueDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.DueDate_Lbl.ForeColor = Color.White
         End If
     End Sub

@@ -45,8 +45,8 @@ Partial Public Class RC_Frm
             For fy = 0 To (dbRs.RecordCount - 1)
                 ' Both fiscal year bounds are inclusive, so the first and last days belong to that
                 ' year.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= dbRs.Fields("FirstDayinFY").Value And _
-                    Convert.ToDateTime(TransDate_Dtp.Value) <= dbRs.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= dbRs.Fields("FirstDayinFY").Value And _
+                    TransDate_Dtp.Value <= dbRs.Fields("LastDayinFY").Value Then
                     ' GoTo 100 leaves the loop with the recordset still on the matching fiscal
                     ' year, and fy holding its position, which the lines after label 100 rely on.
                     If dbRs.Fields("Status").Value <> "Locked" Then GoTo 100

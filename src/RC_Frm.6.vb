@@ -316,34 +316,34 @@ Partial Public Class RC_Frm
         rs3.Fields(Period).Value = TransAmount
         rs3.Update()
 
-20:     If Connection1.State = 1 Then
+20:     If Connection1.State = ObjectStateEnum.adStateOpen Then
             Connection1.CommitTrans()
             Connection1.Close()
         End If
 
 
-        If Connection2.State = 1 Then
+        If Connection2.State = ObjectStateEnum.adStateOpen Then
             Connection2.CommitTrans()
             Connection2.Close()
         End If
 
 
-        If Connection3.State = 1 Then
+        If Connection3.State = ObjectStateEnum.adStateOpen Then
             Connection3.CommitTrans()
             Connection3.Close()
         End If
 
-        If Connection4.State = 1 Then
+        If Connection4.State = ObjectStateEnum.adStateOpen Then
             Connection4.CommitTrans()
             Connection4.Close()
         End If
 
-        If Connection5.State = 1 Then
+        If Connection5.State = ObjectStateEnum.adStateOpen Then
             Connection5.CommitTrans()
             Connection5.Close()
         End If
 
-        If Connection7.State = 1 Then
+        If Connection7.State = ObjectStateEnum.adStateOpen Then
             Connection7.CommitTrans()
             Connection7.Close()
 
@@ -353,7 +353,7 @@ Partial Public Class RC_Frm
         CalculateBalance(FiscalYear, CashAcc_ID)
 
         Me.TransNo_Txt.Text = CStr(TransNo)
-        Me.FiscalYear_Cbx.Text = CStr(FiscalYear)
+        Me.FiscalYear_Cbx.Text = FiscalYear
         Me.TransID_Txt.Text = TransID
         SavedDone()
         MsgBox("Receipt saved successfully!", , "Receipt")
@@ -365,34 +365,34 @@ Partial Public Class RC_Frm
 L2:
         MsgBox("One of your entries caused an error. Please check your inputs and try again!", , "Error on Invoice")
 
-        If Connection1.State = 1 Then
+        If Connection1.State = ObjectStateEnum.adStateOpen Then
             If Trans1Started Then Connection1.RollbackTrans()
             Connection1.Close()
         End If
 
 
-        If Connection2.State = 1 Then
+        If Connection2.State = ObjectStateEnum.adStateOpen Then
             Connection2.RollbackTrans()
             Connection2.Close()
         End If
 
 
-        If Connection3.State = 1 Then
+        If Connection3.State = ObjectStateEnum.adStateOpen Then
             Connection3.RollbackTrans()
             Connection3.Close()
         End If
 
-        If Connection4.State = 1 Then
+        If Connection4.State = ObjectStateEnum.adStateOpen Then
             Connection4.RollbackTrans()
             Connection4.Close()
         End If
 
-        If Connection5.State = 1 Then
+        If Connection5.State = ObjectStateEnum.adStateOpen Then
             Connection5.RollbackTrans()
             Connection5.Close()
         End If
 
-        If Connection7.State = 1 Then
+        If Connection7.State = ObjectStateEnum.adStateOpen Then
             Connection7.RollbackTrans()
             Connection7.Close()
 

@@ -60,7 +60,7 @@ Partial Public Class RC_Frm
                                 "Data Source=" & FolderPath & DBFileName & ";" & _
                                 "Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBConn.Open()
-        rs.Open(SQLString, DBConn, 3, 3)
+        rs.Open(SQLString, DBConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         ' The customer account was credited and the cash account debited. If both boxes name the
         ' same account, only the customer branch runs. A name that is not found leaves its ID
         ' unset, and no movement row will then match it.
@@ -134,7 +134,7 @@ Partial Public Class RC_Frm
         ' appended "" turns an empty cell into an empty string.
         For i = 0 To DG_Entry.RowCount - 3
             cmd_SI.Parameters(0).Value = DG_Entry.Item(1, i).Value & ""
-            rs_SI.Open(cmd_SI, , 3, 3)
+            rs_SI.Open(cmd_SI, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rs_SI.RecordCount > 0 Then
                 rs_SI.MoveFirst()
                 ' The new amount paid is the stored amount minus what this receipt applied. With
@@ -173,7 +173,7 @@ Partial Public Class RC_Frm
         ' One recordset holds the rows of both accounts. Each pass below restarts at the first row
         ' and stops at the first match, so at most one row per account changes. Period names the
         ' column for the month of the transaction date.
-        rs_Mvmts.Open(cmd_Mvmts, , 3, 3)
+        rs_Mvmts.Open(cmd_Mvmts, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs_Mvmts.RecordCount > 0 Then rs_Mvmts.MoveFirst()
         For i = 0 To rs_Mvmts.RecordCount - 1
             If rs_Mvmts("Acc_ID").Value = DebitAccID Then
@@ -417,7 +417,7 @@ Err:
         cmd_Trans.CommandText = SQLString_Trans
         cmd_Trans.Parameters.Append(cmd_Trans.CreateParameter("Fiscal_Year", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, FiscalYear & ""))
         cmd_Trans.Parameters.Append(cmd_Trans.CreateParameter("Type", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, TransType & ""))
-        rs_Trans.Open(cmd_Trans, , 3, 3)
+        rs_Trans.Open(cmd_Trans, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs_Trans.RecordCount > 0 Then
             rs_Trans.MoveLast()

@@ -56,7 +56,7 @@ Partial Public Class RC_Frm
         DBCOn.Open()
         ' Cursor type 3 and lock type 3 are static and optimistic, which gives a usable
         ' RecordCount and allows Update on the recordset.
-        DBREAD.Open(sqlREAD, DBCOn, 3, 3)
+        DBREAD.Open(sqlREAD, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DBREAD.RecordCount > 0 Then
             Do While DBREAD.EOF = False
                 ' Accounts are matched by name; if both combo boxes hold the same name, only
@@ -79,7 +79,7 @@ Partial Public Class RC_Frm
         DBCOn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBCOn.Open()
         DBCOn.BeginTrans()
-        DBREAD.Open(sqlREAD, DBCOn, 3, 3)
+        DBREAD.Open(sqlREAD, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DBREAD.RecordCount > 0 Then
             DBREAD.MoveFirst()
             DBREAD("Amount").Value = TransAmount
@@ -98,7 +98,7 @@ Partial Public Class RC_Frm
         DBCOn1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBCOn1.Open()
         DBCOn1.BeginTrans()
-        DBREAD1.Open(sqlREAD1, DBCOn, 3, 3)
+        DBREAD1.Open(sqlREAD1, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DBREAD1.RecordCount > 0 Then
             DBREAD1.MoveFirst()
             DBREAD1("Trans_Desc").Value = TransDesc_Txt.Text
@@ -124,13 +124,13 @@ Partial Public Class RC_Frm
         DBCOn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         DBCOn2.Open()
         DBCOn2.BeginTrans()
-        DBREAD2.Open(sqlREAD2, DBCOn, 3, 3)
+        DBREAD2.Open(sqlREAD2, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DBREAD2.RecordCount > 0 Then
             DBREAD2.MoveFirst()
             For Index = 0 To DBREAD2.RecordCount - 1
 
                 DBREAD2.Fields("Trans_Date").Value = TransDate_Dtp.Value
-                DBREAD2.Fields("Description").Value = CStr(TransDesc_Txt.Text)
+                DBREAD2.Fields("Description").Value = TransDesc_Txt.Text
                 DBREAD2.Fields("Fiscal_Year").Value = FiscalYear
 
                 DBREAD2.Fields("TransMonth").Value = TransMonth
@@ -160,7 +160,7 @@ Partial Public Class RC_Frm
         DBCOn3.Open()
         DBCOn3.BeginTrans()
         sqlREAD3 = "select * from RC_Details where RC_Details.Trans_ID = '" & SqlText(TransID) & "'"
-        DBREAD3.Open(sqlREAD3, DBCOn, 3, 3)
+        DBREAD3.Open(sqlREAD3, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DBREAD3.RecordCount > 0 Then
             DBREAD3.MoveFirst()
             For Index = 0 To DBREAD3.RecordCount - 1
@@ -200,7 +200,7 @@ Partial Public Class RC_Frm
             ' above.
             sqlREAD4 = "select * from SI where SI.Trans_ID = '" & SqlText(DG_Entry.Item(1, Index).Value) & "'"
 
-            DBREAD4.Open(sqlREAD4, DBCOn, 3, 3)
+            DBREAD4.Open(sqlREAD4, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If DBREAD4.RecordCount > 0 Then
                 DBREAD4.MoveFirst()
 
@@ -256,7 +256,7 @@ Partial Public Class RC_Frm
             DBCOn5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             DBCOn5.Open()
             DBCOn5.BeginTrans()
-            DBREAD5.Open(sqlREAD5, DBCOn, 3, 3)
+            DBREAD5.Open(sqlREAD5, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             If DBREAD5.RecordCount > 0 Then
                 DBREAD5.MoveFirst()
@@ -314,7 +314,7 @@ Partial Public Class RC_Frm
             DBCOn5.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             DBCOn5.Open()
             DBCOn5.BeginTrans()
-            DBREAD5.Open(sqlREAD5, DBCOn, 3, 3)
+            DBREAD5.Open(sqlREAD5, DBCOn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             If DBREAD5.RecordCount > 0 Then
                 DBREAD5.MoveFirst()
@@ -378,35 +378,35 @@ Partial Public Class RC_Frm
         End If
 #End Region
 
-20:     If DBCOn.State = 1 Then
+20:     If DBCOn.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn.CommitTrans()
             DBREAD.Close()
             DBCOn.Close()
         End If
-        If DBCOn1.State = 1 Then
+        If DBCOn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn1.CommitTrans()
             DBCOn1.Close()
         End If
-        If DBCOn2.State = 1 Then
+        If DBCOn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn2.CommitTrans()
 
             DBCOn2.Close()
         End If
-        If DBCOn3.State = 1 Then
+        If DBCOn3.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn3.CommitTrans()
 
             DBCOn3.Close()
         End If
-        If DBCOn4.State = 1 Then
+        If DBCOn4.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn4.CommitTrans()
 
             DBCOn4.Close()
         End If
-        If DBCOn5.State = 1 Then
+        If DBCOn5.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn5.CommitTrans()
             DBCOn5.Close()
         End If
-        If DBCOn6.State = 1 Then
+        If DBCOn6.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn6.CommitTrans()
             DBREAD6.Close()
             DBCOn6.Close()
@@ -426,37 +426,37 @@ endOnError:
         MsgBox("One of your entries caused an error. Please check your inputs and try again!", , "Error on Invoice")
         On Error GoTo -1
         On Error Resume Next
-        If DBCOn.State = 1 Then
+        If DBCOn.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn.RollbackTrans()
 
             DBCOn.Close()
         End If
-        If DBCOn1.State = 1 Then
+        If DBCOn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn1.RollbackTrans()
 
             DBCOn1.Close()
         End If
-        If DBCOn2.State = 1 Then
+        If DBCOn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn2.RollbackTrans()
 
             DBCOn2.Close()
         End If
-        If DBCOn3.State = 1 Then
+        If DBCOn3.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn3.RollbackTrans()
 
             DBCOn3.Close()
         End If
-        If DBCOn4.State = 1 Then
+        If DBCOn4.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn4.RollbackTrans()
 
             DBCOn4.Close()
         End If
-        If DBCOn5.State = 1 Then
+        If DBCOn5.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn5.RollbackTrans()
 
             DBCOn5.Close()
         End If
-        If DBCOn6.State = 1 Then
+        If DBCOn6.State = ADODB.ObjectStateEnum.adStateOpen Then
             DBCOn6.RollbackTrans()
 
             DBCOn6.Close()
