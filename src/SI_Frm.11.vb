@@ -538,41 +538,40 @@ Partial Public Class SI_Frm
 
 40:     InfoAll = Main_Frm.ToolStripStatusLabel.Text
 
-        ' State 1 is adStateOpen. Only connections that were opened, and so hold a transaction,
-        ' are committed.
-        If DBConn.State = 1 Then
+        ' Only connections that were opened, and so hold a transaction, are committed.
+        If DBConn.State = ObjectStateEnum.adStateOpen Then
             DBConn.CommitTrans()
             DBConn.Close()
         End If
 
 
-        If SIConn.State = 1 Then
+        If SIConn.State = ObjectStateEnum.adStateOpen Then
             SIConn.CommitTrans()
             SIConn.Close()
         End If
 
-        If GLConn.State = 1 Then
+        If GLConn.State = ObjectStateEnum.adStateOpen Then
             GLConn.CommitTrans()
             GLConn.Close()
         End If
 
-        If DetConn.State = 1 Then
+        If DetConn.State = ObjectStateEnum.adStateOpen Then
             DetConn.CommitTrans()
             DetConn.Close()
         End If
 
-        If SOConn.State = 1 Then
+        If SOConn.State = ObjectStateEnum.adStateOpen Then
             SOConn.CommitTrans()
             SOConn.Close()
 
         End If
-        If MvtConn.State = 1 Then
+        If MvtConn.State = ObjectStateEnum.adStateOpen Then
             MvtConn.CommitTrans()
             MvtConn.Close()
 
         End If
 
-        If ExtraConn.State = 1 Then
+        If ExtraConn.State = ObjectStateEnum.adStateOpen Then
             ExtraConn.CommitTrans()
             ExtraRecSet.Close()
             ExtraConn.Close()
@@ -596,37 +595,37 @@ Partial Public Class SI_Frm
 
 ' Every connection that is still open is rolled back, so any step not yet committed is discarded.
 DBError:
-        If DBConn.State = 1 Then
+        If DBConn.State = ObjectStateEnum.adStateOpen Then
             DBConn.RollbackTrans()
             DBConn.Close()
         End If
 
-        If SIConn.State = 1 Then
+        If SIConn.State = ObjectStateEnum.adStateOpen Then
             SIConn.RollbackTrans()
             SIConn.Close()
         End If
 
-        If GLConn.State = 1 Then
+        If GLConn.State = ObjectStateEnum.adStateOpen Then
             GLConn.RollbackTrans()
             GLConn.Close()
         End If
 
-        If DetConn.State = 1 Then
+        If DetConn.State = ObjectStateEnum.adStateOpen Then
             DetConn.RollbackTrans()
             DetConn.Close()
         End If
 
-        If SOConn.State = 1 Then
+        If SOConn.State = ObjectStateEnum.adStateOpen Then
             SOConn.RollbackTrans()
             SOConn.Close()
         End If
 
-        If MvtConn.State = 1 Then
+        If MvtConn.State = ObjectStateEnum.adStateOpen Then
             MvtConn.RollbackTrans()
             MvtConn.Close()
         End If
 
-        If ExtraConn.State = 1 Then
+        If ExtraConn.State = ObjectStateEnum.adStateOpen Then
             ExtraConn.RollbackTrans()
             ExtraConn.Close()
         End If

@@ -89,7 +89,7 @@ Partial Public Class SI_Frm
         End With
         ' Cursor type 3 is static and lock type 3 is optimistic. A static cursor gives a usable
         ' RecordCount.
-        oSIRec.Open(SQLSI, oSIConn, 3, 3)
+        oSIRec.Open(SQLSI, oSIConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         ' A receipt line that points at this invoice blocks the delete. Nothing has been written
         ' to the database at this point.
@@ -110,7 +110,7 @@ Partial Public Class SI_Frm
 
         'Find the AccId for Account Titles
         Dim CustAccId As String
-        Dim EggAccId As String
+        Dim SalesAccId As String
         Dim TaxAccId As String
 
         SQLSI = "select * from COA where COA.Account ='" & ReplaceApost(Customer_Cbx.Text) & "' or COA.Account ='" & ReplaceApost(SalesAcc_Cbx.Text) & "' or COA.Acc_ID ='2030003'"
@@ -119,7 +119,7 @@ Partial Public Class SI_Frm
             .Open()
         End With
 
-        oSIRec.Open(SQLSI, oSIConn, 3, 3)
+        oSIRec.Open(SQLSI, oSIConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         ' A row that matches neither the customer name nor the sales account name is taken as the
         ' tax account, 2030003. If the customer and sales account names are equal, only CustAccId
@@ -129,7 +129,7 @@ Partial Public Class SI_Frm
                 If oSIRec.Fields("Account").Value = Customer_Cbx.Text Then
                     CustAccId = oSIRec.Fields("Acc_ID").Value
                 ElseIf oSIRec.Fields("Account").Value = SalesAcc_Cbx.Text Then
-                    EggAccId = oSIRec.Fields("Acc_ID").Value
+                    SalesAccId = oSIRec.Fields("Acc_ID").Value
                 Else
                     TaxAccId = oSIRec.Fields("Acc_ID").Value
                 End If
@@ -178,7 +178,7 @@ Partial Public Class SI_Frm
                 .Open()
                 .BeginTrans()
             End With
-            oSORecExe.Open(SQLSO, oSIConn, 3, 3)
+            oSORecExe.Open(SQLSO, oSIConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             If oSORecExe.RecordCount > 0 Then
                 oSORecExe.MoveFirst()
 
@@ -213,13 +213,13 @@ Partial Public Class SI_Frm
         End With
         ''////////////////////////////////////
         Period = PeriodCol(InitialSettings.FYMthsNoToIndex(TransDate_Dtp.Value.Month))
-        sqlPrevMvts = "select * from movements where movements.Acc_ID ='" & CustAccId & "' or  movements.Acc_ID='" & EggAccId & "' or movements.Acc_ID ='" & TaxAccId & "' or movements.Acc_ID = '3010001'"
+        sqlPrevMvts = "select * from movements where movements.Acc_ID ='" & CustAccId & "' or  movements.Acc_ID='" & SalesAccId & "' or movements.Acc_ID ='" & TaxAccId & "' or movements.Acc_ID = '3010001'"
         With oConnExe
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             .Open()
             .BeginTrans()
         End With
-        oRecExe.Open(sqlPrevMvts, oSIConn, 3, 3)
+        oRecExe.Open(sqlPrevMvts, oSIConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         If oRecExe.RecordCount > 0 Then
             oRecExe.MoveFirst()
         End If
@@ -231,7 +231,7 @@ Partial Public Class SI_Frm
             'If the account is RC
             If oRecExe.Fields("Acc_ID").Value = CustAccId Then
                 oRecExe.Fields(Period).Value -= BeforeEditInvTotal
-            ElseIf oRecExe.Fields("Acc_ID").Value = EggAccId Then
+            ElseIf oRecExe.Fields("Acc_ID").Value = SalesAccId Then
                 oRecExe.Fields(Period).Value -= BeforeEditInvSubtotal
             ElseIf oRecExe.Fields("Acc_ID").Value = TaxAccId Then
                 oRecExe.Fields(Period).Value -= BeforeEditInvTax
@@ -245,69 +245,69 @@ Partial Public Class SI_Frm
 
         ' Every step above ran on oSIConn, so its commit saves the delete as one unit; the other
         ' connections commit empty transactions. An error before this point rolls it all back.
-        If oSIConn.State = 1 Then
+        If oSIConn.State = ObjectStateEnum.adStateOpen Then
             oSIConn.CommitTrans()
             oSIConn.Close()
         End If
-        If oRCConn.State = 1 Then
+        If oRCConn.State = ObjectStateEnum.adStateOpen Then
             oRCConn.CommitTrans()
             oRCConn.Close()
         End If
-        If oConnGL.State = 1 Then
+        If oConnGL.State = ObjectStateEnum.adStateOpen Then
             oConnGL.CommitTrans()
             oConnGL.Close()
         End If
-        If oConnRCDeT.State = 1 Then
+        If oConnRCDeT.State = ObjectStateEnum.adStateOpen Then
             oConnRCDeT.CommitTrans()
             oConnRCDeT.Close()
         End If
-        If oSOConnExe.State = 1 Then
+        If oSOConnExe.State = ObjectStateEnum.adStateOpen Then
             oSOConnExe.CommitTrans()
             oSOConnExe.Close()
         End If
-        If oConnExe.State = 1 Then
+        If oConnExe.State = ObjectStateEnum.adStateOpen Then
             oConnExe.CommitTrans()
             oConnExe.Close()
         End If
-        If oConnJO.State = 1 Then
+        If oConnJO.State = ObjectStateEnum.adStateOpen Then
             oConnJO.CommitTrans()
             oRecJO.Close()
             oConnJO.Close()
         End If
         ' Balances are recalculated only after the commits, so they read the reversed movements.
         Call CalculateBalance((FiscalYear), CustAccId)
-        Call CalculateBalance((FiscalYear), EggAccId)
+        Call CalculateBalance((FiscalYear), SalesAccId)
         Call CalculateBalance((FiscalYear), TaxAccId)
         Call CalculateBalance((FiscalYear), "3010001")
         Call DeleteDone()
         MsgBox("Invoice Deleled successfully!")
         Exit Sub
 ErrLabel:
-        If oSIConn.State = 1 Then
+        If oSIConn.State = ObjectStateEnum.adStateOpen Then
             oSIConn.RollbackTrans()
             oSIConn.Close()
         End If
-        If oRCConn.State = 1 Then
+        If oRCConn.State = ObjectStateEnum.adStateOpen Then
             oRCConn.RollbackTrans()
             oRCConn.Close()
         End If
-        If oConnGL.State = 1 Then
+        If oConnGL.State = ObjectStateEnum.adStateOpen Then
             oConnGL.RollbackTrans()
             oConnGL.Close()
         End If
-        If oConnRCDeT.State = 1 Then
+        If oConnRCDeT.State = ObjectStateEnum.adStateOpen Then
             oConnRCDeT.RollbackTrans()
             oConnRCDeT.Close()
         End If
-        If oSOConnExe.State = 1 Then
+        If oSOConnExe.State = ObjectStateEnum.adStateOpen Then
             oSOConnExe.RollbackTrans()
             oSOConnExe.Close()
         End If
-        If oConnExe.State = 1 Then
+        If oConnExe.State = ObjectStateEnum.adStateOpen Then
             oConnExe.RollbackTrans()
             oConnExe.Close()
         End If
-        If oConnJO.State = 1 Then
+        If oConnJO.State = ObjectStateEnum.adStateOpen Then
             oConnJO.RollbackTrans()
             oConnJO.Close()
         End If
@@ -431,14 +431,14 @@ ErrLabel:
             .Open()
         End With
 
-        oTestRec.Open(SQLTest, oTestConn, 3, 3)
+        oTestRec.Open(SQLTest, oTestConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         If oTestRec.RecordCount > 0 Then
             oTestRec.MoveFirst()
             For i As Integer = 0 To oTestRec.RecordCount - 1
                 ' The bounds are inclusive, so a date equal to FirstDayinFY or LastDayinFY matches
                 ' its row. A date outside every fiscal year lets the edit go on.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= oTestRec.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= oTestRec.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= oTestRec.Fields("FirstDayinFY").Value And TransDate_Dtp.Value.Date <= oTestRec.Fields("LastDayinFY").Value Then
                     ' Only the Locked status stops the edit. The first fiscal year that contains
                     ' the date decides the result.
                     If oTestRec.Fields("Status").Value <> "Locked" Then
@@ -467,7 +467,7 @@ ErrLabel:
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             .Open()
         End With
-        oTestRec.Open(SQLTest, oTestConn, 3, 3)
+        oTestRec.Open(SQLTest, oTestConn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
         ' An applied receipt blocks editing the same way it blocks deleting. Only the first linked
         ' receipt is named in the message.

@@ -21,7 +21,6 @@ Partial Public Class SI_Frm
         templateName = LocalFolderPath & "\Sales Invoice Template.xls"
         pdfName = Settings.SIFolder & "\Invoice - " & TransID_Txt.Text & ".pdf"
 
-        Dim Export2PdfFile As String = pdfName
         ' Nothing gives the enum value 0, which is xlTypePDF; the quality below likewise becomes
         ' 0, xlQualityStandard.
         Dim xlFixedFormatType As Excel.XlFixedFormatType = Nothing

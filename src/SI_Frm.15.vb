@@ -54,7 +54,7 @@ Partial Public Class SI_Frm
 
         ' Cursor type 3 is a static cursor, which makes RecordCount a real count. Lock type 3 is
         ' optimistic locking.
-        _Result.Open(_Cmd, , 3, 3)
+        _Result.Open(_Cmd, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' When no order matches, No stays 0 and Fy stays Nothing, and FindEntry below is still
         ' called with those values.

@@ -265,8 +265,7 @@ Partial Public Class SI_Frm
         ' Any grid edit in edit mode turns Save off and Validate on.
         If EditMode = True Then
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
-            Dim MyFont As Font = HeaderBoldFont
-            DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = MyFont
+            DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = HeaderBoldFont
             Save_Btm.Enabled = False
 
             Validate_Btm.Enabled = True
@@ -317,12 +316,11 @@ Partial Public Class SI_Frm
 
         ' Puts every header font back to regular, undoing the bold that CellBeginEdit set on the
         ' header of the edited column.
-        Dim MyFontRegular As Font = HeaderRegularFont
-        Item.HeaderCell.Style.Font = MyFontRegular
-        Qty.HeaderCell.Style.Font = MyFontRegular
-        UnitPrice.HeaderCell.Style.Font = MyFontRegular
-        Total.HeaderCell.Style.Font = MyFontRegular
-        Desc.HeaderCell.Style.Font = MyFontRegular
+        Item.HeaderCell.Style.Font = HeaderRegularFont
+        Qty.HeaderCell.Style.Font = HeaderRegularFont
+        UnitPrice.HeaderCell.Style.Font = HeaderRegularFont
+        Total.HeaderCell.Style.Font = HeaderRegularFont
+        Desc.HeaderCell.Style.Font = HeaderRegularFont
 
     End Sub
     Public Sub PopulateFiscalYear()
@@ -451,7 +449,7 @@ Partial Public Class SI_Frm
                     If e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then
                         e.Handled = False
 
-                    ElseIf e.KeyChar = ChrW(27) Then
+                    ElseIf e.KeyChar = ChrW(Keys.Escape) Then
                         e.Handled = False
                     Else
                         e.Handled = True
@@ -494,7 +492,7 @@ Partial Public Class SI_Frm
             cn.Open()
             ' Cursor type 3 (static) is needed for RecordCount to hold the real row count that
             ' drives the loop. A forward-only cursor reports -1.
-            rs.Open(Sql, cn, 3, 3)
+            rs.Open(Sql, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rs.RecordCount > 0 Then
                 rs.MoveFirst()
@@ -538,7 +536,7 @@ Partial Public Class SI_Frm
             ' The typed customer name is passed as a parameter rather than joined into the SQL
             ' text.
             cmd.Parameters.Append(cmd.CreateParameter("Account", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Customer_Cbx.Text))
-            rs.Open(cmd, , 3, 3)
+            rs.Open(cmd, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rs.RecordCount > 0 Then
 
@@ -551,7 +549,7 @@ Partial Public Class SI_Frm
                 cmd2.ActiveConnection = cn2
                 cmd2.CommandText = Sql2
                 cmd2.Parameters.Append(cmd2.CreateParameter("Acc_ID", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, Accid))
-                rs2.Open(cmd2, , 3, 3)
+                rs2.Open(cmd2, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
                 If rs2.RecordCount > 0 Then
                     rs2.MoveFirst()
 
@@ -638,7 +636,7 @@ Partial Public Class SI_Frm
 
             cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
             cn.Open()
-            rs.Open(Sql, cn, 3, 3)
+            rs.Open(Sql, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rs.RecordCount > 0 Then
                 rs.MoveFirst()

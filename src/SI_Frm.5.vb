@@ -359,15 +359,14 @@ Partial Public Class SI_Frm
         Dim P As Integer
         Dim Query As String
         Query = "select * from Transactions where Transactions.Fiscal_Year=? and Transactions.Type=? order by Transactions.Trans_No"
-        Dim connstring As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
-        CN.ConnectionString = connstring
+        CN.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
         CN.Open()
         Dim Cmd As New Command
         Cmd.ActiveConnection = CN
         Cmd.CommandText = Query
         ' The ? placeholders are positional, so fiscal year must be appended before type.
-        Cmd.Parameters.Append(Cmd.CreateParameter("FiscalYear", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, CStr(FiscalYear)))
-        Cmd.Parameters.Append(Cmd.CreateParameter("TransType", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, CStr(TransType)))
+        Cmd.Parameters.Append(Cmd.CreateParameter("FiscalYear", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, FiscalYear))
+        Cmd.Parameters.Append(Cmd.CreateParameter("TransType", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, TransType))
         ' A static cursor gives a real RecordCount. The loops below index on it, so a cursor type
         ' that reports -1 would skip them.
         RS.Open(Cmd, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)

@@ -203,16 +203,16 @@ ErrorHandler:
     Private Sub TransNo_Txt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransNo_Txt.GotFocus
         On Error Resume Next
         Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
-        TransNo_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+        TransNo_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = Font
         TransNo_Lbl.ForeColor = System.Drawing.Color.White
     End Sub
 
     ''' <summary>
-    ''' This handler is wired to TransNo_Txt. Val reads only the leading digits, so "12a" looks up
-    ''' 12 and "abc" looks up 0. An empty box is ignored.
+    ''' Val reads only the leading digits, so "12a" looks up 12 and "abc" looks up 0. An empty box
+    ''' is ignored.
     ''' </summary>
-    Private Sub TransID_Txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TransNo_Txt.KeyDown
+    Private Sub TransNo_Txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TransNo_Txt.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Enter Then
             If TransNo_Txt.Text <> "" Then
@@ -240,7 +240,7 @@ ErrorHandler:
     Private Sub Customer_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.GotFocus
         On Error Resume Next
         Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
-        Customer_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+        Customer_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         Customer_Lbl.Font = Font
         Customer_Lbl.ForeColor = System.Drawing.Color.White
     End Sub
@@ -305,7 +305,7 @@ ErrorHandler:
     Private Sub SalesAcc_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles SalesAcc_Cbx.GotFocus
         On Error Resume Next
         Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
-        SalesAcc_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+        SalesAcc_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         SalesAcc_Lbl.Font = Font
         SalesAcc_Lbl.ForeColor = System.Drawing.Color.White
     End Sub
@@ -327,33 +327,33 @@ ErrorHandler:
         Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
         If EditMode Then
             If temp.Name = "TransDesc_Txt" Then
-                TransDesc_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                TransDesc_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 TransDesc_Lbl.Font = Font
                 TransDesc_Lbl.ForeColor = System.Drawing.Color.White
             ElseIf temp.Name = "InvoiceNo_Txt" Then
-                InvoiceNo_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                InvoiceNo_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 InvoiceNo_Lbl.Font = Font
                 InvoiceNo_Lbl.ForeColor = System.Drawing.Color.White
             ElseIf temp.Name = "CustomerID_Txt" Then
-                CustomerID_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                CustomerID_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 CustomerID_Lbl.Font = Font
                 CustomerID_Lbl.ForeColor = System.Drawing.Color.White
             ElseIf temp.Name = "Job_Txt" Then
-                Job_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                Job_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 Job_Lbl.Font = Font
                 Job_Lbl.ForeColor = System.Drawing.Color.White
             ElseIf temp.Name = "SalesOrder_Txt" Then
                 If Not SalesOrder_Txt.ReadOnly Then
-                    SalesOrder_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                    SalesOrder_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                     SalesOrder_Lbl.Font = Font
                     SalesOrder_Lbl.ForeColor = System.Drawing.Color.White
                 End If
             ElseIf temp.Name = "Salesperson_Txt" Then
-                Salesperson_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                Salesperson_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 Salesperson_Lbl.Font = Font
                 Salesperson_Lbl.ForeColor = System.Drawing.Color.White
             ElseIf temp.Name = "PaymentTerms_Txt" Then
-                PaymentTerms_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+                PaymentTerms_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
                 PaymentTerms_Lbl.Font = Font
                 PaymentTerms_Lbl.ForeColor = System.Drawing.Color.White
             End If
@@ -365,7 +365,7 @@ ErrorHandler:
         ' typed over. The whole text is then selected.
         If EditMode Then
             Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
-            Tax_Lbl.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), System.Int32), CType(CType(180, Byte), System.Int32), CType(CType(9, Byte), System.Int32))
+            Tax_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
             Tax_Lbl.Font = Font
             Tax_Lbl.ForeColor = System.Drawing.Color.White
 
@@ -417,7 +417,7 @@ ErrorHandler:
     ''' <summary>
     ''' The invoice number box accepts digits plus Backspace, Enter and Escape.
     ''' </summary>
-    Private Sub OrderNo_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles InvoiceNo_Txt.KeyPress
+    Private Sub InvoiceNo_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles InvoiceNo_Txt.KeyPress
         On Error Resume Next
 
         If Char.IsDigit(e.KeyChar) = False Then

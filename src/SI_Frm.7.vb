@@ -19,7 +19,7 @@ Partial Public Class SI_Frm
         ' CursorType 3 is a static cursor and LockType 3 is optimistic locking; the static cursor
         ' is what makes RecordCount return the real row count instead of -1, which both the check
         ' below and the line loop rely on.
-        SOCommand.Open(querySO, SOConn, 3, 3)
+        SOCommand.Open(querySO, SOConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If SOCommand.RecordCount > 0 Then
             ' With user-added rows allowed, the grid always holds the empty placeholder row, so
             ' more than one row means at least one real line would be lost.
@@ -87,7 +87,7 @@ Reset:
 
         SODetConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<db-password>"
         SODetConn.Open()
-        SODetCommand.Open(queryString, SODetConn, 3, 3)
+        SODetCommand.Open(queryString, SODetConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If SODetCommand.RecordCount > 0 Then
             SODetCommand.MoveFirst()
             Dim j As Integer
@@ -297,7 +297,7 @@ ErrorCatch:
             queryString = "select Max(SI.SI_No) from SI"
             SIConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<db-password>"
             SIConn.Open()
-            SICommand.Open(queryString, SIConn, 3, 3)
+            SICommand.Open(queryString, SIConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             ' Max returns Null on an empty table, and the number is then left blank for the user
             ' to type. With 1041 as the highest stored number, 1042 is proposed.
             If IsDBNull(SICommand.Fields(0).Value) = False Then
@@ -308,14 +308,14 @@ ErrorCatch:
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub TransID_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TransNo_Txt.KeyPress
+    Private Sub TransNo_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TransNo_Txt.KeyPress
         On Error Resume Next
         ' Only digits pass, plus Backspace, Enter and Escape so editing and form shortcuts still
         ' work.
         If Char.IsDigit(e.KeyChar) = False Then
             If e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then
                 e.Handled = False
-            ElseIf e.KeyChar = Chr(27) Then
+            ElseIf e.KeyChar = ChrW(Keys.Escape) Then
                 e.Handled = False
             Else
                 e.Handled = True

@@ -55,8 +55,8 @@ Partial Public Class SI_Frm
         ' the date; the check below and the FY read both depend on this.
         For i = 0 To rstAccess.RecordCount - 1
             ' Both bounds are inclusive, so the first and last day of a fiscal year belong to it.
-            If Convert.ToDateTime(TransDate_Dtp.Value) >= rstAccess("FirstDayinFY").Value _
-                And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rstAccess("LastDayinFY").Value Then
+            If TransDate_Dtp.Value >= rstAccess("FirstDayinFY").Value _
+                And TransDate_Dtp.Value.Date <= rstAccess("LastDayinFY").Value Then
 
                 ' Any status other than "Locked" counts as open. The recordset stays on this row
                 ' so FY can be read from it.

@@ -303,32 +303,32 @@ Partial Public Class SI_Frm
 
         End With
 
-        If conn0.State = 1 Then
+        If conn0.State = ObjectStateEnum.adStateOpen Then
             conn0.CommitTrans()
             conn0.Close()
         End If
 
-        If conn1.State = 1 Then
+        If conn1.State = ObjectStateEnum.adStateOpen Then
             conn1.CommitTrans()
             conn1.Close()
         End If
 
-        If conn2.State = 1 Then
+        If conn2.State = ObjectStateEnum.adStateOpen Then
             conn2.CommitTrans()
             conn2.Close()
         End If
 
-        If conn3.State = 1 Then
+        If conn3.State = ObjectStateEnum.adStateOpen Then
             conn3.CommitTrans()
             conn3.Close()
         End If
 
-        If conn4.State = 1 Then
+        If conn4.State = ObjectStateEnum.adStateOpen Then
             conn4.CommitTrans()
             conn4.Close()
         End If
 
-        If conn5.State = 1 Then
+        If conn5.State = ObjectStateEnum.adStateOpen Then
             conn5.CommitTrans()
             conn5.Close()
         End If
@@ -352,32 +352,32 @@ Partial Public Class SI_Frm
         Exit Sub
 
 RollbackTrans:
-        If conn0.State = 1 Then
+        If conn0.State = ObjectStateEnum.adStateOpen Then
             conn0.RollbackTrans()
             conn0.Close()
         End If
 
-        If conn1.State = 1 Then
+        If conn1.State = ObjectStateEnum.adStateOpen Then
             conn1.RollbackTrans()
             conn1.Close()
         End If
 
-        If conn2.State = 1 Then
+        If conn2.State = ObjectStateEnum.adStateOpen Then
             conn2.RollbackTrans()
             conn2.Close()
         End If
 
-        If conn3.State = 1 Then
+        If conn3.State = ObjectStateEnum.adStateOpen Then
             conn3.RollbackTrans()
             conn3.Close()
         End If
 
-        If conn4.State = 1 Then
+        If conn4.State = ObjectStateEnum.adStateOpen Then
             conn4.RollbackTrans()
             conn4.Close()
         End If
 
-        If conn5.State = 1 Then
+        If conn5.State = ObjectStateEnum.adStateOpen Then
             conn5.RollbackTrans()
             conn5.Close()
         End If

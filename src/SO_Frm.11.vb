@@ -10,9 +10,7 @@ Partial Public Class SO_Frm
         On Error GoTo ErrorHandler
         ' FormatType and Quality keep their default of 0, which is xlTypePDF and
         ' xlQualityStandard, so the export is a standard-quality PDF.
-        Dim StartExcel As DateTime = DateTime.Now, ExcelPath As String = GlobalSubs.LocalFolderPath & "\Sales Order Template.xls", PdfPath As String = Settings.SOFolder & "\Order - " & TransID_Txt.Text & ".pdf", FinalName As String, FormatType As Excel.XlFixedFormatType, Quality As Excel.XlFixedFormatQuality, OpenAfterPublish As Boolean = True, IncludeDocProperties As Boolean = True, IgnorePrintAreas As Boolean = False, FromPage As Object = Type.Missing, ToPage As Object = Type.Missing, X As Integer
-
-        FinalName = PdfPath
+        Dim StartExcel As DateTime = DateTime.Now, ExcelPath As String = GlobalSubs.LocalFolderPath & "\Sales Order Template.xls", PdfPath As String = Settings.SOFolder & "\Order - " & TransID_Txt.Text & ".pdf", FormatType As Excel.XlFixedFormatType, Quality As Excel.XlFixedFormatQuality, OpenAfterPublish As Boolean = True, IncludeDocProperties As Boolean = True, IgnorePrintAreas As Boolean = False, FromPage As Object = Type.Missing, ToPage As Object = Type.Missing, X As Integer
 
         ' If the template file is missing, no cells are filled and only a message is shown.
         If My.Computer.FileSystem.FileExists(ExcelPath) = True Then

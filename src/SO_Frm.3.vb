@@ -186,8 +186,7 @@ Partial Public Class SO_Frm
             ' The header of the column being edited is highlighted and bolded. CellEndEdit resets
             ' the fonts of all headers to regular.
             DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
-            Dim theFont As Font = HeaderBoldFont
-            DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = theFont
+            DG_Entry.Columns(e.ColumnIndex).HeaderCell.Style.Font = HeaderBoldFont
             ' After any edit, Save stays disabled until Validate is used.
             Save_Btm.Enabled = False
             Validate_Btm.Enabled = True
@@ -235,12 +234,11 @@ Partial Public Class SO_Frm
                 End If
             End If
         End If
-        Dim theFont As Font = HeaderRegularFont
-        Item.HeaderCell.Style.Font = theFont
-        Qty.HeaderCell.Style.Font = theFont
-        UnitPrice.HeaderCell.Style.Font = theFont
-        Total.HeaderCell.Style.Font = theFont
-        Desc.HeaderCell.Style.Font = theFont
+        Item.HeaderCell.Style.Font = HeaderRegularFont
+        Qty.HeaderCell.Style.Font = HeaderRegularFont
+        UnitPrice.HeaderCell.Style.Font = HeaderRegularFont
+        Total.HeaderCell.Style.Font = HeaderRegularFont
+        Desc.HeaderCell.Style.Font = HeaderRegularFont
     End Sub
 
     Public Sub PopulateFiscalYear()
@@ -391,7 +389,7 @@ Partial Public Class SO_Frm
             ' Cursor type 3 (static) and lock type 3 (optimistic) are used here. A static cursor
             ' reports a real RecordCount, which the loop below depends on; a forward-only cursor
             ' would report -1.
-            RS01.Open(senq01, dbconn01, 3, 3)
+            RS01.Open(senq01, dbconn01, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             If (RS01.RecordCount > 0) Then
                 RS01.MoveFirst()
@@ -431,7 +429,7 @@ Partial Public Class SO_Frm
             senq01 = "select * from COA where COA.Account='" + ReplaceApost(Customer_Cbx.Text) + "' and COA.Type='Account'"
             dbconn01.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
             dbconn01.Open()
-            RS01.Open(senq01, dbconn01, 3, 3)
+            RS01.Open(senq01, dbconn01, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If (RS01.RecordCount > 0) Then
                 RS01.MoveFirst()
                 CustAccID = RS01.Fields("Acc_ID").Value
@@ -439,7 +437,7 @@ Partial Public Class SO_Frm
                 senq02 = "select * from Customers_Details where Customers_Details.Acc_ID='" + Replace(CustAccID, "'", "''") + "'"
                 dbcust01.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
                 dbcust01.Open()
-                RS02.Open(senq02, dbcust01, 3, 3)
+                RS02.Open(senq02, dbcust01, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If (RS02.RecordCount > 0) Then
                     RS02.MoveFirst()
                     CustomerName_Lbl.Text = RS02.Fields("CustCompanyName").Value
@@ -509,7 +507,7 @@ Partial Public Class SO_Frm
             senq01 = "select * from COA where COA.Cat='Revenue' and COA.Type='Account'"
             dbconn01.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
             dbconn01.Open()
-            RS01.Open(senq01, dbconn01, 3, 3)
+            RS01.Open(senq01, dbconn01, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
             If (RS01.RecordCount > 0) Then
                 RS01.MoveFirst()

@@ -455,7 +455,7 @@ Partial Public Class SO_Frm
             ' Cursor type 3 is adOpenStatic and lock type 3 is adLockOptimistic. A static cursor
             ' gives a real RecordCount and allows MoveLast and MovePrevious, and both of these are
             ' used below.
-            .Open(cmdADODB, , 3, 3)
+            .Open(cmdADODB, , CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             ' When no transactions exist for this fiscal year and type, the sub ends here and
             ' First, Last, Next and Previous are cleared.
             If .RecordCount <= 0 Then

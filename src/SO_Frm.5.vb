@@ -201,7 +201,7 @@ ErrorHandler:
         TransNo_Lbl.ForeColor = Color.White
     End Sub
 
-    Private Sub TransID_Txt_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TransNo_Txt.KeyDown
+    Private Sub TransNo_Txt_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TransNo_Txt.KeyDown
         Try
             ' Enter searches only when the box holds text. F2 opens the transaction finder, and
             ' any exception is swallowed.
@@ -383,9 +383,9 @@ ErrorHandler:
                 Else
                     e.Handled = False
                 End If
-            ElseIf e.KeyChar = ChrW(8) Or e.KeyChar = ChrW(13) Then
+            ElseIf e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then
                 e.Handled = False
-            ElseIf e.KeyChar = Chr(27) Then
+            ElseIf e.KeyChar = ChrW(Keys.Escape) Then
                 e.Handled = False
             Else
                 e.Handled = True
@@ -409,9 +409,9 @@ ErrorHandler:
     Private Sub OrderNo_Txt_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles OrderNo_Txt.KeyPress
         On Error Resume Next
         If Char.IsDigit(e.KeyChar) = False Then
-            If e.KeyChar = ChrW(8) Or e.KeyChar = ChrW(13) Then
+            If e.KeyChar = ControlChars.Back Or e.KeyChar = ControlChars.Cr Then
                 e.Handled = False
-            ElseIf e.KeyChar = Chr(27) Then
+            ElseIf e.KeyChar = ChrW(Keys.Escape) Then
                 e.Handled = False
             Else
                 e.Handled = True

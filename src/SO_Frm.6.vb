@@ -195,7 +195,7 @@ Partial Public Class SO_Frm
             ADOCn.Open()
             ' Cursor type 3 and lock type 3 are a static cursor with optimistic locking. The
             ' static cursor is what makes RecordCount usable in Validate.
-            rs1.Open(strSQL, ADOCn, 3, 3)
+            rs1.Open(strSQL, ADOCn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             ' An empty SO table returns DBNull, and the box is left blank for manual entry. For
             ' example, a highest number of 1045 proposes 1046.
             If IsDBNull(rs1.Fields(0).Value) = True Then
@@ -213,7 +213,7 @@ Partial Public Class SO_Frm
     ''' Accepts digits, Backspace, Enter and Escape and blocks every other key. Once the text starts
     ''' with "0", any further "0" is blocked.
     ''' </summary>
-    Private Sub TransID_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TransNo_Txt.KeyPress
+    Private Sub TransNo_Txt_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TransNo_Txt.KeyPress
         On Error Resume Next
         If Not Char.IsDigit(e.KeyChar) Then
             If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Back) Or e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
@@ -300,7 +300,7 @@ Partial Public Class SO_Frm
         strSQL = "select * from FiscalYears"
         ADOCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         ADOCn.Open()
-        rs1.Open(strSQL, ADOCn, 3, 3)
+        rs1.Open(strSQL, ADOCn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' RecordCount is read from the static cursor. An empty FiscalYears table skips the loop.
         If rs1.RecordCount > 0 Then
@@ -308,7 +308,7 @@ Partial Public Class SO_Frm
             For i = 0 To rs1.RecordCount - 1
                 ' Both bounds are inclusive, so the first and last day of a fiscal year both count
                 ' as inside it.
-                If Convert.ToDateTime(TransDate_Dtp.Value) >= rs1.Fields("FirstDayinFY").Value And Convert.ToDateTime(TransDate_Dtp.Value).Date <= rs1.Fields("LastDayinFY").Value Then
+                If TransDate_Dtp.Value >= rs1.Fields("FirstDayinFY").Value And TransDate_Dtp.Value.Date <= rs1.Fields("LastDayinFY").Value Then
                     ' A Locked year rejects the date even if a later row would also contain it.
                     If rs1.Fields("Status").Value = "Locked" Then
                         MsgBox("The selected date falls in a close Fscal Year. No Entries can be made to a close Fiscal Year!" & vbNewLine & _
@@ -349,7 +349,7 @@ Partial Public Class SO_Frm
         strSQL = "select * from COA where COA.Account ='" & ReplaceApost(Customer_Cbx.Text) & "' "
         ADOCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         ADOCn.Open()
-        rs1.Open(strSQL, ADOCn, 3, 3)
+        rs1.Open(strSQL, ADOCn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs1.RecordCount = 0 Then
             MsgBox("Please enter a valid Customer Name!", MsgBoxStyle.OkOnly, "Invoice")
@@ -369,7 +369,7 @@ Partial Public Class SO_Frm
         strSQL = "select * from COA where COA.Account ='" & ReplaceApost(SalesAcc_Cbx.Text) & "'"
         ADOCn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
         ADOCn.Open()
-        rs1.Open(strSQL, ADOCn, 3, 3)
+        rs1.Open(strSQL, ADOCn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs1.RecordCount = 0 Then
             MsgBox("Please enter a valid Sales account!", MsgBoxStyle.OkOnly, "Invoice")

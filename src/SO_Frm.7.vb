@@ -263,7 +263,7 @@ Partial Public Class SO_Frm
         End If
         ' The ID joins year, type and number with dashes, e.g. "<FiscalYear>-<TransType>-42". The
         ' same value is written to Transactions, SO and every SO_Details row.
-        TransID = FiscalYear & "-" & TransType & "-" & CStr(TransNo)
+        TransID = FiscalYear & "-" & TransType & "-" & TransNo
         SaveRS.Close()
         'End of Populating the TransNo
 

@@ -212,7 +212,7 @@ Partial Public Class SO_Frm
         AddTextParam(Cmd, TransDesc_Txt.Text)
         ' The timestamp is stored as text built from the current date and time, so its format
         ' follows the machine's regional settings.
-        AddTextParam(Cmd, CStr(Today()) & " " & CStr(TimeOfDay()))
+        AddTextParam(Cmd, Today & " " & TimeOfDay)
         AddTextParam(Cmd, TransID_Txt.Text)
         Cmd.Execute()
 
@@ -260,7 +260,7 @@ Partial Public Class SO_Frm
         AddTextParam(Cmd3, TransID_Txt.Text)
         ' Cursor type 3 and lock type 3 are the ADO static cursor and optimistic lock; the static
         ' cursor gives a usable RecordCount and lets rows be deleted and added.
-        Rs3.Open(Cmd3, , 3, 3)
+        Rs3.Open(Cmd3, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         ' Every existing detail line of this transaction is deleted, and the grid rows are then
         ' added again, so the grid becomes the full line list.
         If Rs3.RecordCount > 0 Then
@@ -295,15 +295,15 @@ Partial Public Class SO_Frm
 
         ' Every statement above ran on Cnn, so its commit saves the order as one unit, only after
         ' every statement has succeeded; the other connections commit empty transactions.
-        If Cnn.State = 1 Then
+        If Cnn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn.CommitTrans()
             Cnn.Close()
         End If
-        If Cnn1.State = 1 Then
+        If Cnn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn1.CommitTrans()
             Cnn1.Close()
         End If
-        If Cnn3.State = 1 Then
+        If Cnn3.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn3.CommitTrans()
             Cnn3.Close()
         End If
@@ -321,31 +321,31 @@ Partial Public Class SO_Frm
 ' before the user is told.
 INV_SaveChanges:
 
-        If Cnn.State = 1 Then
+        If Cnn.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn.RollbackTrans()
             Cnn.Close()
         End If
-        If Cnn1.State = 1 Then
+        If Cnn1.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn1.RollbackTrans()
             Cnn1.Close()
         End If
-        If Cnn2.State = 1 Then
+        If Cnn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn2.RollbackTrans()
             Cnn2.Close()
         End If
-        If Cnn3.State = 1 Then
+        If Cnn3.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn3.RollbackTrans()
             Cnn3.Close()
         End If
-        If Cnn4.State = 1 Then
+        If Cnn4.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn4.RollbackTrans()
             Cnn4.Close()
         End If
-        If Cnn5.State = 1 Then
+        If Cnn5.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn5.RollbackTrans()
             Cnn5.Close()
         End If
-        If Cnn6.State = 1 Then
+        If Cnn6.State = ADODB.ObjectStateEnum.adStateOpen Then
             Cnn6.RollbackTrans()
             Cnn6.Close()
         End If

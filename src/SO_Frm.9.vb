@@ -44,7 +44,7 @@ Partial Public Class SO_Frm
         ' Cursor type 3 (static) with lock type 3 (optimistic). A static cursor gives a real
         ' RecordCount; a forward-only cursor would report -1 and the invoiced check would never
         ' fire.
-        DB_RS.Open(sql, DB_Conn, 3, 3)
+        DB_RS.Open(sql, DB_Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' An order with any SI row whose SO_ID matches it is invoiced and may not be deleted. The
         ' first linked invoice ID is quoted in the message.
@@ -66,7 +66,7 @@ Partial Public Class SO_Frm
         sql = "select * from COA where COA.Account ='" & ReplaceApost(Customer_Cbx.Text) & "' or COA.Account ='" & ReplaceApost(SalesAcc_Cbx.Text) & "' or COA.Acc_ID ='2030002'"
         DB_Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
         DB_Conn.Open()
-        DB_RS.Open(sql, DB_Conn, 3, 3)
+        DB_RS.Open(sql, DB_Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If DB_RS.RecordCount > 0 Then
             Do Until DB_RS.EOF
                 ' Accounts are matched by display name. If the customer and the sales account
@@ -112,17 +112,17 @@ Partial Public Class SO_Frm
 
         ' No commit runs until all three deletes (Transactions, SO, SO_Details) have executed. An
         ' error in any Execute jumps to ErrorCatch before any CommitTrans is reached.
-        If DB_Conn.State = 1 Then
+        If DB_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn.CommitTrans()
             DB_Conn.Close()
         End If
 
-        If DB_Conn2.State = 1 Then
+        If DB_Conn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn2.CommitTrans()
             DB_Conn2.Close()
         End If
 
-        If DB_Conn4.State = 1 Then
+        If DB_Conn4.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn4.CommitTrans()
             DB_Conn4.Close()
         End If
@@ -135,17 +135,17 @@ Partial Public Class SO_Frm
         Exit Sub
 
 ErrorCatch:
-        If DB_Conn.State = 1 Then
+        If DB_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn.RollbackTrans()
             DB_Conn.Close()
         End If
 
-        If DB_Conn2.State = 1 Then
+        If DB_Conn2.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn2.RollbackTrans()
             DB_Conn2.Close()
         End If
 
-        If DB_Conn4.State = 1 Then
+        If DB_Conn4.State = ADODB.ObjectStateEnum.adStateOpen Then
             DB_Conn4.RollbackTrans()
             DB_Conn4.Close()
         End If
@@ -283,7 +283,7 @@ ErrorCatch:
         SI_Conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<database-password>"
         SI_Conn.Open()
 
-        SI_RS.Open(sql, SI_Conn, 3, 3)
+        SI_RS.Open(sql, SI_Conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' This is the same invoiced-order check as in Delete. The recordset and connection are
         ' closed on both branches.
