@@ -41,9 +41,8 @@ ErrorHandler:
         ' With a client-side cursor ADO gives a static cursor whatever type is asked for, so the
         ' whole result is fetched and the record count is known.
         ELLEVIOAdoOpenRecordset.CursorLocation = CursorLocationEnum.adUseClient
-        ' The 3 is the lock type, adLockOptimistic: rows are locked only while an update is
-        ' written.
-        ELLEVIOAdoOpenRecordset.Open(SQL, ELLEVIODatabaseConnection, CursorTypeEnum.adOpenKeyset, 3)
+        ' With the optimistic lock type, rows are locked only while an update is written.
+        ELLEVIOAdoOpenRecordset.Open(SQL, ELLEVIODatabaseConnection, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
         If Not SQLErr = "" Then GoTo ErrorHandler
         Return ELLEVIOAdoOpenRecordset
 

@@ -330,24 +330,24 @@ Public Class AccStatement_Frm
 
                 OBPeriodNo = FromPeriod_Cbx.SelectedIndex
                 'From Period
-                If CDbl(FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString) < FYMthsNo(1) Then
+                If FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1) < FYMthsNo(1) Then
                     FY = FiscalYear + 1
                 Else
                     FY = FiscalYear
                 End If
                 'To Period
-                If CDbl(FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString) < FYMthsNo(1) Then
+                If FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1) < FYMthsNo(1) Then
                     FY_2 = FiscalYear + 1
                 Else
                     FY_2 = FiscalYear
                 End If
 
-                FromPeriod = DateSerial(FY, CInt(FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString), 1)
-                ToPeriod = DateSerial(FY_2, CInt(FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString + 1), 0)
+                FromPeriod = DateSerial(FY, FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1), 1)
+                ToPeriod = DateSerial(FY_2, FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1) + 1, 0)
 
             Else
 
-                OBPeriodNo = CInt(FYMthsNoToIndex(Month(FromDate_Dtp.Value)).ToString - 1)
+                OBPeriodNo = FYMthsNoToIndex(Month(FromDate_Dtp.Value)) - 1
 
                 If FromDate_Dtp.Value.Month < FYMthsNo(1) Then
                     FY = FiscalYear + 1
@@ -1200,10 +1200,10 @@ L0:
         ' Cancel everything else
 
         If Not Char.IsDigit(e.KeyChar) Then
-            If e.KeyChar = Chr(8) Or e.KeyChar = Chr(13) Then
+            If e.KeyChar = Chr(Keys.Back) Or e.KeyChar = Chr(Keys.Enter) Then
                 e.Handled = False
             Else
-                If e.KeyChar = Chr(27) Then
+                If e.KeyChar = Chr(Keys.Escape) Then
                     e.Handled = False
                 Else
                     e.Handled = True

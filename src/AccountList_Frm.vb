@@ -75,9 +75,8 @@ Public Class AccountList_Frm
         Apo.ConnectionString = CnStr
         Apo.Open()
 
-        ' Cursor type 3 (static) and lock type 3 (optimistic) are used. A static cursor reports a
-        ' real RecordCount, and the loop below depends on that count.
-        AccDes.Open(ReadAccListSQL, Apo, 3, 3)
+        ' A static cursor reports a real RecordCount, and the loop below depends on that count.
+        AccDes.Open(ReadAccListSQL, Apo, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If AccDes.RecordCount > 0 Then
             AccDes.MoveFirst()
             Dim X1 As Integer
@@ -115,8 +114,8 @@ Public Class AccountList_Frm
         Exit Sub
 
 Err_:
-        ' State 1 is adStateOpen. The connection is closed only when it actually opened.
-        If Apo.State = 1 Then Apo.Close()
+        ' The connection is closed only when it actually opened.
+        If Apo.State = ADODB.ObjectStateEnum.adStateOpen Then Apo.Close()
         DBCheckCommunicated()
         ' If the database is still unreachable after DBCheckCommunicated runs, the picker disposes
         ' itself instead of showing the message.
@@ -152,7 +151,7 @@ Err_:
         Apo.ConnectionString = CnStr
         Apo.Open()
 
-        RsAcc.Open(ReadAccSQL, Apo, 3, 3)
+        RsAcc.Open(ReadAccSQL, Apo, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If RsAcc.RecordCount > 0 Then
             RsAcc.MoveFirst()
             Dim X As Integer
@@ -172,7 +171,7 @@ Err_:
     ''' added account appears. SO_Frm, SI_Frm and RC_Frm callers get a fixed group they cannot
     ''' change.
     ''' </summary>
-    Private Sub CustomerList_Frm_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub AccountList_Frm_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         On Error Resume Next
         If FromForm = "SO_Frm" Or FromForm = "SI_Frm" Then
             GroupFilter_Cbx.Text = "REVENUE"
@@ -199,7 +198,7 @@ Err_:
 
     End Sub
 
-    Private Sub CustomerList_Frm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub AccountList_Frm_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -228,7 +227,7 @@ Err_:
         PopulatedAccList()
     End Sub
 
-    Private Sub DG_Entry_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG_Report.CellDoubleClick
+    Private Sub DG_Report_CellDoubleClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG_Report.CellDoubleClick
         On Error Resume Next
         Ok_Btm.PerformClick()
     End Sub
@@ -236,7 +235,7 @@ Err_:
     ''' <summary>
     ''' Enter picks the current row as Ok does. Up on the first row returns focus to the search box.
     ''' </summary>
-    Private Sub DG_Entry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
+    Private Sub DG_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Enter Then
             Call Ok_Btm.PerformClick()
@@ -253,7 +252,7 @@ Err_:
     ''' Null and DBNull cells sort after real values in ascending order, and two empty cells compare
     ''' equal. Values of different types make CompareTo throw, and the catch then closes the form.
     ''' </summary>
-    Private Sub DG_Entry_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles DG_Report.SortCompare
+    Private Sub DG_Report_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles DG_Report.SortCompare
         Try
             If e.CellValue1 Is Nothing OrElse e.CellValue1.Equals(DBNull.Value) Then
                 If e.CellValue2 Is Nothing OrElse e.CellValue2.Equals(DBNull.Value) Then
@@ -282,7 +281,7 @@ Err_:
         DG_Report.Focus()
     End Sub
 
-    Private Sub DG_Entry_Sorted(sender As Object, e As System.EventArgs) Handles DG_Report.Sorted
+    Private Sub DG_Report_Sorted(sender As Object, e As System.EventArgs) Handles DG_Report.Sorted
         Try
 
         Catch ex As Exception
@@ -594,11 +593,11 @@ Err_:
             Dim vOffset As Integer = DG_Report.Top
 
             Dim hOffset As Integer
-            Dim v0ffset As Integer
-            Dim hos As Integer
+            Dim rowVOffset As Integer
+            Dim totalTop As Integer
             Dim j As Integer
             For Each _row As DataGridViewRow In DG_Report.Rows
-                v0ffset = DG_Report.Top + (RowNumber * _row.Height)
+                rowVOffset = DG_Report.Top + (RowNumber * _row.Height)
                 Dim ColNumber As Integer = 0
                 hOffset = DG_Report.Left
                 Dim strFormat As New StringFormat
@@ -610,21 +609,21 @@ Err_:
                         If Not IsDBNull(cell.Value) Then
                             _cellString = CType(cell.Value, String) 'Casting Cell Value
                         End If
-                        ' A cell reading "Total" is bold. hos records that row's y, so the cells
-                        ' after it on the same line are bold too.
+                        ' A cell reading "Total" is bold. totalTop records that row's y, so the
+                        ' cells after it on the same line are bold too.
                         If _cellString = "Total" Then
-                            GxPrint.DrawString(_cellString, headerFont, Brushes.Black, hOffset, v0ffset)
-                            hos = v0ffset
+                            GxPrint.DrawString(_cellString, headerFont, Brushes.Black, hOffset, rowVOffset)
+                            totalTop = rowVOffset
                         Else
-                            If v0ffset = hos Then
-                                GxPrint.DrawString(_cellString, headerFont, Brushes.Black, hOffset, v0ffset)
+                            If rowVOffset = totalTop Then
+                                GxPrint.DrawString(_cellString, headerFont, Brushes.Black, hOffset, rowVOffset)
                             Else
-                                GxPrint.DrawString(_cellString, regularFont, Brushes.Black, hOffset, v0ffset)
+                                GxPrint.DrawString(_cellString, regularFont, Brushes.Black, hOffset, rowVOffset)
                             End If
                         End If
 
                         'Draw Vertical Lines
-                        GxPrint.DrawLine(Pens.Black, hOffset, v0ffset, hOffset, v0ffset + _row.Height)
+                        GxPrint.DrawLine(Pens.Black, hOffset, rowVOffset, hOffset, rowVOffset + _row.Height)
 
                         If DG_Report.Columns(ColNumber).Visible = True Then
 
@@ -635,7 +634,7 @@ Err_:
                     ColNumber += 1
                 Next
                 'Draw Bottom Lines
-                GxPrint.DrawLine(Pens.Black, DG_Report.Left, v0ffset + _row.Height, hOffset, v0ffset + _row.Height)
+                GxPrint.DrawLine(Pens.Black, DG_Report.Left, rowVOffset + _row.Height, hOffset, rowVOffset + _row.Height)
 
                 RowNumber += 1
                 ' j keeps the right edge of the last row for the closing vertical line.

@@ -751,7 +751,7 @@ Public Class AccountScr2_Frm
         myCon1.Close()
         '--------------------------------------------------
     End Sub
-    Private Sub SelectionScr_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
+    Private Sub AccountScr2_Frm_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
@@ -768,8 +768,7 @@ Public Class AccountScr2_Frm
     Private Sub TV_S_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TV_S.KeyDown
         ' Delete Key.................................
         Try
-            ' Key code 46 is Delete.
-            If e.KeyCode = 46 Then
+            If e.KeyCode = Keys.Delete Then
                 Remove_Btm_Click(Remove_Btm, AcceptButton)
             End If
             If TV_S.Nodes.Count = 0 Then
@@ -786,11 +785,10 @@ Public Class AccountScr2_Frm
     End Sub
     Private Sub TV_M_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TV_M.KeyDown
         Try
-            ' Key code 13 is Enter, which adds the node. Key code 38 is Up arrow, which returns
-            ' focus to the search box.
-            If e.KeyCode = 13 Then
+            ' Enter adds the node. Up arrow returns focus to the search box.
+            If e.KeyCode = Keys.Enter Then
                 Add_Btm_Click(Add_Btm, AcceptButton)
-            ElseIf e.KeyCode = 38 Then
+            ElseIf e.KeyCode = Keys.Up Then
                 Search_Txt.Focus()
             End If
         Catch ex As Exception

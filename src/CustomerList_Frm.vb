@@ -71,10 +71,10 @@ Public Class CustomerList_Frm
         End If
 
         Exit Sub
-' State 1 is adStateOpen, so the connection is only closed if it was opened. If the database is
+' The connection is only closed if it was opened. If the database is
 ' unreachable the form disposes itself; otherwise the user gets a message and the form stays open.
 Line1:
-        If Cn.State = 1 Then Cn.Close()
+        If Cn.State = ADODB.ObjectStateEnum.adStateOpen Then Cn.Close()
 
         Call DBCheckCommunicated()
         If DBConnected = False Then
@@ -140,12 +140,12 @@ Line1:
         PopulatedCustList()
     End Sub
 
-    Private Sub DG_Entry_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG_Report.CellDoubleClick
+    Private Sub DG_Report_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DG_Report.CellDoubleClick
         On Error Resume Next
         Ok_Btm.PerformClick()
     End Sub
 
-    Private Sub DG_Entry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
+    Private Sub DG_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Enter Then Ok_Btm.PerformClick()
         If DG_Report.CurrentCell Is Nothing Then Exit Sub
@@ -161,7 +161,7 @@ Line1:
     ''' Nothing and DBNull count as equal to each other and greater than any value. They therefore
     ''' sort last when ascending and first when descending.
     ''' </summary>
-    Private Sub DG_Entry_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles DG_Report.SortCompare
+    Private Sub DG_Report_SortCompare(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewSortCompareEventArgs) Handles DG_Report.SortCompare
         Try
             If e.CellValue1 Is Nothing OrElse e.CellValue1.Equals(DBNull.Value) Then
                 If e.CellValue2 Is Nothing OrElse e.CellValue2.Equals(DBNull.Value) Then e.SortResult = 0 Else e.SortResult = 1
@@ -174,7 +174,7 @@ Line1:
         End Try
     End Sub
 
-    Private Sub DG_Entry_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DG_Report.Sorted
+    Private Sub DG_Report_Sorted(ByVal sender As Object, ByVal e As System.EventArgs) Handles DG_Report.Sorted
         Try
         Catch ex As Exception
         End Try

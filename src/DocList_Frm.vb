@@ -228,16 +228,16 @@ BLK1:
 
         On Error GoTo ErrHandler
 
-        Dim connectstring As ADODB.Connection
-        Dim connectstring1 As ADODB.Connection
+        Dim conn As ADODB.Connection
+        Dim conn1 As ADODB.Connection
         Dim rs1 As ADODB.Recordset
         Dim rs2 As ADODB.Recordset
         Dim rsCtr As Integer
         Dim strSQL As String
         Dim filter As String
 
-        connectstring = New ADODB.Connection
-        connectstring1 = New ADODB.Connection
+        conn = New ADODB.Connection
+        conn1 = New ADODB.Connection
         rs1 = New ADODB.Recordset
         rs2 = New ADODB.Recordset
 
@@ -319,11 +319,11 @@ BLK3:
         strSQL = "select * from Transactions " & filter & " order by Transactions.Trans_No Desc"
 
 
-        connectstring.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
-        connectstring.Open()
+        conn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
+        conn.Open()
         ' A static cursor is needed so that RecordCount gives the real count; a forward-only ADO
         ' cursor reports -1, and the loop below would then add no rows.
-        rs1.Open(strSQL, connectstring, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        rs1.Open(strSQL, conn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs1.RecordCount > 0 Then
 
@@ -361,7 +361,7 @@ BLK3:
 
 
         rs1.Close()
-        connectstring.Close()
+        conn.Close()
 
 
         ' Leaving no current cell means Enter or Ok asks the user to pick a row rather than
@@ -375,9 +375,8 @@ BLK3:
         Exit Sub
 ErrHandler:
 
-        ' State 1 is adStateOpen.
-        If connectstring.State = 1 Then
-            connectstring.Close()
+        If conn.State = ObjectStateEnum.adStateOpen Then
+            conn.Close()
         End If
 
         DBCheckCommunicated()
@@ -484,7 +483,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub DG_Entry_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
+    Private Sub DG_Report_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
 
         On Error Resume Next
 
@@ -870,8 +869,8 @@ ErrHandler:
             Dim printPrev As New PrintPreviewDialog()
             printPrev.Document = PrintDocument1
             printPrev.PrintPreviewControl.Zoom = 1.0F
-            printPrev.Width = CType(Width, Integer)
-            printPrev.Height = CType(Height, Integer)
+            printPrev.Width = Width
+            printPrev.Height = Height
 
             printPrev.ShowDialog()
 
@@ -962,7 +961,7 @@ ErrHandler:
 
             Dim iBottom As Integer = DG_Report.Top
             Dim iStart As Integer
-            Dim iEnd As Integer
+            Dim totalTop As Integer
             Dim idx As Integer
             Dim sRight As Integer
 
@@ -982,13 +981,13 @@ ErrHandler:
                         If Not IsDBNull(dgvCell.Value) Then
                             strCellData = dgvCell.Value
                         End If
-                        ' A cell reading "Total" sets iEnd to this row's top, and every later cell
-                        ' in the same row is then drawn in bold.
+                        ' A cell reading "Total" sets totalTop to this row's top, and every later
+                        ' cell in the same row is then drawn in bold.
                         If strCellData = "Total" Then
                             GxPrint.DrawString(strCellData, f1, Brushes.Black, idx, iStart)
-                            iEnd = iStart
+                            totalTop = iStart
                         Else
-                            If iStart = iEnd Then
+                            If iStart = totalTop Then
                                 GxPrint.DrawString(strCellData, f1, Brushes.Black, idx, iStart)
                             Else
                                 GxPrint.DrawString(strCellData, f, Brushes.Black, idx, iStart)

@@ -63,7 +63,7 @@ Public Class DocumentationIndex_Frm
 
     End Sub
 
-    Private Sub HelpIndex_Frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub DocumentationIndex_Frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -71,7 +71,7 @@ Public Class DocumentationIndex_Frm
 
     End Sub
 
-    Private Sub HelpIndex_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DocumentationIndex_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
 
         ' Sizing the box again fits it back in its place (Mono's font scaling widens it over the search button).

@@ -350,7 +350,7 @@ Partial Public Class FinancialStatements_Frm
                             ' instr(...) = 1 means Acc_ID starts with the row's ID, so a group row
                             ' sums every account whose ID begins with its own. Quotes are doubled
                             ' so the values stay inside the SQL string literals.
-                            SQLCommand = "select Sum(" & SumWhere & ")" & " from " & TableName & " where " & TableName & ".FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' and instr(" & TableName & ".Acc_ID, '" & Replace(CStr(DG_Details(0, DG_Details_Row).Value & ""), "'", "''") & "') = 1"
+                            SQLCommand = "select Sum(" & SumWhere & ")" & " from " & TableName & " where " & TableName & ".FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' and instr(" & TableName & ".Acc_ID, '" & Replace(DG_Details(0, DG_Details_Row).Value & "", "'", "''") & "') = 1"
 
                             ' A static cursor makes RecordCount return a real count. An aggregate
                             ' query returns one row even when nothing matches, and Sum is then
@@ -377,7 +377,7 @@ Partial Public Class FinancialStatements_Frm
                             ' Movements gives 600 and Balances gives 300.
                             For counter = p To q
                                 SumWhere = TableName & ".Period" & counter
-                                SQLCommand = "select Sum(" & SumWhere & ")" & " from " & TableName & " where " & TableName & ".FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' and instr(" & TableName & ".Acc_ID, '" & Replace(CStr(DG_Details(0, DG_Details_Row).Value & ""), "'", "''") & "') = 1"
+                                SQLCommand = "select Sum(" & SumWhere & ")" & " from " & TableName & " where " & TableName & ".FiscalYear = '" & Replace(FiscalYear, "'", "''") & "' and instr(" & TableName & ".Acc_ID, '" & Replace(DG_Details(0, DG_Details_Row).Value & "", "'", "''") & "') = 1"
 
                                 rs.Open(SQLCommand, con, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
                                 If rs.RecordCount > 0 Then

@@ -47,9 +47,9 @@ Partial Public Class FinancialStatements_Frm
                 CB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;" _
                 & "Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
                 CB.Open()
-                ' Cursor type 3 is adOpenStatic. A static cursor reports a real RecordCount, which
-                ' the For loop needs; a forward-only cursor would give -1.
-                RS.Open(Sqlstring, CB, 3, 3)
+                ' A static cursor reports a real RecordCount, which the For loop needs; a
+                ' forward-only cursor would give -1.
+                RS.Open(Sqlstring, CB, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                 If RS.RecordCount > 0 Then
                     RS.MoveFirst()
                     XCount = 0
@@ -73,7 +73,7 @@ Partial Public Class FinancialStatements_Frm
                         ' counts as non-zero if any account under its prefix has a balance.
                         If ExcludeZeros_Chx.Checked = True And RS.Fields("Level").Value > 0 Then
                             Sqlstring2 = "select * from Balances where instr(Balances.Acc_ID, '" & Replace(RS.Fields("Acc_ID").Value & "", "'", "''") & "')=1 and Balances.FiscalYear = '" & Replace(FiscalYear & "", "'", "''") & "'"
-                            RS2.Open(Sqlstring2, CF, 3, 3)
+                            RS2.Open(Sqlstring2, CF, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                             If RS2.RecordCount = 0 Then
                                 RS2.Close()
                                 GoTo 100
@@ -127,7 +127,7 @@ Partial Public Class FinancialStatements_Frm
                     ' checkbox. ExcludeZeros_Chx_CheckedChanged keeps the two equal.
                     If ExcludeZeros = True Then
                         Sqlstring = "select * from Balances where instr(Balances.Acc_ID, '" & Replace(DG_Filter.Item(0, FilterCount).Value & "", "'", "''") & "')=1 and Balances.FiscalYear = '" & Replace(FiscalYear & "", "'", "''") & "'"
-                        RS.Open(Sqlstring, CB, 3, 3)
+                        RS.Open(Sqlstring, CB, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                         If RS.RecordCount = 0 Then
                             RS.Close()
                             GoTo 200
@@ -219,7 +219,7 @@ Partial Public Class FinancialStatements_Frm
             ' Only direct children are fetched. Child groups are inserted collapsed and expand on
             ' their own later.
             Sqlstring = "select * from  COA  where COA.Parent='" & Replace(DG_Details.Item(0, DG_Report.CurrentRow.Index).Value & "", "'", "''") & "' Order by COA.Level0, COA.Level1, COA.Level2, COA.Level3, COA.level"
-            RS.Open(Sqlstring, CF, 3, 3)
+            RS.Open(Sqlstring, CF, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If RS.RecordCount > 0 Then
                 RS.MoveFirst()
                 ' Children are inserted one after another directly below the clicked row. K
@@ -230,7 +230,7 @@ Partial Public Class FinancialStatements_Frm
 
                     If ExcludeZeros_Chx.Checked = True And RS.Fields("Level").Value > 0 Then
                         Sqlstring = "select * from Balances where instr(Balances.Acc_ID, '" & Replace(RS.Fields("Acc_ID").Value & "", "'", "''") & "')=1 and Balances.FiscalYear = '" & Replace(FiscalYear & "", "'", "''") & "'"
-                        RS2.Open(Sqlstring, CF2, 3, 3)
+                        RS2.Open(Sqlstring, CF2, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
                         If RS2.RecordCount = 0 Then
                             RS2.Close()
                             GoTo 100

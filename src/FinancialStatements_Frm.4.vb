@@ -187,7 +187,7 @@ Partial Public Class FinancialStatements_Frm
                     GxPrint.DrawLine(Pens.Black, distanceMoved, distanceFromTop, distanceMoved, distanceFromTop + DG_Report.Rows(0).Height)
                     ' Each visible column moves the pen 1.1 times its screen width, and the sum is
                     ' rounded back to Integer. A width of 100 moves 110 pixels and 105 moves 116.
-                    distanceMoved += gCol.Width * 1.1      '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
+                    distanceMoved += gCol.Width * FontAdjustmentFactor      '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
                 End If
             Next
             'Draw Header Top Line
@@ -286,7 +286,7 @@ Partial Public Class FinancialStatements_Frm
                         GxPrint.DrawLine(Pens.Black, distanceFromLeft, distanceFromTop, distanceFromLeft, distanceFromTop + gRow.Height)
 
                         If DG_Report.Columns(colIndex).Visible Then
-                            distanceFromLeft += DG_Report.Columns(colIndex).Width * 1.1     '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
+                            distanceFromLeft += DG_Report.Columns(colIndex).Width * FontAdjustmentFactor     '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
                         End If
                     End If
                     ' colIndex advances for hidden cells too, so it stays in step with the
@@ -319,7 +319,7 @@ Partial Public Class FinancialStatements_Frm
             If gCol.Visible Then
                 ' Each visible column adds 1.1 times its width, and the box height is 1.1 times
                 ' the grid height.
-                ColumnsWidth += gCol.Width * 1.1  '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
+                ColumnsWidth += gCol.Width * FontAdjustmentFactor  '1.1 is an Adjustment Factor of the Columns Width Incase of 'Rows being printed out of the Rectangle(Box)
             End If
         Next
         Dim rec As New Rectangle(DG_Report.Left, DG_Report.Top, ColumnsWidth, DG_Report.Height * 1.1)   '1.1 is an Adjustment Factor of the Columns Height Incase of 'Rows being printed out of the Rectangle(Box)

@@ -6,7 +6,7 @@ Partial Public Class InvoicingCollection_Frm
     ''' form comes to the front. Because the main window updates follow GetInitialSettings in the
     ''' same Try, an exception there leaves the main window's title and buttons as they were.
     ''' </summary>
-    Private Sub SalesCollection_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub InvoicingCollection_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Try
             If DBConnected Then
                 GetInitialSettings()

@@ -8,7 +8,7 @@ Partial Public Class InvoicingCollection_Frm
     ''' lookup lists and then configures the grid columns. Any exception skips every step after it
     ''' and leaves FormLoaded False.
     ''' </summary>
-    Private Sub SalesStatus_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub InvoicingCollection_Frm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dock = DockStyle.Fill
             Main_Frm.FormTxt.Text = Text

@@ -175,9 +175,9 @@ Partial Public Class InvoicingCollection_Frm
 
             cnOpen.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             cnOpen.Open()
-            ' Cursor type 3 (static) is needed so RecordCount is known in advance. Every loop
-            ' below is bounded by it rather than by EOF.
-            rst.Open(ssql1, cnOpen, 3, 3)
+            ' A static cursor is needed so RecordCount is known in advance. Every loop below is
+            ' bounded by it rather than by EOF.
+            rst.Open(ssql1, cnOpen, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rst.RecordCount > 0 Then
                 rst.MoveFirst()
@@ -205,7 +205,7 @@ Partial Public Class InvoicingCollection_Frm
                     ' at the end of each pass, because opening a Connection that is already open
                     ' raises an error.
                     cnOpen1.Open()
-                    rst1.Open(ssql, cnOpen1, 3, 3)
+                    rst1.Open(ssql, cnOpen1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
                     If rst1.RecordCount > 0 Then
                         rst1.MoveFirst()
@@ -368,7 +368,7 @@ Partial Public Class InvoicingCollection_Frm
 
             cnOpen.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             cnOpen.Open()
-            rst.Open(ssql1, cnOpen, 3, 3)
+            rst.Open(ssql1, cnOpen, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rst.RecordCount > 0 Then
                 rst.MoveFirst()
@@ -410,7 +410,7 @@ Partial Public Class InvoicingCollection_Frm
 
                     cnOpen1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cnOpen1.Open()
-                    rst1.Open(ssql, cnOpen1, 3, 3)
+                    rst1.Open(ssql, cnOpen1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
                     If rst1.RecordCount > 0 Then
                         rst1.MoveFirst()
@@ -553,7 +553,7 @@ Partial Public Class InvoicingCollection_Frm
                     & "from RC" & ssql & " order by RC." & OrderBy
             cnOpen.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             cnOpen.Open()
-            rst.Open(ssql1, cnOpen, 3, 3)
+            rst.Open(ssql1, cnOpen, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
             If rst.RecordCount > 0 Then
                 rst.MoveFirst()
@@ -579,7 +579,7 @@ Partial Public Class InvoicingCollection_Frm
 
                     cnOpen1.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
                     cnOpen1.Open()
-                    rst1.Open(ssql, cnOpen1, 3, 3)
+                    rst1.Open(ssql, cnOpen1, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
 
                     If rst1.RecordCount > 0 Then
                         rst1.MoveFirst()

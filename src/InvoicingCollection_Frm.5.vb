@@ -398,11 +398,11 @@ Partial Public Class InvoicingCollection_Frm
 
         Conn.Close()
         Exit Sub
-' Any error in the lookup lands here. The connection is closed if open (1 is adStateOpen). Then
+' Any error in the lookup lands here. The connection is closed if open. Then
 ' DBConnected, as left by DBCheckCommunicated, decides between disposing this form and showing a
 ' generic message.
 err_:
-        If Conn.State = 1 Then Conn.Close()
+        If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
         Call DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()

@@ -240,7 +240,7 @@ Partial Public Class InvoicingCollection_Frm
 
                     e.Handled = False
 
-                ElseIf e.KeyChar = ChrW(27) Then
+                ElseIf e.KeyChar = ChrW(Keys.Escape) Then
 
                     e.Handled = False
 
@@ -305,7 +305,7 @@ Partial Public Class InvoicingCollection_Frm
 
     End Sub
 
-    Private Sub ToolStripComboBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Job_Cbx.KeyDown
+    Private Sub Job_Cbx_KeyDown1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Job_Cbx.KeyDown
         On Error Resume Next
 
         If e.KeyCode = Keys.Enter Then
@@ -316,7 +316,7 @@ Partial Public Class InvoicingCollection_Frm
 
     End Sub
 
-    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Job_Cbx.SelectedIndexChanged
+    Private Sub Job_Cbx_SelectedIndexChanged1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Job_Cbx.SelectedIndexChanged
         On Error Resume Next
 
         If AutoRefresh And FormLoaded Then
@@ -490,7 +490,7 @@ Partial Public Class InvoicingCollection_Frm
 
                     e.Handled = False
 
-                ElseIf e.KeyChar = ChrW(27) Then
+                ElseIf e.KeyChar = ChrW(Keys.Escape) Then
 
                     e.Handled = False
 

@@ -395,7 +395,7 @@ Public Class ProfitAndLoss_Frm
                         DG_Report.Item(IntC, RowIndex).Value = TotalPerc
                         DG_Report.Item(IntC, RowIndex).Style.Format = "p"
 
-                        If Convert.ToDouble(TotalPerc) >= 0 Then
+                        If TotalPerc >= 0 Then
                             DG_Report.Item(IntC, RowIndex).Style.BackColor = Color.Lime
                             DG_Report.Item(IntC, RowIndex).Style.ForeColor = Color.Black
                         Else
@@ -442,7 +442,7 @@ Public Class ProfitAndLoss_Frm
                 End If
                 DG_Report.Item(IntC, RowIndex).Value = TotalPerc
                 DG_Report.Item(IntC, RowIndex).Style.Format = "p"
-                If Convert.ToDouble(TotalPerc) >= 0 Then
+                If TotalPerc >= 0 Then
                     DG_Report.Item(IntC, RowIndex).Style.BackColor = Color.Lime
                     DG_Report.Item(IntC, RowIndex).Style.ForeColor = Color.Black
                 Else
@@ -483,7 +483,7 @@ Public Class ProfitAndLoss_Frm
                 End If
                 DG_Report.Item(TotalColIndex, RowCount).Value = TotalPerc
                 DG_Report.Item(TotalColIndex, RowCount).Style.Format = "p"
-                If Convert.ToDouble(TotalPerc) >= 0 Then
+                If TotalPerc >= 0 Then
                     DG_Report.Item(TotalColIndex, RowCount).Style.BackColor = Color.Lime
                     DG_Report.Item(TotalColIndex, RowCount).Style.ForeColor = Color.Black
                 Else
@@ -505,10 +505,10 @@ Public Class ProfitAndLoss_Frm
 Err_Handler:
         ' Errors from the database land here. If the database has stopped responding, the form
         ' disposes itself instead of showing a message.
-        If rst2.State = 1 Then rst2.Close()
-        If rst.State = 1 Then rst.Close()
-        If conn1.State = 1 Then conn1.Close()
-        If conn2.State = 1 Then conn2.Close()
+        If rst2.State = ObjectStateEnum.adStateOpen Then rst2.Close()
+        If rst.State = ObjectStateEnum.adStateOpen Then rst.Close()
+        If conn1.State = ObjectStateEnum.adStateOpen Then conn1.Close()
+        If conn2.State = ObjectStateEnum.adStateOpen Then conn2.Close()
         DBCheckCommunicated()
         If Not DBConnected Then
             MyBase.Dispose()

@@ -183,7 +183,7 @@ Public Class SO_SI_List_Frm
             connection.Close()
 
         Catch ex As Exception
-            If connection.State = 1 Then connection.Close()
+            If connection.State = ADODB.ObjectStateEnum.adStateOpen Then connection.Close()
             ' Without a database the order list, loaded next, tells the user and closes the form.
             DBCheck()
             If DBConnected Then MsgBox("An error has occurred. Please try again later!", , Me.Text)
@@ -360,7 +360,7 @@ Public Class SO_SI_List_Frm
 ' If the database is reported as not connected the form is disposed. Otherwise the user sees a
 ' general message and the grid keeps whatever rows were added.
 ErrorHandler:
-        If connection.State = 1 Then connection.Close()
+        If connection.State = ADODB.ObjectStateEnum.adStateOpen Then connection.Close()
         DBCheckCommunicated()
         If DBConnected = False Then
             Me.Dispose()
@@ -379,7 +379,7 @@ ErrorHandler:
         End If
     End Sub
 
-    Private Sub SearchBy_Cbx_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.SelectedIndexChanged
+    Private Sub Customer_Cbx_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.SelectedIndexChanged
         On Error Resume Next
 
         'Populate Order List
@@ -413,7 +413,7 @@ ErrorHandler:
         PopulateOrderList()
     End Sub
 
-    Private Sub Type_Cbx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_Cbx.SelectedIndexChanged
+    Private Sub Status_Cbx_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_Cbx.SelectedIndexChanged
         On Error Resume Next
 
         'Populate Order List
@@ -540,7 +540,7 @@ ErrorHandler:
         GC.Collect()
     End Sub
 
-    Private Sub DG_Entry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
+    Private Sub DG_Report_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DG_Report.KeyDown
         On Error Resume Next
 
         If e.KeyCode = Keys.Enter Then

@@ -315,7 +315,7 @@ Public Class SalesAnalysis_Frm
         Dim temp As String
         Dim Tot_Dec As Decimal
 
-        Dim FromMth, ToMth, CustomKey, CustomFld As String
+        Dim FromYear, ToYear, CustomKey, CustomFld As String
 
         Dim StartDate, EndDate As Date
         Dim FromMthNo, ToMthNo As Integer
@@ -418,20 +418,20 @@ Public Class SalesAnalysis_Frm
 
         ''Looks at if the company start month is > 6, then add one to fiscal year for the comparision later on
         If FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString < FYMthsNo(1) Then
-            FromMth = FiscalYear + 1
+            FromYear = FiscalYear + 1
         Else
-            FromMth = FiscalYear
+            FromYear = FiscalYear
         End If
         If FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString < FYMthsNo(1) Then
-            ToMth = FiscalYear + 1
+            ToYear = FiscalYear + 1
         Else
-            ToMth = FiscalYear
+            ToYear = FiscalYear
         End If
-        StartDate = DateSerial(FromMth, FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString, 1)
+        StartDate = DateSerial(FromYear, FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString, 1)
         ' Day 0 of the following month is the last day of the selected month. For example, month 2
         ' gives DateSerial(y, 3, 0), the last day of February, and month 12 gives DateSerial(y,
         ' 13, 0), which is 31 December of y.
-        EndDate = DateSerial(ToMth, FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString + 1, 0) ''for generating the last date of the month
+        EndDate = DateSerial(ToYear, FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString + 1, 0) ''for generating the last date of the month
 
 
         cn2.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=<DB_PASSWORD>"
@@ -505,9 +505,9 @@ Public Class SalesAnalysis_Frm
 
                             SQL2 = "select Sum(Subtotal) from SI where Month(SI.Trans_Date)=? and SI.Fiscal_Year=? and instr(SI.SalesAcc_ID, ?) = 1"
 
-                            ' The month number goes through CInt so it is sent as an integer; the
-                            ' fiscal year goes as text and is compared with SI.Fiscal_Year.
-                            OpenQuery(rs2, cn2, SQL2, CInt(FYMthNameToMthNo.Item(DG_Report.Columns(c1).HeaderText)), FiscalYear_Cbx.Text, CStr(rs1.Fields("Acc_ID").Value))
+                            ' The month number is sent as an integer; the fiscal year goes as text
+                            ' and is compared with SI.Fiscal_Year.
+                            OpenQuery(rs2, cn2, SQL2, FYMthNameToMthNo.Item(DG_Report.Columns(c1).HeaderText), FiscalYear_Cbx.Text, CStr(rs1.Fields("Acc_ID").Value))
 
                             If IsDBNull(rs2.Fields(0).Value) = False Then
                                 rs2.MoveFirst()
@@ -787,16 +787,16 @@ MyError:
 
         ' On any error the open recordsets and connections are closed. If DBConnected is False
         ' after the check, the form is disposed instead of showing the message.
-        If rs2.State = 1 Then
+        If rs2.State = ObjectStateEnum.adStateOpen Then
             rs2.Close()
         End If
-        If rs1.State = 1 Then
+        If rs1.State = ObjectStateEnum.adStateOpen Then
             rs1.Close()
         End If
-        If cn2.State = 1 Then
+        If cn2.State = ObjectStateEnum.adStateOpen Then
             cn2.Close()
         End If
-        If cn1.State = 1 Then
+        If cn1.State = ObjectStateEnum.adStateOpen Then
             cn1.Close()
         End If
 

@@ -36,8 +36,8 @@ Public Class Settings
             ' unchanged, changing only UserName to the current user.
             myCommand.CommandText = "INSERT INTO Settings (UserName, Name, TBoolean, TString, TInteger, TDecimal, Type) Select '" & Replace(GlobalSubs.Username, "'", "''") & "', Settings.Name, Settings.TBoolean, Settings.TString, Settings.TInteger, Settings.TDecimal, Settings.Type From Settings where Settings.UserName= 'Default'"
             myCommand.Execute()
-            ' State 1 is adStateOpen; commit only while the connection is still open.
-            If myConnectionExe.State = 1 Then
+            ' Commit only while the connection is still open.
+            If myConnectionExe.State = ObjectStateEnum.adStateOpen Then
                 myConnectionExe.CommitTrans()
                 myConnectionExe.Close()
             Else
@@ -130,7 +130,7 @@ Public Class Settings
         Exit Sub
 Err:
         ' Undoes the partial default copy if its connection is still open.
-        If myConnectionExe.State = 1 Then
+        If myConnectionExe.State = ObjectStateEnum.adStateOpen Then
             myConnectionExe.RollbackTrans()
             myConnectionExe.Close()
         End If
@@ -201,7 +201,7 @@ Err:
             mySettings.Update()
         End If
         ' The recordset is closed after the commit and before its connection.
-        If myConnection.State = 1 Then
+        If myConnection.State = ObjectStateEnum.adStateOpen Then
             myConnection.CommitTrans()
             mySettings.Close()
             myConnection.Close()
@@ -211,7 +211,7 @@ Err:
         Exit Sub
 Err:
         ' An error before the commit undoes the change and closes the connection.
-        If myConnection.State = 1 Then
+        If myConnection.State = ObjectStateEnum.adStateOpen Then
             myConnection.RollbackTrans()
             myConnection.Close()
         Else

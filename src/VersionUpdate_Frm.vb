@@ -35,8 +35,8 @@ ErrHand:
 
     Private Sub Install_Btm_Click(sender As Object, e As EventArgs) Handles Install_Btm.Click
         On Error GoTo ErrHand
-        Dim LoginResult = MsgBox("ELLEVIO will need to exit in order to install the updates. Please make sure all in progress entries are saved first." + vbNewLine + vbNewLine + "Would you like to proceed?", MsgBoxStyle.YesNoCancel, "Version Update")
-        If LoginResult = MsgBoxResult.Yes Then
+        Dim InstallAnswer = MsgBox("ELLEVIO will need to exit in order to install the updates. Please make sure all in progress entries are saved first." + vbNewLine + vbNewLine + "Would you like to proceed?", MsgBoxStyle.YesNoCancel, "Version Update")
+        If InstallAnswer = MsgBoxResult.Yes Then
             System.Diagnostics.Process.Start("xdg-open", URL & "/uploads/9/1/8/6/91865302/ellevio_setup.exe")
             CloseForVerUpdate = True
             Me.Close()
