@@ -134,7 +134,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing
 
 End Namespace
 
-' Imported by Control_Frm.18.vb and SI_Frm.12.vb; nothing in it is used.
+' Imported by Control_Frm.CustomerExportAndImport.vb and SI_Frm.DeleteAndToolbar.vb; nothing in it is used.
 Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
     Friend Class Placeholder
     End Class
