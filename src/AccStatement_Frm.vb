@@ -386,8 +386,8 @@ Public Class AccStatement_Frm
             Conn.Close()
 
             'set grid fonts
-            Dim Font As New Font("OB", 8.5, FontStyle.Regular)
-            Dim Font2 As New Font("Trans_ID", 8.5, FontStyle.Underline)
+            Dim Font As New Font("Microsoft Sans Serif", 8.5, FontStyle.Regular)
+            Dim Font2 As New Font("Microsoft Sans Serif", 8.5, FontStyle.Underline)
 
             AccPer = PeriodCol(OBPeriodNo)
 

@@ -590,7 +590,7 @@ Public Class AccountScr2_Frm
             If NewRst.RecordCount > 0 Then
                 NewRst.MoveFirst()
                 Dim I As Integer
-                Dim Font1 As New Font("Level1", 10, FontStyle.Bold)
+                Dim Font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
                 For I = 1 To NewRst.RecordCount
                     If NewRst.Fields("Type").Value = "Category" Then
                         TV_M.Nodes.Add(NewRst.Fields("Account").Value, NewRst.Fields("Account").Value, 1, 1)
@@ -633,7 +633,7 @@ Public Class AccountScr2_Frm
                 If NewRst.RecordCount > 0 Then
                     NewRst.MoveFirst()
                     Dim I As Integer
-                    Dim Font1 As New Font("Level1", 10, FontStyle.Bold)
+                    Dim Font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
                     For I = 1 To NewRst.RecordCount
                         If NewRst.Fields("Type").Value = "Category" Then
                             TV_M.Nodes.Add(NewRst.Fields("Account").Value, NewRst.Fields("Account").Value, 1, 1)
@@ -697,7 +697,7 @@ Public Class AccountScr2_Frm
             If NewRst.RecordCount > 0 Then
                 NewRst.MoveFirst()
                 Dim I As Integer
-                Dim Font1 As New Font("Level1", 10, FontStyle.Bold)
+                Dim Font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
                 For I = 1 To NewRst.RecordCount
                     TV_M.Nodes.Add(NewRst.Fields("Acc_ID").Value, NewRst.Fields("Account").Value, 5, 5)
                     NewRst.MoveNext()

@@ -383,7 +383,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
 
         If ctl.Name = "Account_Txt" Then
@@ -411,7 +411,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
         If ctl.Name = "Stat_Type_Lst" Then
             StatType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -434,7 +434,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Static FBold As New Font("Level0f", 10, FontStyle.Bold)
+        Static FBold As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
         If ctl.Name = "CustType_Cbx" Then
             CustType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -453,7 +453,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Static FReg As New Font("Level0f", 8, FontStyle.Regular)
+        Static FReg As New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
 
         If ctl.Name = "Stat_Type_Lst" Then
             StatType_Lbl.BackColor = Color.FromArgb(64, 64, 64)
@@ -476,7 +476,7 @@ ErrorHandler:
 
         On Error Resume Next
         Dim ctl As Control = CType(sender, Control)
-        Static FReg As New Font("Level0f", 8, FontStyle.Regular)
+        Static FReg As New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
 
         If ctl.Name = "Account_Txt" Then
             Account_Lbl.BackColor = Color.FromArgb(64, 64, 64)

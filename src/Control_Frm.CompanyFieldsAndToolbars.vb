@@ -13,7 +13,7 @@ Partial Public Class Control_Frm
         Dim sndr As Control = CType(sender, Control)
         ' The focused look is a gold background (242,180,9) with a bold 10 pt font. The LostFocus
         ' handler must restore exactly what is changed here.
-        Static fonts As New Font("Level0f", 10, FontStyle.Bold)
+        Static fonts As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         If sndr.Name = "CompanyName_Txt" Then
             CompanyName_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             CompanyName_Lbl.Font = fonts
@@ -76,7 +76,7 @@ Partial Public Class Control_Frm
     Private Sub CompanyName_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyWebsite_Txt.LostFocus, CompanyPhoneNo_Mkt.LostFocus, CompanyName_Txt.LostFocus, CompanyFaxNo_Mkt.LostFocus, CompanyEmail_Txt.LostFocus, CompanyCountry_Txt.LostFocus, CompanyCity_Txt.LostFocus, CompanyZipCode_Txt.LostFocus, CompanyStreet_Txt.LostFocus, CompanyAddress_Lbl.LostFocus, TaxRate_Txt.LostFocus
         On Error Resume Next
         Dim sndr As Control = CType(sender, Control)
-        Static fonts As New Font("Level0f", 8, FontStyle.Regular)
+        Static fonts As New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
         If sndr.Name = "CompanyName_Txt" Then
             CompanyName_Lbl.BackColor = Color.FromArgb(64, 64, 64)
             CompanyName_Lbl.Font = fonts

@@ -17,7 +17,7 @@ Partial Public Class Control_Frm
         ' leaves the caption as it was.
         On Error Resume Next
         Dim Ctrl As Control = sender
-        Static ctrlFont As Font = New Font("Level0f", 8, FontStyle.Regular)
+        Static ctrlFont As Font = New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
 
         ' The sender is matched by control name, so renaming a field in the designer quietly stops
         ' its caption from being restyled.
@@ -112,7 +112,7 @@ Partial Public Class Control_Frm
     Private Sub CustParent_Cbx_LostFocus(sender As System.Object, e As System.EventArgs) Handles CustParent_Cbx.LostFocus, CustType_Cbx.LostFocus
         On Error Resume Next
         Dim Ctrl As Control = sender
-        Static ctrlFont As Font = New Font("Level0f", 8, FontStyle.Regular)
+        Static ctrlFont As Font = New Font("Microsoft Sans Serif", 8, FontStyle.Regular)
 
         If Ctrl.Name = "CustType_Cbx" Then
             CustType_Lbl.BackColor = Color.FromArgb(64, 64, 64)

@@ -539,7 +539,7 @@ Partial Public Class Control_Frm
 
         Dim CustControl As Control = CType(sender, Control)
         ' The same bold font object is given to every highlighted label.
-        Static LCustAccount_LblFont As New Font("Level0f", 10, FontStyle.Bold)
+        Static LCustAccount_LblFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
         Select Case CustControl.Name
             Case "CustAccount_Txt"

@@ -401,9 +401,9 @@ err_Renamed:
 
                 myRecordSet1.MoveFirst()
 
-                Dim Level0f As New Font("Level0f", 8.25F, FontStyle.Bold)
-                Dim Level1f As New Font("Level1f", 8, FontStyle.Bold)
-                Dim Level2f As New Font("Level2f", 8, FontStyle.Bold)
+                Dim Level0f As New Font("Microsoft Sans Serif", 8.25F, FontStyle.Bold)
+                Dim Level1f As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+                Dim Level2f As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
 
                 ' The loop runs RecordCount times and moves forward once per row.
                 For i = 0 To myRecordSet1.RecordCount - 1

@@ -14,9 +14,9 @@ Partial Public Class Control_Frm
         Dim Acc_SQL, TV_Acc_Name As String
         Dim Acc_Index, Grp_Index As Integer
         Dim Level0_f, Level1_f, Level2_f As Font
-        Level0_f = New Font("Level0f", 8.25, FontStyle.Bold)
-        Level1_f = New Font("Level1f", 8, FontStyle.Bold)
-        Level2_f = New Font("Level2f", 8, FontStyle.Bold)
+        Level0_f = New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+        Level1_f = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+        Level2_f = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
 
         Acc_TV.Nodes.Clear()
         'Sets Sql Command

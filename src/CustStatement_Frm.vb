@@ -441,7 +441,7 @@ Public Class CustStatement_Frm
             Rs.Clone()
             Cn.Close()
             'Create bold font for the open balance line
-            Dim BoldFont As New Font("OB", 8.5, FontStyle.Bold)
+            Dim BoldFont As New Font("Microsoft Sans Serif", 8.5, FontStyle.Bold)
 
             'Find the period column
             PeriodCol = GlobalSubs.PeriodCol(OBPeriodNo)

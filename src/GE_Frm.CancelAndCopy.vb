@@ -241,7 +241,7 @@ Partial Public Class GE_Frm
         End If
 
         ' This font is applied to the column headers of both grids.
-        Dim bold As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim bold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         'DEBIT
         GridCtr_Pnl.Enabled = True

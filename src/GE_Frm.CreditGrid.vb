@@ -74,7 +74,7 @@ Partial Public Class GE_Frm
 
     Private Sub TransactionType_Cbx_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionType_Cbx.GotFocus
 
-        Static TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Bold))
+        Static TransTypeSelectfont As New Font("Microsoft Sans Serif", 8.25!, (FontStyle.Bold))
 
         TransactionType_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransactionType_Lbl.Font = TransTypeSelectfont
@@ -83,7 +83,7 @@ Partial Public Class GE_Frm
     End Sub
 
     Private Sub TransactionType_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionType_Cbx.LostFocus
-        Static TransTypeSelectfont As New Font("Level0f", 8.25!, (FontStyle.Regular))
+        Static TransTypeSelectfont As New Font("Microsoft Sans Serif", 8.25!, (FontStyle.Regular))
 
         TransactionType_Lbl.BackColor = Color.Transparent
         TransactionType_Lbl.Font = TransTypeSelectfont
@@ -95,8 +95,8 @@ Partial Public Class GE_Frm
         On Error Resume Next
         BeginNewRow(Cr_Entry)
 
-        Static Fontsize As New Font("Level0f", 8.25!, (FontStyle.Regular))
-        Static Fontsize2 As New Font("Level0f", 8.25!, (FontStyle.Bold))
+        Static Fontsize As New Font("Microsoft Sans Serif", 8.25!, (FontStyle.Regular))
+        Static Fontsize2 As New Font("Microsoft Sans Serif", 8.25!, (FontStyle.Bold))
         Save_Btm.Enabled = False
 
         ' Every header font is reset to regular first, so only the header of the column being
@@ -231,7 +231,7 @@ Partial Public Class GE_Frm
                 Desc2.HeaderCell.Style.ForeColor = Color.White
             End If
 
-            Static FontSize As New Font("Level0f", 8.25!, (FontStyle.Regular))
+            Static FontSize As New Font("Microsoft Sans Serif", 8.25!, (FontStyle.Regular))
             Account2.HeaderCell.Style.Font = FontSize
             AccID2.HeaderCell.Style.Font = FontSize
             DrCr2.HeaderCell.Style.Font = FontSize

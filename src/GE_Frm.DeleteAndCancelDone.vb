@@ -1,8 +1,8 @@
 Partial Public Class GE_Frm
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly LabelBoldFont As New Font("Level0f", 8.25, FontStyle.Bold)
-    Private ReadOnly LabelRegularFont As New Font("Level0f", 8.25, FontStyle.Regular)
+    Private ReadOnly LabelBoldFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+    Private ReadOnly LabelRegularFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
     ''' <summary>
     ''' Returns the form to browse mode after a delete. Both grids are emptied and made read-only,
@@ -76,7 +76,7 @@ Partial Public Class GE_Frm
         SelectDrAcc_Btm.Enabled = False
         PLugDrDiff_Btm.Enabled = False
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim GridFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         'Dr Entry
         Dr_Entry.CancelEdit()
@@ -213,7 +213,7 @@ Partial Public Class GE_Frm
         SelectDrAcc_Btm.Enabled = False
         PLugDrDiff_Btm.Enabled = False
 
-        Dim GridFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim GridFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         'Dr Entry
         Dr_Entry.CancelEdit()

@@ -169,7 +169,7 @@ Partial Public Class GE_Frm
                 OldTaxAmount += Dr_Entry.Item(5, i).Value
             End If
         Next
-        blank = New Font("Level0f", 8.25!, FontStyle.Regular)
+        blank = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Regular)
         ' The same header font and colours are applied to both grids.
         For Each TheColumn In Dr_Entry.Columns
             TheColumn.headercell.style.backcolor = Color.CadetBlue
@@ -220,7 +220,7 @@ Partial Public Class GE_Frm
     Private Sub TransNo_Txt_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNo_Txt.GotFocus
         'On Error Resume Next
         Dim TransNoFont As System.Drawing.Font
-        TransNoFont = New Font("Level0f", 8.25!, FontStyle.Bold)
+        TransNoFont = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)
         TransNo_Lbl.Font = TransNoFont
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.ForeColor = Color.White
@@ -266,7 +266,7 @@ Partial Public Class GE_Frm
     Private Sub TransNo_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNo_Txt.LostFocus
         'On Error Resume Next
         Dim TransNoFont As System.Drawing.Font
-        TransNoFont = New Font("Level0f", 8.25!, FontStyle.Regular)
+        TransNoFont = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Regular)
         TransNo_Lbl.Font = TransNoFont
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.ForeColor = Color.Black
@@ -453,7 +453,7 @@ L1:
 
     Private Sub FiscalYear_Cbx_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiscalYear_Cbx.GotFocus
         Dim FYFont As System.Drawing.Font
-        FYFont = New Font("Level0f", 8.25!, FontStyle.Bold)
+        FYFont = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Bold)
         FiscalYear_Lbl.Font = FYFont
         FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         FiscalYear_Lbl.ForeColor = Color.White
@@ -462,7 +462,7 @@ L1:
 
     Private Sub FiscalYear_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiscalYear_Cbx.LostFocus
         Dim FYFont As System.Drawing.Font
-        FYFont = New Font("Level0f", 8.25!, FontStyle.Regular)
+        FYFont = New Font("Microsoft Sans Serif", 8.25!, FontStyle.Regular)
         FiscalYear_Lbl.Font = FYFont
         FiscalYear_Lbl.BackColor = Color.Transparent
         FiscalYear_Lbl.ForeColor = Color.Black

@@ -403,7 +403,7 @@ ErrorHandler:
 
         TransDate_Dtp.Focus()
 
-        Dim GEFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim GEFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Account.HeaderCell.Style.BackColor = Color.CadetBlue
         Account.HeaderCell.Style.ForeColor = Color.White
         AccID.HeaderCell.Style.BackColor = Color.CadetBlue

@@ -21,7 +21,7 @@ Partial Public Class GE_Frm
             Else
                 Info_Pnl.Visible = False
             End If
-            Dim ColumnFont As New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim ColumnFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
             TransType = "GE"
 
             'Start: Date Grid headers and settings 
@@ -215,8 +215,8 @@ Partial Public Class GE_Frm
     Private Sub Dr_Entry_CellBeginEdit1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles Dr_Entry.CellBeginEdit
         On Error Resume Next
         BeginNewRow(Dr_Entry)
-        Dim ColumnFont As New Font("Level0f", 8.25, FontStyle.Regular)
-        Dim ActiveColumnFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim ColumnFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+        Dim ActiveColumnFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         ' Saving is blocked while a cell is being edited.
         Save_Btm.Enabled = False
 
@@ -416,7 +416,7 @@ Partial Public Class GE_Frm
             End If
 
             ' Header fonts return to regular once editing ends.
-            Dim ColumnFont As New Font("Level0f", 8.25, FontStyle.Regular)
+            Dim ColumnFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
             Account.HeaderCell.Style.Font = ColumnFont
             AccID.HeaderCell.Style.Font = ColumnFont
             DrCR.HeaderCell.Style.Font = ColumnFont

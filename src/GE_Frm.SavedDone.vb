@@ -69,7 +69,7 @@ Partial Public Class GE_Frm
         Me.Save_Btm.Enabled = False
 
         ' One font object is shared by the header cells of both grids.
-        Dim hdrfont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim hdrfont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Me.Dr_Entry.ReadOnly = True
         Me.Dr_Entry.ClearSelection()
         ' This runs before the cell loop, so the blank new-row placeholder is gone and RowCount

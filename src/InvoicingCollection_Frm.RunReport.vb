@@ -30,7 +30,7 @@ Partial Public Class InvoicingCollection_Frm
         Dim [Operator] As String
         Dim WC As Boolean = False
         ' Underlined blue cells mark transaction IDs so they look like links.
-        Dim FC As Font = New Font("Level0f", 8.25!, System.Drawing.FontStyle.Underline)
+        Dim FC As Font = New Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline)
 
         If Type_Cbx.Text = "" Then
             MsgBox("Please select either Orders or Invoices from the drop down list", vbOKOnly, "Sales/Collection Tracking")

@@ -141,7 +141,7 @@ Partial Public Class JE_Frm
                 DG_Entry(ColEntry, RowEntry).Style.BackColor = Color.White
             Next
         Next
-        Dim obFont As New System.Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim obFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         For Each myCol As Object In DG_Entry.Columns
             myCol.headercell.style.backcolor = Color.CadetBlue
             myCol.HeaderCell.Style.Font = obFont

@@ -286,7 +286,7 @@ L1:
         Next
 
         ' set header FONT properties
-        Dim mFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim mFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Account.HeaderCell.Style.Font = mFont
         AccID.HeaderCell.Style.Font = mFont
         DrCR.HeaderCell.Style.Font = mFont
@@ -395,7 +395,7 @@ L1:
         Next
 
         ' set header FONT properties
-        Dim mFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim mFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Dim aColumn As Object
         For Each aColumn In DG_Entry.Columns
             aColumn.headercell.style.backcolor = Color.CadetBlue
@@ -419,7 +419,7 @@ L1:
         On Error Resume Next
 
         ' change the look
-        Dim mFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim mFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         TransNo_Lbl.Font = mFont
         ' The label is highlighted while the number box has focus, and LostFocus undoes this.
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -480,7 +480,7 @@ L1:
         On Error Resume Next
 
         ' change the look
-        Dim mFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim mFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransNo_Lbl.Font = mFont
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.ForeColor = Color.Black
@@ -725,7 +725,7 @@ L1:
         On Error Resume Next
 
         ' change the look
-        Dim rFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim rFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         ' The label is highlighted while the year box has focus, and LostFocus undoes this.
         FiscalYear_Lbl.Font = rFont
         FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -738,7 +738,7 @@ L1:
         On Error Resume Next
 
         ' change the look
-        Dim mFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim mFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         FiscalYear_Lbl.Font = mFont
         FiscalYear_Lbl.BackColor = Color.Transparent
         FiscalYear_Lbl.ForeColor = Color.Black

@@ -180,7 +180,7 @@ Partial Public Class JE_Frm
             Info_Pnl.Visible = False
         End If
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         TransType = "JE"
 
@@ -278,8 +278,8 @@ Partial Public Class JE_Frm
     Private Sub DG_Entry_CellBeginEdit1(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DG_Entry.CellBeginEdit
         On Error Resume Next
         BeginNewRow(DG_Entry)
-        Dim fn As New Font("Level0f", 8.25, FontStyle.Regular)
-        Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim fn As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         ' Save is turned off as soon as a cell enters editing.
         Save_Btm.Enabled = False
@@ -400,7 +400,7 @@ Partial Public Class JE_Frm
                 Desc.HeaderCell.Style.ForeColor = Color.White
             End If
 
-            Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+            Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
             Account.HeaderCell.Style.Font = f
             AccID.HeaderCell.Style.Font = f
             DrCR.HeaderCell.Style.Font = f

@@ -4,8 +4,8 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class JE_Frm
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly FocusLblFontBold As New Font("Level0f", 8.25, FontStyle.Bold)
-    Private ReadOnly FocusLblFontRegular As New Font("Level0f", 8.25, FontStyle.Regular)
+    Private ReadOnly FocusLblFontBold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
+    Private ReadOnly FocusLblFontRegular As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
     ''' <summary>
     ''' Returns the form to browse mode after a delete. Under On Error Resume Next, a step that
@@ -59,7 +59,7 @@ Partial Public Class JE_Frm
         SelectAcc_Btm.Enabled = False
         PLugDiff_Btm.Enabled = False
 
-        Dim Font As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim Font As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Dim Column As DataGridViewColumn
 
         ' Turning off AllowUserToAddRows before clearing stops the new-row placeholder from
@@ -144,7 +144,7 @@ Partial Public Class JE_Frm
         SelectAcc_Btm.Enabled = False
         PLugDiff_Btm.Enabled = False
 
-        Dim Font As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim Font As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Dim Column As DataGridViewColumn
 
         NoNewRow(DG_Entry)

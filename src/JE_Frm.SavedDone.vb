@@ -49,7 +49,7 @@ Partial Public Class JE_Frm
 
         Save_Btm.Enabled = False
 
-        Dim headerFont As New Font("Level0f", 8.25F, FontStyle.Regular)
+        Dim headerFont As New Font("Microsoft Sans Serif", 8.25F, FontStyle.Regular)
         For Each c As DataGridViewColumn In DG_Entry.Columns
             c.HeaderCell.Style.BackColor = Color.WhiteSmoke
             c.HeaderCell.Style.ForeColor = Color.Black

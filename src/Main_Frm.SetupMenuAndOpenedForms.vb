@@ -186,7 +186,7 @@ Partial Public Class Main_Frm
         ' The list is rebuilt on every click, so it always reflects the forms open at that moment.
         ' Clearing it also drops the items and their handlers from the previous build.
         OpenedForms_Btm.DropDownItems.Clear()
-        Dim fontBold As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim fontBold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         Dim x As Object
         For Each x In My.Application.OpenForms
             ' The main window itself and MainC_Frm are never listed.

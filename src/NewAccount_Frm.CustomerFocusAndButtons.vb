@@ -25,7 +25,7 @@ CustFaxNo_Mdt.GotFocus
         Dim innerControl As Control = CType(sender, Control)
         ' A new Font is built on every focus change. Bold marks the active field, and the
         ' LostFocus handlers put back the same family and size in Regular.
-        Dim newFont As New System.Drawing.Font("Level0f", _
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", _
 10, FontStyle.Bold)
 
         Select Case innerControl.Name
@@ -144,7 +144,7 @@ CustFaxNo_Mdt.LostFocus
         On Error Resume Next
 
         Dim innerControl As Control = CType(sender, Control)
-        Dim newFont As New System.Drawing.Font("Level0f", _
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", _
 10, FontStyle.Regular)
 
         Select Case innerControl.Name
@@ -246,7 +246,7 @@ CustType_Cbx.LostFocus
         On Error Resume Next
 
         Dim innerControl As Control = CType(sender, Control)
-        Dim newFont As New System.Drawing.Font("Level0f", _
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", _
 10, FontStyle.Regular)
 
         Select Case innerControl.Name

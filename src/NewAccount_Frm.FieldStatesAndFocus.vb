@@ -189,7 +189,7 @@ Partial Public Class NewAccount_Frm
         On Error Resume Next
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
-        Dim font2 As New Font("Level0f", 10, FontStyle.Bold)
+        Dim font2 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
         ' Branches on the Name property string, so renaming a control in the designer without
         ' changing this text silently stops the highlight.
@@ -236,7 +236,7 @@ Partial Public Class NewAccount_Frm
         On Error Resume Next
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
-        Dim font2 As New Font("Level0f", 10, FontStyle.Bold)
+        Dim font2 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         If ctrl.Name = "Stat_Type_Lst" Then
 
             With StatType_Lbl
@@ -264,7 +264,7 @@ Partial Public Class NewAccount_Frm
         On Error Resume Next
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
-        Dim font1 As New Font("Level0f", 10, FontStyle.Bold)
+        Dim font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         If ctrl.Name = "CustType_Cbx" Then
 
             With CustType_Lbl
@@ -300,7 +300,7 @@ Partial Public Class NewAccount_Frm
         On Error Resume Next
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
-        Dim font1 As New Font("Level0f", 10, FontStyle.Regular)
+        Dim font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         If ctrl.Name = "Stat_Type_Lst" Then
 
             With StatType_Lbl
@@ -329,7 +329,7 @@ Partial Public Class NewAccount_Frm
         On Error Resume Next
         Dim ctrl As Control
         ctrl = DirectCast(sender, Control)
-        Dim font1 As New Font("Level0f", 10, FontStyle.Regular)
+        Dim font1 As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
         If ctrl.Name = "Account_Txt" Then
 
             With Account_Lbl

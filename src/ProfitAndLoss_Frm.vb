@@ -657,7 +657,7 @@ Err_Handler:
         Chart1.Left = Chart_Pnl.Width / 2 - Chart1.Width / 2
         Chart1.Top = Chart_Pnl.Height / 2 - Chart1.Height / 2
 
-        Dim TitleFont As New Drawing.Font("Level0f", 8.25, Drawing.FontStyle.Italic)
+        Dim TitleFont As New Drawing.Font("Microsoft Sans Serif", 8.25, Drawing.FontStyle.Italic)
 
         Dim Series1 As New DataVisualization.Charting.Series
         Dim Series2 As New DataVisualization.Charting.Series

@@ -65,7 +65,7 @@ Partial Public Class RC_Frm
         ' Label highlighting on focus happens only in edit mode. The LostFocus handler restores
         ' the label either way.
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Dim oldFont As System.Drawing.Font = Me.ReceiptType_Lbl.Font
             Me.ReceiptType_Lbl.Font = newFont
             If oldFont IsNot Me.ReceiptType_Lbl.Font AndAlso Me.ReceiptType_Lbl.Parent IsNot Nothing AndAlso oldFont IsNot Me.ReceiptType_Lbl.Parent.Font Then oldFont.Dispose()
@@ -76,7 +76,7 @@ Partial Public Class RC_Frm
 
     Private Sub ReceiptType_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReceiptType_Cbx.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Dim oldFont As System.Drawing.Font = Me.ReceiptType_Lbl.Font
         Me.ReceiptType_Lbl.Font = newFont
         If oldFont IsNot Me.ReceiptType_Lbl.Font AndAlso Me.ReceiptType_Lbl.Parent IsNot Nothing AndAlso oldFont IsNot Me.ReceiptType_Lbl.Parent.Font Then oldFont.Dispose()
@@ -198,7 +198,7 @@ error_handler:
     Private Sub CheckNo_Txt_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckNo_Txt.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CheckNo_Lbl.Font = newFont
             Me.CheckNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CheckNo_Lbl.ForeColor = Color.White
@@ -208,7 +208,7 @@ error_handler:
     Private Sub CustomerBank_Txt_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerBank_Txt.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CustomerBank_Lbl.Font = newFont
             Me.CustomerBank_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CustomerBank_Lbl.ForeColor = Color.White
@@ -219,7 +219,7 @@ error_handler:
         On Error Resume Next
         ' This label is highlighted even outside edit mode, because the transaction number field
         ' stays enabled while browsing.
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Me.TransNo_Lbl.Font = newFont
         Me.TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         Me.TransNo_Lbl.ForeColor = Color.White
@@ -228,7 +228,7 @@ error_handler:
     Private Sub TransDate_Dtp_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.TransDate_Lbl.Font = newFont
             Me.TransDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.TransDate_Lbl.ForeColor = Color.White
@@ -237,7 +237,7 @@ error_handler:
 
     Private Sub TransDate_Dtp_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.TransDate_Lbl.Font = newFont
         Me.TransDate_Lbl.BackColor = Color.WhiteSmoke
         Me.TransDate_Lbl.ForeColor = Color.Black
@@ -246,7 +246,7 @@ error_handler:
     Private Sub CashAcc_Cbx_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CashAcc_Cbx.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.CashAcc_Lbl.Font = newFont
             Me.CashAcc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.CashAcc_Lbl.ForeColor = Color.White
@@ -258,7 +258,7 @@ error_handler:
         ' This LostFocus restores the label only in edit mode, unlike the other LostFocus
         ' handlers, so focus has to leave this box before EditMode is cleared.
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
             Me.CashAcc_Lbl.Font = newFont
             Me.CashAcc_Lbl.BackColor = Color.WhiteSmoke
             Me.CashAcc_Lbl.ForeColor = Color.Black
@@ -268,7 +268,7 @@ error_handler:
     Private Sub TransDesc_Txt_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransDesc_Txt.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.TransDesc_Lbl.Font = newFont
             Me.TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.TransDesc_Lbl.ForeColor = Color.White
@@ -277,7 +277,7 @@ error_handler:
 
     Private Sub TransDesc_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransDesc_Txt.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.TransDesc_Lbl.Font = newFont
         Me.TransDesc_Lbl.BackColor = Color.WhiteSmoke
         Me.TransDesc_Lbl.ForeColor = Color.Black
@@ -328,7 +328,7 @@ error_handler:
 
     Private Sub TransNo_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNo_Txt.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.TransNo_Lbl.Font = newFont
         Me.TransNo_Lbl.BackColor = Color.WhiteSmoke
         Me.TransNo_Lbl.ForeColor = Color.Black
@@ -342,7 +342,7 @@ error_handler:
         On Error Resume Next
         ' Highlighted regardless of edit mode, because the fiscal year box stays enabled after a
         ' cancel or delete.
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         FiscalYear_Lbl.Font = newFont
         FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         FiscalYear_Lbl.ForeColor = Color.White
@@ -350,7 +350,7 @@ error_handler:
 
     Private Sub FiscalYear_Cbx_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FiscalYear_Cbx.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         FiscalYear_Lbl.Font = newFont
         FiscalYear_Lbl.BackColor = Color.WhiteSmoke
         FiscalYear_Lbl.ForeColor = Color.Black
@@ -381,7 +381,7 @@ error_handler:
     Private Sub DueDate_Dtp_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DueDate_Dtp.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Me.DueDate_Lbl.Font = newFont
             Me.DueDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Me.DueDate_Lbl.ForeColor = Color.White
@@ -390,7 +390,7 @@ error_handler:
 
     Private Sub DueDate_Dtp_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DueDate_Dtp.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.DueDate_Lbl.Font = newFont
         Me.DueDate_Lbl.BackColor = Color.WhiteSmoke
         Me.DueDate_Lbl.ForeColor = Color.Black
@@ -402,7 +402,7 @@ error_handler:
 
     Private Sub CheckNo_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckNo_Txt.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.CheckNo_Lbl.Font = newFont
         Me.CheckNo_Lbl.BackColor = Color.WhiteSmoke
         Me.CheckNo_Lbl.ForeColor = Color.Black
@@ -410,7 +410,7 @@ error_handler:
 
     Private Sub CustomerBank_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerBank_Txt.LostFocus
         On Error Resume Next
-        Dim newFont As New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim newFont As New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Me.CustomerBank_Lbl.Font = newFont
         Me.CustomerBank_Lbl.BackColor = Color.WhiteSmoke
         Me.CustomerBank_Lbl.ForeColor = Color.Black
@@ -481,7 +481,7 @@ error_handler:
         Me.ReceiptType_Cbx.BackColor = Color.WhiteSmoke
         Dim col As DataGridViewColumn
         Dim newFont As System.Drawing.Font
-        newFont = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        newFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         DG_Entry.ClearSelection()
         ' This also removes the total rows. Code that reads RowCount - 2 and RowCount - 1 needs
         ' them rebuilt before it runs.
@@ -570,7 +570,7 @@ error_handler:
         Me.ReceiptType_Cbx.BackColor = Color.WhiteSmoke
         Dim col As DataGridViewColumn
         Dim newFont As System.Drawing.Font
-        newFont = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        newFont = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         DG_Entry.ClearSelection()
         DG_Entry.Rows.Clear()
         DG_Entry.Enabled = False

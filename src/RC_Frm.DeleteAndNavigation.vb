@@ -339,7 +339,7 @@ Err:
         CashAcc_Cbx.BackColor = Color.WhiteSmoke
         ReceiptType_Cbx.BackColor = Color.WhiteSmoke
 
-        Dim LevelFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LevelFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         DG_Entry.Enabled = False
         DG_Entry.BackgroundColor = Color.WhiteSmoke
@@ -375,7 +375,7 @@ Err:
     ''' </summary>
     Private Sub TransFront_Btm_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNext_Btm.GotFocus, TransLast_Btm.GotFocus, TransFirst_Btm.GotFocus, TransPrevious_Btm.GotFocus
         On Error Resume Next
-        Dim LevelFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim LevelFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         Dim OldFont As Font = TransNo_Lbl.Font
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = LevelFont
@@ -385,7 +385,7 @@ Err:
 
     Private Sub TransBack_Btm_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransNext_Btm.LostFocus, TransLast_Btm.LostFocus, TransFirst_Btm.LostFocus, TransPrevious_Btm.LostFocus
         On Error Resume Next
-        Dim LevelFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LevelFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Dim OldFont As Font = TransNo_Lbl.Font
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = LevelFont

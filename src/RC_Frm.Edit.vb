@@ -97,7 +97,7 @@ Partial Public Class RC_Frm
         DG_Entry.BackgroundColor = Color.White
         DG_Entry.DefaultCellStyle.BackColor = Color.White
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.White
-        Dim headerFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim headerFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         For Each column In DG_Entry.Columns
             column.HeaderCell.Style.BackColor = Color.CadetBlue
             column.HeaderCell.Style.ForeColor = Color.White

@@ -172,7 +172,7 @@ Partial Public Class RC_Frm
             ' Highlight the applied column header while one of its cells is being edited.
             AmtRec.HeaderCell.Style.BackColor = Color.FromArgb(242, 180, 9)
             AmtRec.HeaderCell.Style.ForeColor = Color.White
-            Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             AmtRec.HeaderCell.Style.Font = boldFont
             ' Keep the value before editing starts so it can be compared after the edit.
             CurrentCellAmt = CType(DG_Entry.CurrentRow.Cells(7).Value, Decimal)
@@ -221,7 +221,7 @@ Partial Public Class RC_Frm
     Private Sub Amount_Txt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount_Txt.GotFocus
         On Error Resume Next
         If EditMode = True Then
-            Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Amount_Lbl.Font = boldFont
             Amount_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Amount_Lbl.ForeColor = Color.White
@@ -301,7 +301,7 @@ Partial Public Class RC_Frm
     Private Sub Amount_Txt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Amount_Txt.LostFocus
         On Error Resume Next
 
-        Dim normFont As System.Drawing.Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim normFont As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Amount_Lbl.Font = normFont
         Amount_Lbl.BackColor = Color.WhiteSmoke
         Amount_Lbl.ForeColor = Color.Black

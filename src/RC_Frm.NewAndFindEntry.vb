@@ -189,7 +189,7 @@ Partial Public Class RC_Frm
         DG_Entry.BackgroundColor = Color.White
         DG_Entry.DefaultCellStyle.BackColor = Color.White
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.White
-        Dim CS As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim CS As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         For Each Col In DG_Entry.Columns
             Col.HeaderCell.Style.BackColor = Color.CadetBlue
@@ -506,7 +506,7 @@ L1:
         ' The label is highlighted only during entry. LostFocus always restores the plain style.
         If EditMode = True Then
 
-            Dim f8pt As New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim f8pt As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
             Customer_Lbl.Font = f8pt
             Customer_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Customer_Lbl.ForeColor = Color.White
@@ -517,7 +517,7 @@ L1:
     Private Sub Customer_Cbx_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.LostFocus
         On Error Resume Next
 
-        Dim f8pt As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f8pt As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Customer_Lbl.Font = f8pt
         Customer_Lbl.BackColor = Color.WhiteSmoke
         Customer_Lbl.ForeColor = Color.Black

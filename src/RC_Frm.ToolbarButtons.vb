@@ -85,7 +85,7 @@ EditError:
 
         ' The label is highlighted only in edit mode, but LostFocus resets it every time.
         If EditMode = True Then
-            Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
             ReceiptNo_Lbl.Font = f
             ReceiptNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             ReceiptNo_Lbl.ForeColor = Color.White
@@ -126,7 +126,7 @@ EditError:
 
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         ReceiptNo_Lbl.Font = f
         ReceiptNo_Lbl.BackColor = Color.WhiteSmoke
         ReceiptNo_Lbl.ForeColor = Color.Black
@@ -137,7 +137,7 @@ EditError:
 
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         ReceiptDate_Lbl.Font = f
         ReceiptDate_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         ReceiptDate_Lbl.ForeColor = Color.White
@@ -148,7 +148,7 @@ EditError:
 
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         ReceiptDate_Lbl.Font = f
         ReceiptDate_Lbl.BackColor = Color.WhiteSmoke
         ReceiptDate_Lbl.ForeColor = Color.Black

@@ -572,7 +572,7 @@ ErrLabel:
 
     Private Sub TransNo_Txt_LostFocus(sender As Object, e As EventArgs) Handles TransNo_Txt.LostFocus
         On Error Resume Next
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = f
         TransNo_Lbl.ForeColor = Color.Black

@@ -73,7 +73,7 @@ Partial Public Class SI_Frm
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.WhiteSmoke
         DG_Entry.DefaultCellStyle.BackColor = Color.WhiteSmoke
         Save_Btm.Enabled = False
-        Dim DGFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim DGFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         For Each Col As DataGridViewColumn In DG_Entry.Columns
             Col.HeaderCell.Style.BackColor = Color.WhiteSmoke
             Col.HeaderCell.Style.ForeColor = Color.Black
@@ -190,7 +190,7 @@ Partial Public Class SI_Frm
         Customer_Cbx.BackColor = Color.WhiteSmoke
         SalesAcc_Cbx.BackColor = Color.WhiteSmoke
         Tax_Txt.BackColor = Color.WhiteSmoke
-        Dim CtrlFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim CtrlFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransDesc_Lbl.Font = CtrlFont
         CustomerID_Lbl.Font = CtrlFont
         Tax_Lbl.Font = CtrlFont
@@ -199,7 +199,7 @@ Partial Public Class SI_Frm
         PaymentTerms_Lbl.Font = CtrlFont
         DueDate_Lbl.Font = CtrlFont
         Dim Col As DataGridViewColumn
-        Dim DGFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim DGFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         ' New-row entry is switched off and the pending edit discarded before the rows are
         ' cleared. Otherwise the placeholder row or an uncommitted value could survive the clear.
         DG_Entry.AllowUserToAddRows = False
@@ -306,7 +306,7 @@ Partial Public Class SI_Frm
         Customer_Cbx.BackColor = Color.WhiteSmoke
         SalesAcc_Cbx.BackColor = Color.WhiteSmoke
         Tax_Txt.BackColor = Color.WhiteSmoke
-        Dim CtrlFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim CtrlFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransDesc_Lbl.Font = CtrlFont
         CustomerID_Lbl.Font = CtrlFont
         Tax_Lbl.Font = CtrlFont
@@ -315,7 +315,7 @@ Partial Public Class SI_Frm
         PaymentTerms_Lbl.Font = CtrlFont
         DueDate_Lbl.Font = CtrlFont
         Dim Col As DataGridViewColumn
-        Dim DGFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim DGFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         ' New-row entry is switched off and the pending edit discarded before the rows are
         ' cleared.
         NoNewRow(DG_Entry)
@@ -443,7 +443,7 @@ Partial Public Class SI_Frm
     End Sub
     Private Sub Date_Dtp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.GotFocus, DueDate_Dtp.GotFocus, InvoiceDate_Dtp.GotFocus
         On Error Resume Next
-        Dim FontBold As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim FontBold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         Dim Cont As Control
         Cont = CType(sender, Control)
         ' One handler serves all three pickers and branches on the control's Name, so renaming a
@@ -473,7 +473,7 @@ Partial Public Class SI_Frm
     ''' highlights Customer_Lbl, not TransDesc_Lbl.
     ''' </summary>
     Private Sub TransDesc_Txt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim FontBold As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim FontBold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         On Error Resume Next
         Customer_Lbl.Font = FontBold
         Customer_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -483,7 +483,7 @@ Partial Public Class SI_Frm
     ''' Undoes the Customer_Lbl highlight set on focus.
     ''' </summary>
     Private Sub TransDesc_Txt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim FontReg As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim FontReg As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         On Error Resume Next
         Customer_Lbl.Font = FontReg
         Customer_Lbl.BackColor = Color.Transparent

@@ -202,7 +202,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub TransNo_Txt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransNo_Txt.GotFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         TransNo_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = Font
         TransNo_Lbl.ForeColor = System.Drawing.Color.White
@@ -239,7 +239,7 @@ ErrorHandler:
 
     Private Sub Customer_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.GotFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         Customer_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         Customer_Lbl.Font = Font
         Customer_Lbl.ForeColor = System.Drawing.Color.White
@@ -262,7 +262,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub Customer_Cbx_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Customer_Cbx.LostFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Customer_Lbl.BackColor = System.Drawing.Color.Transparent
         Customer_Lbl.Font = Font
         Customer_Lbl.ForeColor = System.Drawing.Color.Black
@@ -304,14 +304,14 @@ ErrorHandler:
     End Sub
     Private Sub SalesAcc_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles SalesAcc_Cbx.GotFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         SalesAcc_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
         SalesAcc_Lbl.Font = Font
         SalesAcc_Lbl.ForeColor = System.Drawing.Color.White
     End Sub
     Private Sub SalesAcc_Cbx_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles SalesAcc_Cbx.LostFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         SalesAcc_Lbl.BackColor = System.Drawing.Color.Transparent
         SalesAcc_Lbl.Font = Font
         SalesAcc_Lbl.ForeColor = System.Drawing.Color.Black
@@ -324,7 +324,7 @@ ErrorHandler:
     Private Sub Job_Txt_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDesc_Txt.GotFocus, PaymentTerms_Txt.GotFocus, Salesperson_Txt.GotFocus, Job_Txt.GotFocus, CustomerID_Txt.GotFocus, InvoiceNo_Txt.GotFocus, SalesOrder_Txt.GotFocus
         On Error Resume Next
         Dim temp As Control = sender
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
         If EditMode Then
             If temp.Name = "TransDesc_Txt" Then
                 TransDesc_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
@@ -364,7 +364,7 @@ ErrorHandler:
         ' When editing, the currency text is replaced with a plain number so the value can be
         ' typed over. The whole text is then selected.
         If EditMode Then
-            Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Bold)
+            Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold)
             Tax_Lbl.BackColor = System.Drawing.Color.FromArgb(242, 180, 9)
             Tax_Lbl.Font = Font
             Tax_Lbl.ForeColor = System.Drawing.Color.White
@@ -439,7 +439,7 @@ ErrorHandler:
     Private Sub Job_Txt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDesc_Txt.LostFocus, DueDate_Dtp.LostFocus, PaymentTerms_Txt.LostFocus, Salesperson_Txt.LostFocus, Job_Txt.LostFocus, CustomerID_Txt.LostFocus, InvoiceNo_Txt.LostFocus, SalesOrder_Txt.LostFocus
         On Error Resume Next
         Dim temp As Control = sender
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         If EditMode Then
             If temp.Name = "TransDesc_Txt" Then
                 TransDesc_Lbl.BackColor = System.Drawing.Color.Transparent
@@ -497,7 +497,7 @@ ErrorHandler:
     ''' </summary>
     Private Sub Date_Dtp_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransDate_Dtp.LostFocus, DueDate_Dtp.LostFocus, InvoiceDate_Dtp.LostFocus
         On Error Resume Next
-        Dim Font As Font = New System.Drawing.Font("Level0f", 8.25!, System.Drawing.FontStyle.Regular)
+        Dim Font As Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular)
         Dim temp As Control = sender
         If temp.Name = "TransDate_Dtp" Then
             TransDate_Lbl.BackColor = System.Drawing.Color.Transparent

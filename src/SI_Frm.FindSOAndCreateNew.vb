@@ -266,7 +266,7 @@ ErrorCatch:
         DG_Entry.BackgroundColor = Color.White
         DG_Entry.DefaultCellStyle.BackColor = Color.White
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.White
-        Dim AmountFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim AmountFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Item.HeaderCell.Style.Font = AmountFont
         UnitPrice.HeaderCell.Style.Font = AmountFont
         Qty.HeaderCell.Style.Font = AmountFont
@@ -345,7 +345,7 @@ ErrorCatch:
     End Sub
     Private Sub Tax_Txt_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tax_Txt.LostFocus
         On Error Resume Next
-        Dim Amount2Font As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim Amount2Font As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Tax_Lbl.BackColor = Color.Transparent
         Tax_Lbl.Font = Amount2Font
         Tax_Lbl.ForeColor = Color.Black

@@ -4,8 +4,8 @@ Imports ADODB
 Partial Public Class SI_Frm
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly HeaderRegularFont As Font = New Font("Level0f", 8.25, FontStyle.Regular)
-    Private ReadOnly HeaderBoldFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+    Private ReadOnly HeaderRegularFont As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+    Private ReadOnly HeaderBoldFont As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
 #Region "Activate/Desactivate MenuStrip"
     ''' <summary>
@@ -149,7 +149,7 @@ Partial Public Class SI_Frm
         CompanyPhoneNo_Lbl.Text = InitialSettings.CompanyPhoneNo
 
 
-        Dim MyFontBold As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim MyFontBold As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         DG_Entry.EnableHeadersVisualStyles = False
 
         Item.HeaderCell.Style.BackColor = Color.WhiteSmoke

@@ -9,7 +9,7 @@ Partial Public Class SI_Frm
 
         ' Bold on focus pairs with the Regular font set in the LostFocus handler below; both must
         ' change together to keep the label's look consistent.
-        Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = f
@@ -22,7 +22,7 @@ Partial Public Class SI_Frm
     Private Sub TransBack_Btm_LostFocus(sender As Object, e As System.EventArgs) Handles TransNext_Btm.LostFocus, TransLast_Btm.LostFocus, TransFirst_Btm.LostFocus, TransPrevious_Btm.LostFocus
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = f
@@ -129,7 +129,7 @@ Partial Public Class SI_Frm
     Private Sub FiscalYear_Cbx_GotFocus(sender As Object, e As System.EventArgs) Handles FiscalYear_Cbx.GotFocus
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         FiscalYear_Lbl.Font = f
@@ -140,7 +140,7 @@ Partial Public Class SI_Frm
     Private Sub FiscalYear_Cbx_LostFocus(sender As Object, e As System.EventArgs) Handles FiscalYear_Cbx.LostFocus
         On Error Resume Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         FiscalYear_Lbl.BackColor = Color.Transparent
         FiscalYear_Lbl.Font = f
@@ -307,7 +307,7 @@ Partial Public Class SI_Frm
             Next
         Next
 
-        Dim f As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim f As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Item.HeaderCell.Style.Font = f
         UnitPrice.HeaderCell.Style.Font = f
         Qty.HeaderCell.Style.Font = f

@@ -58,7 +58,7 @@ Partial Public Class SO_Frm
         Next
 
 
-        Dim HeaderFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim HeaderFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         For Each i In DG_Entry.Columns
             i.headercell.style.backcolor = Color.CadetBlue
             i.HeaderCell.Style.Font = HeaderFont
@@ -390,7 +390,7 @@ L0:
     ''' </summary>
     Private Sub TransFront_Btm_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransFirst_Btm.GotFocus, TransNext_Btm.GotFocus, TransLast_Btm.GotFocus, TransPrevious_Btm.GotFocus
         On Error Resume Next
-        Dim NewFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim NewFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = NewFont
@@ -399,7 +399,7 @@ L0:
 
     Private Sub TransBack_Btm_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TransFirst_Btm.LostFocus, TransNext_Btm.LostFocus, TransLast_Btm.LostFocus, TransPrevious_Btm.LostFocus
         On Error Resume Next
-        Dim NewFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim NewFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = NewFont
@@ -494,7 +494,7 @@ L0:
     ''' </summary>
     Private Sub FiscalYear_Cbx_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles FiscalYear_Cbx.GotFocus
         On Error Resume Next
-        Dim NewFont As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim NewFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
         FiscalYear_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         FiscalYear_Lbl.Font = NewFont
@@ -503,7 +503,7 @@ L0:
 
     Private Sub FiscalYear_Cbx_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles FiscalYear_Cbx.LostFocus
         On Error Resume Next
-        Dim NewFont As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim NewFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         FiscalYear_Lbl.BackColor = Color.Transparent
         FiscalYear_Lbl.Font = NewFont

@@ -156,7 +156,7 @@ Partial Public Class SO_Frm
         DG_Entry.BackgroundColor = Color.White
         DG_Entry.DefaultCellStyle.BackColor = Color.White
         DG_Entry.RowTemplate.DefaultCellStyle.BackColor = Color.White
-        Dim FontName As New System.Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim FontName As New System.Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Item.HeaderCell.Style.Font = FontName
         UnitPrice.HeaderCell.Style.Font = FontName
         Qty.HeaderCell.Style.Font = FontName
@@ -253,7 +253,7 @@ Partial Public Class SO_Frm
 
     Private Sub Tax_Txt_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tax_Txt.LostFocus
         On Error Resume Next
-        Dim FontName As New System.Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim FontName As New System.Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Tax_Lbl.BackColor = Color.Transparent
         Tax_Lbl.Font = FontName
         Tax_Lbl.ForeColor = Color.Black

@@ -403,7 +403,7 @@ ErrorCatch:
         On Error Resume Next
         'Reset the font style when cursor is clicked somewhere else
         Dim Regularfont As Font
-        Regularfont = New Font("Level0f", 8.25, FontStyle.Regular)
+        Regularfont = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransNo_Lbl.BackColor = Color.Transparent
         TransNo_Lbl.Font = Regularfont
         TransNo_Lbl.ForeColor = Color.Black

@@ -91,7 +91,7 @@ Partial Public Class SO_Frm
 
         Save_Btm.Enabled = False
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         Dim ColumnTxt As DataGridViewColumn
         For Each ColumnTxt In DG_Entry.Columns
@@ -230,7 +230,7 @@ Partial Public Class SO_Frm
         SalesAcc_Cbx.BackColor = Color.WhiteSmoke
         Tax_Txt.BackColor = Color.WhiteSmoke
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransDesc_Lbl.Font = LblFont
         CustomerID_Lbl.Font = LblFont
         Tax_Lbl.Font = LblFont
@@ -241,7 +241,7 @@ Partial Public Class SO_Frm
 
         Dim ColumnTxt As DataGridViewColumn
 
-        Dim ColumnHeaderFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim ColumnHeaderFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
 
         ' Turn off the new-row entry before Rows.Clear so the grid ends with no rows at all.
@@ -370,7 +370,7 @@ Partial Public Class SO_Frm
         SalesAcc_Cbx.BackColor = Color.WhiteSmoke
         Tax_Txt.BackColor = Color.WhiteSmoke
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         TransDesc_Lbl.Font = LblFont
         CustomerID_Lbl.Font = LblFont
         Tax_Lbl.Font = LblFont
@@ -381,7 +381,7 @@ Partial Public Class SO_Frm
 
         Dim ColumnTxt As DataGridViewColumn
 
-        Dim ColumnHeaderFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim ColumnHeaderFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
 
         ' Turn off the new-row entry before Rows.Clear so the grid ends with no rows at all.
@@ -550,7 +550,7 @@ Partial Public Class SO_Frm
 
         On Error Resume Next
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Bold)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         Dim C As Control
         C = CType(sender, Control)
 
@@ -592,7 +592,7 @@ Partial Public Class SO_Frm
 
         On Error Resume Next
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Bold)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         TransDesc_Lbl.Font = LblFont
         TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
 
@@ -602,7 +602,7 @@ Partial Public Class SO_Frm
 
         On Error Resume Next
 
-        Dim LblFont As New Drawing.Font("Level0f", 8.25, FontStyle.Regular)
+        Dim LblFont As New Drawing.Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
 
         TransDesc_Lbl.Font = LblFont
         TransDesc_Lbl.BackColor = Color.Transparent

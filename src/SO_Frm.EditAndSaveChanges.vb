@@ -145,7 +145,7 @@ Partial Public Class SO_Frm
         Next
 
         Dim ft As Font
-        ft = New Font("Level0f", 8.25, FontStyle.Regular)
+        ft = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Item.HeaderCell.Style.Font = ft
         UnitPrice.HeaderCell.Style.Font = ft
         Qty.HeaderCell.Style.Font = ft

@@ -195,7 +195,7 @@ ErrorHandler:
 
     Private Sub TransNo_Txt_GotFocus(sender As Object, e As System.EventArgs) Handles TransNo_Txt.GotFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         TransNo_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         TransNo_Lbl.Font = F
         TransNo_Lbl.ForeColor = Color.White
@@ -234,7 +234,7 @@ ErrorHandler:
 
     Private Sub Customer_Cbx_GotFocus(sender As Object, e As System.EventArgs) Handles Customer_Cbx.GotFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         Customer_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         Customer_Lbl.Font = F
         Customer_Lbl.ForeColor = Color.White
@@ -249,7 +249,7 @@ ErrorHandler:
 
     Private Sub Customer_Cbx_LostFocus(sender As Object, e As System.EventArgs) Handles Customer_Cbx.LostFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Customer_Lbl.BackColor = Color.Transparent
         Customer_Lbl.Font = F
         Customer_Lbl.ForeColor = Color.Black
@@ -299,7 +299,7 @@ ErrorHandler:
 
     Private Sub SalesAcc_Cbx_GotFocus(sender As Object, e As System.EventArgs) Handles SalesAcc_Cbx.GotFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         SalesAcc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
         SalesAcc_Lbl.Font = F
         SalesAcc_Lbl.ForeColor = Color.White
@@ -307,7 +307,7 @@ ErrorHandler:
 
     Private Sub SalesAcc_Cbx_LostFocus(sender As Object, e As System.EventArgs) Handles SalesAcc_Cbx.LostFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         SalesAcc_Lbl.BackColor = Color.Transparent
         SalesAcc_Lbl.Font = F
         SalesAcc_Lbl.ForeColor = Color.Black
@@ -320,7 +320,7 @@ ErrorHandler:
     Private Sub Job_Txt_GotFocus(sender As Object, e As System.EventArgs) Handles TransDesc_Txt.GotFocus, OrderNo_Txt.GotFocus, CustomerID_Txt.GotFocus, Job_Txt.GotFocus, Salesperson_Txt.GotFocus, PaymentTerms_Txt.GotFocus
         On Error Resume Next
         Dim Ctrl As Control = sender
-        Dim F As New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         If EditMode Then
             If Ctrl.Name = "TransDesc_Txt" Then
                 TransDesc_Lbl.BackColor = Color.FromArgb(242, 180, 9)
@@ -353,7 +353,7 @@ ErrorHandler:
     Private Sub Tax_Txt_GotFocus(sender As Object, e As System.EventArgs) Handles Tax_Txt.GotFocus
         On Error Resume Next
         If EditMode Then
-            Dim F As New Font("Level0f", 8.25, FontStyle.Bold)
+            Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
             Tax_Lbl.BackColor = Color.FromArgb(242, 180, 9)
             Tax_Lbl.Font = F
             Tax_Lbl.ForeColor = Color.White
@@ -427,7 +427,7 @@ ErrorHandler:
     Private Sub Job_Txt_LostFocus(sender As Object, e As System.EventArgs) Handles TransDesc_Txt.LostFocus, OrderNo_Txt.LostFocus, CustomerID_Txt.LostFocus, Job_Txt.LostFocus, Salesperson_Txt.LostFocus, PaymentTerms_Txt.LostFocus, DueDate_Dtp.LostFocus
         On Error Resume Next
         Dim Ctrl As Control = sender
-        Dim F As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         If EditMode Then
             If Ctrl.Name = "TransDesc_Txt" Then
                 TransDesc_Lbl.BackColor = Color.Transparent
@@ -473,7 +473,7 @@ ErrorHandler:
 
     Private Sub Date_Dtp_LostFocus(sender As Object, e As System.EventArgs) Handles TransDate_Dtp.LostFocus, OrderDate_Dtp.LostFocus, DueDate_Dtp.LostFocus
         On Error Resume Next
-        Dim F As New Font("Level0f", 8.25, FontStyle.Regular)
+        Dim F As New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
         Dim C As Control = sender
         If C.Name = "TransDate_Dtp" Then
             TransDate_Lbl.BackColor = Color.Transparent

@@ -2,8 +2,8 @@ Imports System.Text
 Partial Public Class SO_Frm
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly HeaderRegularFont As Font = New Font("Level0f", 8.25, FontStyle.Regular)
-    Private ReadOnly HeaderBoldFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+    Private ReadOnly HeaderRegularFont As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Regular)
+    Private ReadOnly HeaderBoldFont As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
 
     'Closing event of the form
     Private Sub SO_FrmFormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -77,7 +77,7 @@ Partial Public Class SO_Frm
         End If
 
         'Grid Settings
-        Dim theFont As Font = New Font("Level0f", 8.25, FontStyle.Bold)
+        Dim theFont As Font = New Font("Microsoft Sans Serif", 8.25, FontStyle.Bold)
         DG_Entry.EnableHeadersVisualStyles = False
         Item.HeaderCell.Style.BackColor = Color.WhiteSmoke
         UnitPrice.HeaderCell.Style.BackColor = Color.WhiteSmoke

@@ -1127,7 +1127,7 @@ MyError:
 
 
         ''Chart Font
-        Dim myChartFont As New Font("Level0f", 8.25, FontStyle.Italic)
+        Dim myChartFont As New Font("Microsoft Sans Serif", 8.25, FontStyle.Italic)
 
         Dim s As New Series
 
