@@ -31,22 +31,22 @@ Public Class AccountList_Frm
                 ' instr(...)=1 is a prefix match. A group whose Acc_ID is "12" matches a Parent of
                 ' "1205" but not "3120". A group name missing from GroupDict raises an error,
                 ' which jumps to Err_.
-                Condition += " and instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 and COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or instr(COA.Acc_ID ,'" & ReplaceApost(Search_Txt.Text) & "')=1"
+                Condition += " and instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 and (COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or instr(COA.Acc_ID ,'" & ReplaceApost(Search_Txt.Text) & "')=1)"
             Else
                 If GroupFilter_Cbx.Text <> "" And Search_Txt.Text = "" Then
                     Condition += " and instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 "
                 ElseIf GroupFilter_Cbx.Text = "" And Search_Txt.Text <> "" Then
-                    Condition += " and COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or COA.Acc_ID like '%" & ReplaceApost(Search_Txt.Text) & "%'"
+                    Condition += " and (COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or COA.Acc_ID like '%" & ReplaceApost(Search_Txt.Text) & "%')"
                 End If
             End If
         Else
             If GroupFilter_Cbx.Text <> "" And Search_Txt.Text <> "" Then
-                Condition = " Where instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 and COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or instr(COA.Acc_ID ,'" & ReplaceApost(Search_Txt.Text) & "')=1"
+                Condition = " Where instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 and (COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or instr(COA.Acc_ID ,'" & ReplaceApost(Search_Txt.Text) & "')=1)"
             Else
                 If GroupFilter_Cbx.Text <> "" And Search_Txt.Text = "" Then
                     Condition = " Where instr(COA.Parent,'" & ReplaceApost(GroupDict(GroupFilter_Cbx.Text)) & "') =1 "
                 ElseIf GroupFilter_Cbx.Text = "" And Search_Txt.Text <> "" Then
-                    Condition = " Where COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or COA.Acc_ID like '%" & ReplaceApost(Search_Txt.Text) & "%'"
+                    Condition = " Where (COA.Account like '%" & ReplaceApost(Search_Txt.Text) & "%' or COA.Acc_ID like '%" & ReplaceApost(Search_Txt.Text) & "%')"
                 End If
             End If
         End If

@@ -2,8 +2,8 @@ Public Class DocumentationIndex_Frm
 
     Public Sub PopulateTitles()
 
-        ' Under Resume Next a failing step is skipped and the next one runs, so an error never
-        ' leaves this method early.
+        ' Under Resume Next a failing step is skipped and the next one runs, so an error leaves
+        ' this method early only where the topics could not be read at all.
         On Error Resume Next
         ' Clearing first keeps repeated calls from duplicating topics.
         TV_H.Nodes.Clear()
@@ -21,6 +21,9 @@ Public Class DocumentationIndex_Frm
         ' A static cursor is needed here, because with a forward-only cursor ADO reports
         ' RecordCount as -1 and the check below would skip every row.
         objRS.Open(sql, objConn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        ' With the database missing or unreadable, Resume Next would enter the loop below on each
+        ' failing EOF check and never leave it.
+        If objRS.State <> ADODB.ObjectStateEnum.adStateOpen Then Exit Sub
         If objRS.RecordCount > 0 Then
             objRS.MoveFirst()
             Do Until objRS.EOF

@@ -399,9 +399,11 @@ Public Class Entries2Tests
                    Dim ge = Forms.GE_Frm
                    ge.New_Btm.PerformClick()
                    ' Entering the empty account name cell of a grid opens the account list of its side.
+                   Dim search = ""
                    Dim listed = Function(g As DataGridView) As String
                                     Dim ids As String = Nothing
                                     AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                                   l.Search_Txt.Text = search
                                                                                    ids = String.Join(" ", l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value))
                                                                                    l.Cancel_Btm.PerformClick()
                                                                                End Sub)
@@ -421,6 +423,10 @@ Public Class Entries2Tests
                    Dim expenses = "6000000 6000001 6000002 6000003"
                    Assert.Equal({"6000003 / 1020000 1020001", "6000000 / 2010000", "7000000 / 2030000 2030001 2030002 2030003", expenses & " / 2010000",
                                  " / 2000000", "1030000 / 1000000 1000001", expenses & " / 2040000", "2000000 / 1000000 1000001"}, lists)
+                   ' A search keeps to the accounts of the list's role: no cash account is a payable.
+                   search = "Cash"
+                   ge.TransactionType_Cbx.SelectedItem = "Wages Payable"
+                   Assert.Equal("", listed(ge.Cr_Entry))
                End Sub)
     End Sub
 End Class

@@ -118,6 +118,10 @@ Public Class HelpTests
                    Assert.Equal({"No records found!"}, tree.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                    help.Reset_Btm.PerformClick()
                    Assert.Equal(4, tree.Nodes.Count)
+                   ' With the database file gone, Reset comes back with an empty index.
+                   IO.File.Move(GlobalSubs.FolderPath & "/ELLEVIO.mdb", GlobalSubs.FolderPath & "/gone.mdb")
+                   help.Reset_Btm.PerformClick()
+                   Assert.Equal(0, tree.Nodes.Count)
                End Sub)
     End Sub
 

@@ -214,9 +214,10 @@ Public Class SalesTests
     Public Sub AccountListsOfOrdersAndReceiptsOfferOnlyTheirGroup()
         UI.Run(Sub()
                    Start()
-                   Dim listed As Object() = Nothing
+                   Dim listed As Object() = Nothing, search = ""
                    Dim pick = Sub(find As Button)
                                   AccountsTests.OnDialog(Of AccountList_Frm)(Sub(l)
+                                                                                 l.Search_Txt.Text = search
                                                                                  listed = l.DG_Report.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value).ToArray()
                                                                                  l.Cancel_Btm.PerformClick()
                                                                              End Sub)
@@ -229,6 +230,10 @@ Public Class SalesTests
                    Assert.Equal(New Object() {"5000000", "5000001"}, listed)
                    Forms.Main_Frm.Receipt_Btm.PerformClick()
                    Forms.RC_Frm.New_Btm.PerformClick()
+                   pick(Forms.RC_Frm.FindAccount_Btm)
+                   Assert.Equal(New Object() {"1000000", "1000001"}, listed)
+                   ' A search keeps to the group: "1" begins the IDs of many rows outside it.
+                   search = "1"
                    pick(Forms.RC_Frm.FindAccount_Btm)
                    Assert.Equal(New Object() {"1000000", "1000001"}, listed)
                End Sub)
