@@ -103,6 +103,7 @@ Public Class ListsTests
     Public Sub FindSOLoadsAnOpenOrderIntoANewInvoice()
         UI.Run(Sub()
                    TwoOrdersOneInvoiced()
+                   TestProgram.Execute("update SO set Job = ?, Salesperson = ?", "Fit-out", "Ann")
                    Forms.Main_Frm.SI_Btm.PerformClick()
                    Dim si = Forms.SI_Frm
                    si.New_Btm.PerformClick()
@@ -117,6 +118,7 @@ Public Class ListsTests
                    Assert.Equal("1001", offered)
                    Assert.Equal(Y & "-SO-1", si.SalesOrder_Txt.Text)
                    Assert.Equal("Acme", si.Customer_Cbx.Text)
+                   Assert.Equal("Fit-out Ann", si.Job_Txt.Text & " " & si.Salesperson_Txt.Text)
                    Assert.Equal("Widget,Gadget,", String.Join(",", si.DG_Entry.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value)))
                    si.InvoiceNo_Txt.Text = "5002"
                    si.Validate_Btm.PerformClick()
