@@ -7,6 +7,8 @@ Public Class AccountList_Frm
     Public SelectedAcc, SelectedAcc_ID As String
     Public GroupDict As New Dictionary(Of String, String)
     Private Const FontAdjustmentFactor As Double = 1.1
+    ' The grid row the next printed page starts at; 0 once the last row is printed.
+    Private PrintRowIndex As Integer = 0
 
     ''' <summary>
     ''' Rebuilds the grid from COA on every call, and it is called on each search keystroke, each
@@ -520,7 +522,9 @@ Err_:
 
         Try
 
-            PrintGridView(e.Graphics)
+            PrintGridView(e.Graphics, e.MarginBounds.Bottom)
+            ' Rows that did not fit above the bottom margin are printed on the next page.
+            e.HasMorePages = (PrintRowIndex > 0)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -566,7 +570,7 @@ Err_:
         End Try
     End Sub
 
-    Private Sub PrintGridView(ByVal GxPrint As Graphics)
+    Private Sub PrintGridView(ByVal GxPrint As Graphics, ByVal PageBottom As Integer)
         Try
 
             ' Header and row drawing both read row 0's height, so nothing is drawn for an empty
@@ -574,7 +578,7 @@ Err_:
             If DG_Report.Rows.Count > 0 Then
                 'Draw DataGridView Header
                 DrawGridViewHeader(GxPrint)
-                DrawGridViewRows(GxPrint)
+                DrawGridViewRows(GxPrint, PageBottom)
             End If
 
         Catch ex As Exception
@@ -582,10 +586,10 @@ Err_:
         End Try
     End Sub
     ''' <summary>
-    ''' Row N is drawn at Top + N × its height, which puts the first data row directly below the
-    ''' header.
+    ''' A page's row N is drawn at Top + N × its height, which puts the page's first data row
+    ''' directly below the header.
     ''' </summary>
-    Private Sub DrawGridViewRows(ByVal GxPrint As Graphics)
+    Private Sub DrawGridViewRows(ByVal GxPrint As Graphics, ByVal PageBottom As Integer)
         Try
             Dim RowNumber As Integer = 1
             Dim regularFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
@@ -596,8 +600,21 @@ Err_:
             Dim rowVOffset As Integer
             Dim totalTop As Integer
             Dim j As Integer
+            ' This page starts at the row the last page stopped at. PrintRowIndex is set again
+            ' only when a row does not fit, so a page that fails asks for no further page.
+            Dim firstRow As Integer = PrintRowIndex
+            Dim lastRow As Integer = DG_Report.RowCount - 1
+            PrintRowIndex = 0
             For Each _row As DataGridViewRow In DG_Report.Rows
+                If _row.Index < firstRow Then Continue For
                 rowVOffset = DG_Report.Top + (RowNumber * _row.Height)
+                ' A row that would end below the bottom margin starts the next page; a page's
+                ' first row is always printed.
+                If RowNumber > 1 AndAlso rowVOffset + _row.Height > PageBottom Then
+                    PrintRowIndex = _row.Index
+                    lastRow = _row.Index - 1
+                    Exit For
+                End If
                 Dim ColNumber As Integer = 0
                 hOffset = DG_Report.Left
                 Dim strFormat As New StringFormat
@@ -643,7 +660,7 @@ Err_:
 
             'DrawLine Bottom Rows 
             vOffset = vOffset + DG_Report.Rows.Item(0).Height
-            For k As Integer = 0 To DG_Report.RowCount - 1
+            For k As Integer = firstRow To lastRow
                 vOffset += DG_Report.Rows.Item(k).Height
             Next
             'Draw Last Vertical Lines

@@ -58,8 +58,9 @@ Partial Public Class Control_Frm
                     MsgBox("A Group with the same name already exists. Please choose another name!")
                 End If
                 CNRst.Close()
+                CN.RollbackTrans()
                 CN.Close()
-                Account_Txt.Focus()
+                CustAccount_Txt.Focus()
                 Exit Sub
             End If
         End With
@@ -71,8 +72,7 @@ Partial Public Class Control_Frm
             .ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & FolderPath & DBFileName & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             .Open()
             CNPRst.Open(SQLP, CNP, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
-            ' When no parent matches, none of this block runs and the level fields, Indx and
-            ' NewAccountAA are saved with their default values.
+            ' When no parent matches, the entry is refused and nothing is written.
             If CNPRst.RecordCount > 0 Then
                 CNPRst.MoveFirst()
                 ' Cat is always "Asset", whatever the parent is.
@@ -183,6 +183,9 @@ Partial Public Class Control_Frm
                         If CNPRst.Fields("Level").Value = 2 Then
                             If CustType_Cbx.Text = "Group" Then
                                 MsgBox("You can't create a Group on this last Level! Please change your Type selection to Account")
+                                CNP.Close()
+                                CN.RollbackTrans()
+                                CN.Close()
                                 Exit Sub
                             End If
                             SQLD = "select * from COA where COA.level = 3 and COA.level0 =" & _
@@ -231,6 +234,12 @@ Partial Public Class Control_Frm
                 End If
                 CNPRst.Close()
                 CNP.Close()
+            Else
+                MsgBox("Please choose a parent Group!")
+                CNP.Close()
+                CN.RollbackTrans()
+                CN.Close()
+                Exit Sub
             End If
         End With
 

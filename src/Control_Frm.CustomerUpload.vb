@@ -228,9 +228,10 @@ Partial Public Class Control_Frm
         Cat_Rec.Close()
         Cat_Conn.Close()
 
-        ' This check keeps the three-digit slot from overflowing. It runs before any transaction
-        ' opens, so nothing is written when it fails.
-        If NewAcc > 999 Then
+        ' This check keeps the three-digit slot from overflowing for every row: rows 2 to
+        ' EmptyRecord take consecutive indexes from NewAcc, so the last row's index is checked. It
+        ' runs before any transaction opens, so nothing is written when it fails.
+        If NewAcc + EmptyRecord - 2 > 999 Then
             CustUploadInfo_Txt.Text = CustUploadInfo_Txt.Text.Insert(0, vbNewLine & "Maximum accounts count that can be rolling under a group is 999 accounts. Please create a new group and split the accounts into multiple groups.")
             Console.Beep()
             Exit Sub
@@ -274,6 +275,10 @@ Partial Public Class Control_Frm
                 Gen_Rec.Close()
                 Gen_Conn.RollbackTrans()
                 Gen_Conn.Close()
+                NewAcc_Conn.RollbackTrans()
+                NewAcc_Conn.Close()
+                ' Tree nodes of the rows added before this one are gone with the rollback.
+                Populate_CustImport_TV()
                 Exit Sub
             End If
 
@@ -339,8 +344,9 @@ Partial Public Class Control_Frm
             NewAcc += 1
 
             Dim AccountName As String
+            ' AccID was advanced above, so this row's own ID is AccID - 1.
             If Show_CustImportID_Cbx.Checked = True Then
-                AccountName = CStr(AccID) & " - " & ExcelWorkbook.Worksheets(1).cells(CurrentRowCnt, 1).value
+                AccountName = CStr(AccID - 1) & " - " & ExcelWorkbook.Worksheets(1).cells(CurrentRowCnt, 1).value
             Else
                 AccountName = ExcelWorkbook.Worksheets(1).cells(CurrentRowCnt, 1).value
             End If
@@ -402,6 +408,7 @@ Err_:
 
         If NewAcc_Conn.State = ADODB.ObjectStateEnum.adStateOpen Then
             NewAcc_Conn.RollbackTrans()
+            NewAcc_Conn.Close()
         End If
 
         CustUploadInfo_Txt.Text = CustUploadInfo_Txt.Text.Insert(0, vbNewLine & Err.Description)

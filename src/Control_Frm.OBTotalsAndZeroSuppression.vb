@@ -137,8 +137,8 @@ ErrorTrap:
     ''' and writes Assets - Liabilities - Equity to BSCheck_Lbl.
     ''' </summary>
     Public Sub CalculateParentsTotal()
-        ' Any failing statement is skipped and the loop continues with the next row.
-        On Error Resume Next
+        ' Any failing statement jumps to ErrorTrap, so totals are never shown from partial data.
+        On Error GoTo ErrorTrap
         Dim dbconn As New ADODB.Connection
         Dim dbconn2 As New ADODB.Connection
         Dim dbrs As New ADODB.Recordset
@@ -249,6 +249,20 @@ ErrorTrap:
         ' as balanced.
         Difference = Assets - Liabilities - Equity
         BSCheck_Lbl.Text = FormatNumber(Difference, , TriState.True, TriState.True, TriState.True)
+        Exit Sub
+ErrorTrap:
+        If dbrs.State = ObjectStateEnum.adStateOpen Then dbrs.Close()
+        If dbconn.State = ObjectStateEnum.adStateOpen Then dbconn.Close()
+        OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & Err.Description)
+        OBUploadInfo_Txt.Text = OBUploadInfo_Txt.Text.Insert(0, vbCrLf & "Operation Failed. Please try again!")
+        ' The totals are incomplete, so the balance check is cleared and cannot read "0.00".
+        BSCheck_Lbl.Text = ""
+        Console.Beep()
+        DBCheckCommunicated()
+        ' The message box appears only while the database is still reachable.
+        If DBConnected = True Then
+            MsgBox("An error has occurred. Please try again later!", , Me.Text)
+        End If
     End Sub
     ''' <summary>
     ''' Restores the stored view when InitialSettings.OBMth is set. Otherwise it resets the screen

@@ -411,8 +411,14 @@ Public Class CustStatement_Frm
                 ' 13, 0) rolls over to the last day of December in Y.
                 ToPeriod = DateSerial(FiscalYear2, FYMthsNo(ToPeriod_Cbx.SelectedIndex + 1).ToString + 1, 0) 'Last day of the month
             Else
-                'To calculate the OB balance find the last day in the month
-                OBDate = (DateSerial(FiscalYear1, FYMthsNo(FromPeriod_Cbx.SelectedIndex + 1).ToString, 1))
+                'To calculate the OB balance find the first day of the From date's month, in the
+                'next calendar year when that month comes before the first fiscal month
+                If Month(FromDate_Dtp.Value) < FYMthsNo(1) Then
+                    FiscalYear1 = FiscalYear + 1
+                Else
+                    FiscalYear1 = FiscalYear
+                End If
+                OBDate = (DateSerial(FiscalYear1, Month(FromDate_Dtp.Value), 1))
                 ' The opening balance takes in every line up to the day before the From date, so
                 ' no day is counted both in the opening balance and in the listed lines.
                 OBPeriodDate = FromDate_Dtp.Value.AddDays(-1)

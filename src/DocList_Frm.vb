@@ -30,6 +30,11 @@ Public Class DocList_Frm
     ''' </summary>
     Private Const FontAdjustmentFactor As Double = 1.1
 
+    ''' <summary>
+    ''' The grid row the next printed page starts at; 0 once the last row is printed.
+    ''' </summary>
+    Private PrintRowIndex As Integer = 0
+
     Private Sub DocList_Frm_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
         On Error Resume Next
@@ -885,7 +890,9 @@ ErrHandler:
 
         Try
 
-            Me.PrintGridView(e.Graphics)
+            Me.PrintGridView(e.Graphics, e.MarginBounds.Bottom)
+            ' Rows that did not fit above the bottom margin are printed on the next page.
+            e.HasMorePages = (PrintRowIndex > 0)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", _
@@ -934,13 +941,13 @@ ErrHandler:
 
     End Sub
 
-    Private Sub PrintGridView(ByVal GxPrint As System.Drawing.Graphics)
+    Private Sub PrintGridView(ByVal GxPrint As System.Drawing.Graphics, ByVal PageBottom As Integer)
 
         Try
             ' Header and rows use Rows(0).Height, so nothing is printed for an empty grid.
             If DG_Report.Rows.Count > 0 Then
                 DrawGridViewHeader(GxPrint)
-                DrawGridViewRows(GxPrint)
+                DrawGridViewRows(GxPrint, PageBottom)
             End If
 
         Catch ex As Exception
@@ -951,7 +958,7 @@ ErrHandler:
 
     End Sub
 
-    Private Sub DrawGridViewRows(ByVal GxPrint As System.Drawing.Graphics)
+    Private Sub DrawGridViewRows(ByVal GxPrint As System.Drawing.Graphics, ByVal PageBottom As Integer)
 
         Try
 
@@ -964,13 +971,27 @@ ErrHandler:
             Dim totalTop As Integer
             Dim idx As Integer
             Dim sRight As Integer
+            ' This page starts at the row the last page stopped at. PrintRowIndex is set again
+            ' only when a row does not fit, so a page that fails asks for no further page.
+            Dim firstRow As Integer = PrintRowIndex
+            Dim lastRow As Integer = DG_Report.RowCount - 1
+            PrintRowIndex = 0
 
 
             For Each dgvRow As DataGridViewRow In DG_Report.Rows
 
+                If dgvRow.Index < firstRow Then Continue For
 
-                ' i starts at 1, so the first data row is drawn one row height below the header.
+                ' i starts at 1 on each page, so its first data row is drawn one row height below
+                ' the header.
                 iStart = DG_Report.Top + (i * dgvRow.Height)
+                ' A row that would end below the bottom margin starts the next page; a page's
+                ' first row is always printed.
+                If i > 1 AndAlso iStart + dgvRow.Height > PageBottom Then
+                    PrintRowIndex = dgvRow.Index
+                    lastRow = dgvRow.Index - 1
+                    Exit For
+                End If
                 Dim ctrl = 0
                 idx = DG_Report.Left
                 Dim drawFormat As New StringFormat()
@@ -1006,12 +1027,12 @@ ErrHandler:
                 i += 1
                 sRight = idx
             Next
-            ' The closing line spans the header height plus every row height.
+            ' The closing line spans the header height plus the height of every row on this page.
             iBottom = iBottom + DG_Report.Rows(0).Height
 
             Dim ri As Integer
 
-            For ri = 0 To DG_Report.RowCount - 1
+            For ri = firstRow To lastRow
                 iBottom = iBottom + DG_Report.Rows(ri).Height
             Next
 

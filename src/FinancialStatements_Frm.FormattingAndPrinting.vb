@@ -9,6 +9,9 @@ Partial Public Class FinancialStatements_Frm
 
     Private Const FontAdjustmentFactor As Double = 1.1
 
+    ' The grid row the next printed page starts at; 0 once the last row is printed.
+    Private PrintRowIndex As Integer = 0
+
     Private Sub DecreaseDec_Btm_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DecreaseDec_Btm.Click
         Try
             ' Any format change enables the reset and save-default links.
@@ -138,7 +141,9 @@ Partial Public Class FinancialStatements_Frm
 
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
-            PrintGridView(e.Graphics)
+            PrintGridView(e.Graphics, e.MarginBounds.Bottom)
+            ' Rows that did not fit above the bottom margin are printed on the next page.
+            e.HasMorePages = (PrintRowIndex > 0)
         Catch exp As Exception
             MessageBox.Show(exp.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -153,14 +158,14 @@ Partial Public Class FinancialStatements_Frm
         End Try
     End Function
 
-    Private Sub PrintGridView(ByVal GxPrint As Graphics)
+    Private Sub PrintGridView(ByVal GxPrint As Graphics, ByVal PageBottom As Integer)
         Try
             ' An empty grid prints nothing, not even the statement header, and the header drawing
             ' below reads Rows(0).
             If DG_Report.Rows.Count > 0 Then
                 PrepareHeader(GxPrint)
                 DrawGridViewHeader(GxPrint)
-                DrawGridViewRows(GxPrint)
+                DrawGridViewRows(GxPrint, PageBottom)
             End If
         Catch exp As Exception
             MessageBox.Show(exp.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -244,7 +249,7 @@ Partial Public Class FinancialStatements_Frm
         End Try
     End Sub
 
-    Private Sub DrawGridViewRows(ByVal GxPrint As Graphics)
+    Private Sub DrawGridViewRows(ByVal GxPrint As Graphics, ByVal PageBottom As Integer)
         Try
             Dim rowsIndex As Integer = 1
             Dim objFont As New Font("Microsoft Sans Serif", 10, FontStyle.Regular)
@@ -253,11 +258,24 @@ Partial Public Class FinancialStatements_Frm
             Dim totalTop As Integer
             Dim distanceMoved As Integer
             Dim distanceFromLeft As Integer
+            ' This page starts at the row the last page stopped at. PrintRowIndex is set again
+            ' only when a row does not fit, so a page that fails asks for no further page.
+            Dim firstRow As Integer = PrintRowIndex
+            Dim lastRow As Integer = DG_Report.RowCount - 1
+            PrintRowIndex = 0
             For Each gRow As DataGridViewRow In DG_Report.Rows
-                ' Rows are placed by index times the current row's height, so row heights are
-                ' assumed equal. rowsIndex starts at 1 to leave one band for the header; with
-                ' height 22 the third row is drawn at Top + 66.
+                If gRow.Index < firstRow Then Continue For
+                ' Rows are placed by their place on the page times the current row's height, so
+                ' row heights are assumed equal. rowsIndex starts at 1 on each page to leave one
+                ' band for the header; with height 22 the page's third row is drawn at Top + 66.
                 distanceFromTop = DG_Report.Top + (rowsIndex * gRow.Height)
+                ' A row that would end below the bottom margin starts the next page; a page's
+                ' first row is always printed.
+                If rowsIndex > 1 AndAlso distanceFromTop + gRow.Height > PageBottom Then
+                    PrintRowIndex = gRow.Index
+                    lastRow = gRow.Index - 1
+                    Exit For
+                End If
                 Dim colIndex As Integer = 0
                 distanceFromLeft = DG_Report.Left
                 Dim objFormat As New StringFormat
@@ -298,10 +316,10 @@ Partial Public Class FinancialStatements_Frm
                 rowsIndex += 1
                 distanceMoved = distanceFromLeft
             Next
-            ' The closing right border runs from the grid top down by one header band plus every
-            ' row height. It sits at the right edge reached by the last row.
+            ' The closing right border runs from the grid top down by one header band plus the
+            ' height of every row on this page. It sits at the right edge reached by the last row.
             distanceFromTop = DG_Report.Top + DG_Report.Rows(0).Height
-            For Ctr = 0 To DG_Report.RowCount - 1
+            For Ctr = firstRow To lastRow
                 distanceFromTop += DG_Report.Rows(Ctr).Height
             Next Ctr
             GxPrint.DrawLine(Pens.Black, distanceMoved, DG_Report.Top, distanceMoved, distanceFromTop)

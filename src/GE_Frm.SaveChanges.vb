@@ -204,8 +204,16 @@ Partial Public Class GE_Frm
                     ' control to ErrHandler and rolls back the open transactions.
                     objrs_AccInfo1.MoveFirst()
 
-                    ' If the account has no Movements row for this fiscal year, nothing is posted
-                    ' for this grid row. Tax and account 3010001 rows are added instead.
+                    ' An account with no Movements row for this fiscal year gets one here. The line
+                    ' then counts as new to the year: its earlier amount is taken as 0, so only the
+                    ' new amount is posted, as Save does for a new entry.
+                    If objrs1.RecordCount = 0 Then
+                        objrs1.AddNew()
+                        objrs1.Fields("Acc_ID").Value = Dr_Entry.Item(1, a).Value
+                        objrs1.Fields("FiscalYear").Value = FiscalYear
+                        objrs1.Update()
+                        LineDrAmount(a) = 0
+                    End If
                     If objrs1.RecordCount > 0 Then
                         objrs1.MoveFirst()
                         If objrs1.Fields(Period).Value Is DBNull.Value Then
@@ -330,6 +338,14 @@ Partial Public Class GE_Frm
                     OpenRecordset(objrs_AccInfo1, AccInfo1, s_SQL_Acc_Cr, Cr_Entry.Item(1, a).Value)
                     objrs_AccInfo1.MoveFirst()
 
+                    ' A missing Movements row is added, and the line counts as new to the year.
+                    If objrs1.RecordCount = 0 Then
+                        objrs1.AddNew()
+                        objrs1.Fields("Acc_ID").Value = Cr_Entry.Item(1, a).Value
+                        objrs1.Fields("FiscalYear").Value = FiscalYear
+                        objrs1.Update()
+                        LineCrAmount(a) = 0
+                    End If
                     If objrs1.RecordCount > 0 Then
                         objrs1.MoveFirst()
 
@@ -444,6 +460,14 @@ Partial Public Class GE_Frm
                 OpenRecordset(objrs_AccInfo1, AccInfo1, s_SQL_Acc_Dr, Dr_Entry.Item(1, a2).Value)
                 objrs_AccInfo1.MoveFirst()
 
+                ' A missing Movements row is added, and the line counts as new to the year.
+                If objrs1.RecordCount = 0 Then
+                    objrs1.AddNew()
+                    objrs1.Fields("Acc_ID").Value = Dr_Entry.Item(1, a2).Value
+                    objrs1.Fields("FiscalYear").Value = FiscalYear
+                    objrs1.Update()
+                    LineDrAmount(a2) = 0
+                End If
                 If objrs1.RecordCount > 0 Then
                     objrs1.MoveFirst()
                     ' Both columns are read before either is written, because one row holds every
@@ -585,6 +609,14 @@ Partial Public Class GE_Frm
                 OpenRecordset(objrs_AccInfo1, AccInfo1, s_SQL_Acc_Cr, Cr_Entry.Item(1, a2).Value)
                 objrs_AccInfo1.MoveFirst()
 
+                ' A missing Movements row is added, and the line counts as new to the year.
+                If objrs1.RecordCount = 0 Then
+                    objrs1.AddNew()
+                    objrs1.Fields("Acc_ID").Value = Cr_Entry.Item(1, a2).Value
+                    objrs1.Fields("FiscalYear").Value = FiscalYear
+                    objrs1.Update()
+                    LineCrAmount(a2) = 0
+                End If
                 If objrs1.RecordCount > 0 Then
                     objrs1.MoveFirst()
 

@@ -405,7 +405,7 @@ L0:
             MyConnection.RollbackTrans()
             MyConnection.Close()
         End If
-        If MyConnectionC.State = ADODB.ObjectStateEnum.adStateOpen Then
+        If MyConnectionC IsNot Nothing AndAlso MyConnectionC.State = ADODB.ObjectStateEnum.adStateOpen Then
             MyConnectionC.RollbackTrans()
             MyConnectionC.Close()
         End If

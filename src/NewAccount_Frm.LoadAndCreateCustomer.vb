@@ -117,7 +117,7 @@ Partial Public Class NewAccount_Frm
             ConCust.RollbackTrans()
             ConCust.Close()
 
-            Account_Txt.Focus()
+            CustAccount_Txt.Focus()
             Exit Sub
         End If
 
@@ -226,7 +226,7 @@ Partial Public Class NewAccount_Frm
 
                     ' An Account directly under a level-1 group gets a four-digit slot
                     ' (105*10000+3 = 1050003), while a Group gets two (105*100+3 = 10503).
-                    If Type_Cbx.Text = "Account" Then
+                    If CustType_Cbx.Text = "Account" Then
 
                         AccID = RecordCustP.Fields("Acc_ID").Value * 10000 + CountIndex
                     Else
@@ -242,9 +242,12 @@ Partial Public Class NewAccount_Frm
                     ' Level 2 is the last level that holds groups, so only Accounts can be created
                     ' beneath it.
                     If RecordCustP.Fields("Level").Value = 2 Then
-                        If Type_Cbx.Text = "Group" Then
+                        If CustType_Cbx.Text = "Group" Then
 
                             MsgBox("You can't create a Group on this last Level! Please change your Type selection to Account")
+                            ConCustP.Close()
+                            ConCust.RollbackTrans()
+                            ConCust.Close()
                             Exit Sub
 
                         End If
@@ -290,6 +293,12 @@ Partial Public Class NewAccount_Frm
             End If
             RecordCustP.Close()
             ConCustP.Close()
+        Else
+            MsgBox("Please choose a parent Group!")
+            ConCustP.Close()
+            ConCust.RollbackTrans()
+            ConCust.Close()
+            Exit Sub
         End If
 
         ' The new row goes in through the duplicate-check recordset, so it is written inside the

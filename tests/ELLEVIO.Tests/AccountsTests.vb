@@ -247,6 +247,7 @@ Public Class AccountsTests
                    NewCustomer(c, "", "C-3", "Customers")
                    c.CustCancel_Btm.PerformClick()
                    NewCustomer(c, "Acme", "C-3", "Customers")
+                   Assert.True(c.CustAccount_Txt.Focused)
                    c.CustCancel_Btm.PerformClick()
                    ' Renaming one customer to another's name is refused too.
                    c.Cust_TV.SelectedNode = NodeOf(c.Cust_TV.Nodes, "10100001")
@@ -257,6 +258,17 @@ Public Class AccountsTests
                    c.CustCancel_Btm.PerformClick()
                    Assert.Equal(New String() {"Please enter the Account name!", "An Account with the same name already exists. Please choose another name!", "An Account with the same name already exists. Please choose another name!"}, UI.Messages.ToArray())
                    Assert.Equal(New Object() {"Acme", "Globex"}, TestProgram.Query("select Account from COA where Parent='10100' order by Acc_ID").ToArray())
+                   ' A Group's parent, Accounts Receivable, renamed in the chart is not found: refused, not saved with Acc_ID 0.
+                   TestProgram.Execute("UPDATE COA SET Account = ? WHERE Acc_ID = '101'", "Receivables")
+                   UI.Messages.Clear()
+                   c.CustNew_Btm.PerformClick()
+                   c.CustAccount_Txt.Text = "Wholesale"
+                   c.CustAccDesc_Txt.Text = "Wholesale"
+                   c.CustType_Cbx.Text = "Group"
+                   c.CustSave_Btm.PerformClick()
+                   UI.Pump()
+                   Assert.Equal(New String() {"Please choose a parent Group!"}, UI.Messages.ToArray())
+                   Assert.Empty(TestProgram.Query("select Acc_ID from COA where Account='Wholesale'"))
                End Sub)
     End Sub
 
@@ -363,6 +375,15 @@ Public Class AccountsTests
                    Assert.Equal("1000002", IdOf("Deposit"))
                    Assert.Equal("1000003", IdOf("Deposit 2"))
                    Assert.Equal(New String() {"Deposit", "Deposit 2"}, listed)
+                   ' With the database gone, the save's error handler reports it instead of failing itself.
+                   Dim db = GlobalSubs.FolderPath & GlobalSubs.DBFileName
+                   IO.File.Move(db, db & ".away")
+                   Try
+                       Forms.NewAccount_Frm.CreateNewAcc()
+                   Finally
+                       IO.File.Move(db & ".away", db)
+                   End Try
+                   Assert.Contains("A problem related to Database access has occured! Please check your network sharing and connection settings!", UI.Messages)
                End Sub)
     End Sub
 
@@ -389,8 +410,17 @@ Public Class AccountsTests
                                                                                      n.CustType_Cbx.Text = "Account"
                                                                                      n.CustParent_Cbx.Text = "Customers"
                                                                                      n.Save_Btm.PerformClick()
+                                                                                     Assert.True(n.CustAccount_Txt.Focused)
                                                                                      n.CustAccount_Txt.Text = "Globex"
                                                                                      n.Save_Btm.PerformClick()
+                                                                                     ' A Group's parent, Accounts Receivable, renamed meanwhile is not found: refused.
+                                                                                     TestProgram.Execute("UPDATE COA SET Account = ? WHERE Acc_ID = '101'", "Receivables")
+                                                                                     n.New_Btm.PerformClick()
+                                                                                     n.CustAccount_Txt.Text = "Wholesale"
+                                                                                     n.CustAccDesc_Txt.Text = "Wholesale"
+                                                                                     n.CustType_Cbx.Text = "Group"
+                                                                                     n.Save_Btm.PerformClick()
+                                                                                     TestProgram.Execute("UPDATE COA SET Account = ? WHERE Acc_ID = '101'", "Accounts Receivable")
                                                                                      UI.Answer(DialogResult.Yes)
                                                                                      n.Cancel_btm.PerformClick()
                                                                                  End Sub)
@@ -411,6 +441,8 @@ Public Class AccountsTests
                    Assert.Equal(New String() {"10100001"}, found)
                    Assert.Equal("10100001", st.AccID_Txt.Text)
                    Assert.Equal("Globex", st.Account_Txt.Text)
+                   Assert.Contains("Please choose a parent Group!", UI.Messages)
+                   Assert.Empty(TestProgram.Query("select Acc_ID from COA where Account='Wholesale'"))
                End Sub)
     End Sub
     <Fact>

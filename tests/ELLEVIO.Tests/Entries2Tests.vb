@@ -299,6 +299,12 @@ Public Class Entries2Tests
                    Dim p = "Period" & Today.Month
                    Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || " & p & " from Movements order by Acc_ID"))
                    Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || Period12 from Balances where Acc_ID <> '3010000' order by Acc_ID"))
+                   ' Edited into next year, where its accounts have no Movements rows yet, it is posted there in full.
+                   TestProgram.Execute("insert into FiscalYears (FY, Status, FirstDayinFY, LastDayinFY) values ('" & Y + 1 & "', 'Unlocked', '" & Y + 1 & "-01-01', '" & Y + 1 & "-12-31')")
+                   ge.Edit_Btm.PerformClick()
+                   ge.TransDate_Dtp.Value = Today.AddYears(1)
+                   ValidateAndSave(ge.Validate_Btm, ge.Save_Btm)
+                   Assert.Equal("2000000 165,2030003 15,3010001 -150,6000001 100,6000002 50", EntriesTests.Rows("select Acc_ID || ' ' || " & p & " from Movements where FiscalYear='" & Y + 1 & "' order by Acc_ID"))
                End Sub)
     End Sub
 

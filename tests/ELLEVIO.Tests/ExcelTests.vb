@@ -36,8 +36,10 @@ Public Class ExcelTests
                    c.CustImportBrowse_Btm.PerformClick()
                    Assert.Equal(file, c.CustUploadPath_Txt.Text)
                    c.CustImportParent_Cbx.SelectedItem = "Customers"
+                   c.Show_CustImportID_Cbx.Checked = True
                    c.UploadAcc_Btm.PerformClick()
                    Assert.Contains("2 Customers imposrted successfully!", UI.Messages)
+                   Assert.Equal("10100000 - Alpha Store", c.ImportCust_TV.Nodes("10100").Nodes(0).Text)
                    Assert.Equal({"10100000|Alpha Store|First customer|10100|Customer", "10100001|Beta Shop|Second customer|10100|Customer"},
                                 TestProgram.Query("select Acc_ID || '|' || Account || '|' || Acc_Desc || '|' || Parent || '|' || Tag from COA where Parent = '10100' order by Acc_ID").Select(Function(v) CStr(v)))
                    Assert.Equal({"10100000|C-1|Alpha Ltd|Springfield|555-2", "10100001|C-2|Beta Ltd|Shelbyville|"},
@@ -54,6 +56,27 @@ Public Class ExcelTests
                    c.UploadAcc_Btm.PerformClick()
                    Assert.Contains(UI.Messages, Function(m) m.StartsWith("Please use the correct customer Import Template"))
                    Assert.Equal(2, TestProgram.Query("select count(*) from COA where Parent = '10100'")(0))
+
+                   ' A name that already exists (Beta Shop, after the new Gamma) aborts: no connection stays open and the tree drops Gamma.
+                   Dim db = GetType(ADODB.Connection).Assembly.GetType("ADODB.Database")
+                   Dim users = Function() CType(db.GetField("Files", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Collections.IDictionary).Values.Cast(Of Object).Sum(Function(d) CInt(db.GetField("Users", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(d)))
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 1).Value = "Account Name"
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(1, 2).Value = "Description"
+                   ExcelSubs.ExcelWorkbook.SaveAs(folder & "/dup.xls")
+                   c.CustUploadPath_Txt.Text = folder & "/dup.xls"
+                   Dim open = users()
+                   c.UploadAcc_Btm.PerformClick()
+                   Assert.StartsWith(vbNewLine & "Import function aborted!", c.CustUploadInfo_Txt.Text)
+                   Assert.Equal({open, 2}, {users(), c.ImportCust_TV.Nodes("10100").Nodes.Count})
+
+                   ' With index 998 taken, the second new row would need index 1000: the file is refused and nothing is added.
+                   TestProgram.Execute("INSERT INTO COA (Acc_ID, Account, Type, Parent, ""Index"") VALUES ('10100998', 'Old', 'Account', '10100', 998)")
+                   ExcelSubs.ExcelWorkbook.Worksheets(1).Cells(3, 1).Value = "Delta"
+                   ExcelSubs.ExcelWorkbook.SaveAs(folder & "/many.xls")
+                   c.CustUploadPath_Txt.Text = folder & "/many.xls"
+                   c.UploadAcc_Btm.PerformClick()
+                   Assert.StartsWith(vbNewLine & "Maximum accounts count", c.CustUploadInfo_Txt.Text)
+                   Assert.Equal(3, TestProgram.Query("select count(*) from COA where Parent = '10100'")(0))
                End Sub)
     End Sub
 
@@ -114,6 +137,15 @@ Public Class ExcelTests
                    c.OBUpload_Btm.PerformClick()
                    Dim total = Function(id As String) c.OB_Dgv.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells(0).Value & "" = id).Cells(2).Value
                    Assert.Equal({"1,550.00", "800.00", "2,350.00", "0.00"}, {total("100"), total("102"), total("1"), c.BSCheck_Lbl.Text})
+                   ' A balance too large to add up (over 7.9E+28) must not leave the check balanced on the other totals.
+                   For n = 2 To c.OB_Dgv.RowCount
+                       If ws.Cells(n, 1).Value & "" = "1000001" Then ws.Cells(n, 5).Value = 1.0E+29
+                       If ws.Cells(n, 1).Value & "" = "3000000" Then ws.Cells(n, 5).Value = 850
+                   Next
+                   book.SaveAs(folder & "/balances3.xls")
+                   c.OBUploadPath_Txt.Text = folder & "/balances3.xls"
+                   c.OBUpload_Btm.PerformClick()
+                   Assert.NotEqual("0.00", c.BSCheck_Lbl.Text)
                End Sub)
     End Sub
 

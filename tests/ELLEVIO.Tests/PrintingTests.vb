@@ -9,6 +9,7 @@ Public Class PrintingTests
     Private Shared Shown As PrintDocument
     Private Shared Page As Bitmap
     Private Shared Printed As Boolean
+    Private Shared PageCount As Integer
 
     ''' <summary>
     ''' Once the program's modal print preview is shown with its pages drawn: keeps its document and
@@ -30,6 +31,7 @@ Public Class PrintingTests
                                     ticker.Stop()
                                     If dlg Is Nothing Then Return
                                     Shown = dlg.Document
+                                    PageCount = If(pages Is Nothing, 0, pages.Length)
                                     If pages IsNot Nothing AndAlso pages.Length > 0 Then Page = New Bitmap(pages(0).Image)
                                     If print Then
                                         Dim before = PdfCount()
@@ -161,9 +163,24 @@ Public Class PrintingTests
                    TestProgram.StartWithDatabase()
                    TestSetup.SetUpFiscalYear("January", Today.Year)
                    Dim main = Forms.Main_Frm
-                   ' One journal entry, so that the transactions list has a row.
-                   TestProgram.Execute("INSERT INTO Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Trans_Date, Amount, Trans_Desc) VALUES (?, ?, ?, ?, ?, ?, ?)", Today.Year & "-JE-1", "1", CStr(Today.Year), "JE", Today.ToString("yyyy-MM-dd"), "1000", "Capital")
+                   ' 61 journal entries, so that the transactions list has more rows than one printed page holds.
+                   For n = 1 To 61
+                       TestProgram.Execute("INSERT INTO Transactions (Trans_ID, Trans_No, Fiscal_Year, Type, Trans_Date, Amount, Trans_Desc) VALUES (?, ?, ?, ?, ?, ?, ?)", Today.Year & "-JE-" & n, CStr(n), CStr(Today.Year), "JE", Today.ToString("yyyy-MM-dd"), "1000", "Capital")
+                   Next
+                   ' Eight more cash accounts, so that the balance sheet too has more rows than one page holds.
+                   main.Tools_Smn.PerformClick()
+                   Dim c = Forms.Control_Frm
+                   c.Accounts_Btm.PerformClick()
+                   For n = 1 To 8
+                       c.New_Btm.PerformClick()
+                       c.Account_Txt.Text = "Till " & n
+                       c.AccDesc_Txt.Text = "Till " & n
+                       c.Type_Cbx.Text = "Account"
+                       c.Parent_Cbx.Text = "Cash and Cash Equivalents"
+                       c.Save_Btm.PerformClick()
+                   Next
                    Dim pages As New List(Of Bitmap)
+                   Dim counts As New List(Of Integer)
                    ' The lists open as dialogs; the grid's Print button is hidden by the designer, so it is
                    ' shown to be pressed. Mono's preview Print button does nothing: the page is printed
                    ' from the preview's document, as that button does on Windows.
@@ -173,6 +190,7 @@ Public Class PrintingTests
                                      print.PerformClick()
                                      Assert.True(Page IsNot Nothing, f.Name & ": no preview page")
                                      pages.Add(Page)
+                                     counts.Add(PageCount)
                                      Dim before = PdfCount()
                                      Shown.PrintController = New StandardPrintController
                                      Shown.Print()
@@ -203,6 +221,10 @@ Public Class PrintingTests
                    UI.Pump()
                    preview(fs, fs.Print_Btm2)
                    Assert.Equal(3, pages.Count)
+                   ' The rows that do not fit on the first page go on to more pages.
+                   Assert.True(counts(0) > 1, "account list: " & counts(0) & " page(s)")
+                   Assert.True(counts(1) > 1, "transactions list: " & counts(1) & " page(s)")
+                   Assert.True(counts(2) > 1, "statement: " & counts(2) & " page(s)")
                    Assert.All(pages, Sub(p) Assert.True(Inked(p) > 100))
                End Sub)
     End Sub
